@@ -1,0 +1,54 @@
+Partial Class CartaPorteForm
+    Inherits LORVAVEX.MINETRA.WinForms.eBookGeneralRibbonForm
+
+    Friend WithEvents XtraProgressControl1 As LORVAVEX.MINETRA.WinForms.XtraProgressControl
+    Friend WithEvents InvoicesGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents InvoicesGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumnId As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnEmail As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnSerie As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnFolio As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents UUIDGridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnFecha As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents FechaTimbradoGridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnRfc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnRazonSocial As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnSubtotal As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnIva As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnTotal As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnCancelado As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents IsCancelledRepositoryItemCheckEdit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumnUsuario As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnNoControl As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents FilterPanelControl As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SearchSimpleButton As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LargeImage As DevExpress.Utils.ImageCollection
+    Friend WithEvents ViewBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GeneralRibbonPage As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents GeneralRibbonPageGroup As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents ReSendBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents CopyOperationBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents CancelBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents XMLViewerBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ExportExcelBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ExportXMLBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents OtherToolsRibbonPageGroup As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents ExportPDFBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AddAddendaBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents YearSpinEdit As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents YearLabelControl As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents MonthLabelControl As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents MonthComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents FilterBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GeneralDefaultLookAndFeel As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents PrintBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumnNoOrden As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnNoRemision As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BarButtonItemBRIDATO As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents CurrencyGridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CashGridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ExportWordBarButtonItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumnCxcFolioPoliza As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumnCxcFolioPolizaCanc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents AgendarBarButtonItem As DevExpress.XtraBars.BarButtonItem
+End Class
