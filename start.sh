@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Starts the program: bash start.sh [login password KEY p1 …]
+# Uses the display in DISPLAY, or Xvfb where there is none. Builds first when needed.
+set -eu
+cd "$(dirname "$0")"
+exe=002_CartaPorte/src/bin/Debug/CartaPorte.exe
+[ -f "$exe" ] || dotnet build CartaPorte.sln -nologo -v q -clp:ErrorsOnly
+export MONO_IOMAP=all
+cd "$(dirname "$exe")"
+if [ -n "${DISPLAY:-}" ]; then exec mono CartaPorte.exe "$@"; else exec xvfb-run -a mono CartaPorte.exe "$@"; fi
