@@ -170,7 +170,6 @@ Namespace DevExpress.Utils
 
         ' Images of the collection; a key set for a missing image gets a blank placeholder.
         Public Class ImageItems
-            Implements IEnumerable
             Friend ReadOnly List As New List(Of Image)
             Private ReadOnly _owner As ImageCollection
 
@@ -189,10 +188,6 @@ Namespace DevExpress.Utils
                     List.Add(New Bitmap(Math.Max(1, _owner.ImageSize.Width), Math.Max(1, _owner.ImageSize.Height)))
                 End While
             End Sub
-
-            Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-                Return List.GetEnumerator()
-            End Function
         End Class
     End Class
 

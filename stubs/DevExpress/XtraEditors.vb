@@ -12,7 +12,38 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraUserControl
         Inherits UserControl
+
+        Public Overrides Function ValidateChildren(validationConstraints As ValidationConstraints) As Boolean
+            Return ContainerValidation.ValidateChildrenOf(Me, validationConstraints)
+        End Function
     End Class
+
+    ' ValidateChildren as .NET does it: every child that passes the constraints is validated, also
+    ' after one fails (Mono stops at the first failure).
+    Friend Module ContainerValidation
+        Private ReadOnly OnValidatingMethod As Reflection.MethodInfo = GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+        Friend Function ValidateChildrenOf(container As Control, constraints As ValidationConstraints) As Boolean
+            Dim ok = True
+            For Each c As Control In container.Controls
+                If (constraints And ValidationConstraints.ImmediateChildren) = 0 AndAlso Not ValidateChildrenOf(c, constraints) Then ok = False
+                If (constraints And ValidationConstraints.Enabled) <> 0 AndAlso Not c.Enabled Then Continue For
+                If (constraints And ValidationConstraints.Visible) <> 0 AndAlso Not c.Visible Then Continue For
+                If (constraints And ValidationConstraints.TabStop) <> 0 AndAlso Not c.TabStop Then Continue For
+                If (constraints And ValidationConstraints.Selectable) <> 0 AndAlso Not c.CanSelect Then Continue For
+                If Not c.CausesValidation Then Continue For
+                Dim te = TryCast(c, TextEdit)
+                If te IsNot Nothing Then
+                    If Not te.DoValidate() Then ok = False
+                Else
+                    Dim e As New CancelEventArgs
+                    OnValidatingMethod.Invoke(c, {e})
+                    If e.Cancel Then ok = False
+                End If
+            Next
+            Return ok
+        End Function
+    End Module
 
     Public Class PanelControl
         Inherits Panel
@@ -623,16 +654,6 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Integer)
                 EditValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value), Nothing)
-            End Set
-        End Property
-
-        Public Property SelectedItem As Object
-            Get
-                Dim i = SelectedIndex
-                Return If(i < 0, Nothing, Properties.Items(i))
-            End Get
-            Set(value As Object)
-                SelectedIndex = Properties.Items.IndexOf(value)
             End Set
         End Property
 

@@ -290,44 +290,49 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _findBox.Focus()
         End Sub
 
+        ' A preview of the visible columns and all rows as landscape pages, drawn without a printer.
         Public Sub ShowPrintPreview()
             Dim cols = _grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible AndAlso TypeOf c.Tag Is GridColumn).OrderBy(Function(c) c.DisplayIndex).ToList()
+            Dim pages As New List(Of Bitmap)
             Dim row = 0
-            Dim doc As New Drawing.Printing.PrintDocument With {.DocumentName = Name}
-            AddHandler doc.BeginPrint, Sub(s, e) row = 0
-            AddHandler doc.PrintPage,
-                Sub(s, e)
-                    Dim b = e.MarginBounds
-                    Dim lh = _grid.Font.Height + 4
-                    Dim k = b.Width / Math.Max(1, cols.Sum(Function(c) c.Width))
-                    Dim y = b.Top
-                    Using bold As New Font(_grid.Font, FontStyle.Bold)
+            Dim lh = _grid.Font.Height + 4
+            Dim b As New Rectangle(40, 40, 1020, 770)
+            Dim k = b.Width / Math.Max(1, cols.Sum(Function(c) c.Width))
+            Using bold As New Font(_grid.Font, FontStyle.Bold)
+                Do
+                    Dim bmp As New Bitmap(1100, 850)
+                    Using g = Graphics.FromImage(bmp)
+                        g.Clear(Color.White)
+                        Dim y = b.Top
                         Dim x As Single = b.Left
                         For Each c In cols
-                            e.Graphics.DrawString(c.HeaderText, bold, Brushes.Black, New RectangleF(x, y, CSng(c.Width * k), lh))
-                            x += CSng(c.Width * k)
-                        Next
-                    End Using
-                    y += lh
-                    While row < _bs.Count AndAlso y + lh <= b.Bottom
-                        Dim x As Single = b.Left
-                        For Each c In cols
-                            Dim gc = DirectCast(c.Tag, GridColumn)
-                            e.Graphics.DrawString(gc.DisplayFormat.GetDisplayText(GetRowCellValue(row, gc)), _grid.Font, Brushes.Black, New RectangleF(x, y, CSng(c.Width * k), lh))
+                            g.DrawString(c.HeaderText, bold, Brushes.Black, New RectangleF(x, y, CSng(c.Width * k), lh))
                             x += CSng(c.Width * k)
                         Next
                         y += lh
-                        row += 1
-                    End While
-                    e.HasMorePages = row < _bs.Count
-                End Sub
-            Try
-                Using dlg As New PrintPreviewDialog With {.Document = doc, .Width = 800, .Height = 600}
-                    dlg.ShowDialog(GridControl?.FindForm())
-                End Using
-            Catch ex As Exception
-                MessageBox.Show(ex.Message, "Vista previa", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End Try
+                        While row < _bs.Count AndAlso y + lh <= b.Bottom
+                            x = b.Left
+                            For Each c In cols
+                                Dim gc = DirectCast(c.Tag, GridColumn)
+                                g.DrawString(gc.DisplayFormat.GetDisplayText(GetRowCellValue(row, gc)), _grid.Font, Brushes.Black, New RectangleF(x, y, CSng(c.Width * k), lh))
+                                x += CSng(c.Width * k)
+                            Next
+                            y += lh
+                            row += 1
+                        End While
+                    End Using
+                    pages.Add(bmp)
+                Loop While row < _bs.Count
+            End Using
+            Using f As New Form With {.Text = "Vista previa", .Width = 1000, .Height = 700, .StartPosition = FormStartPosition.CenterScreen}
+                Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = Color.Gray}
+                For Each p In pages
+                    flow.Controls.Add(New PictureBox With {.Image = p, .SizeMode = PictureBoxSizeMode.AutoSize, .Margin = New Padding(10)})
+                Next
+                f.Controls.Add(flow)
+                f.ShowDialog(GridControl?.FindForm())
+            End Using
+            pages.ForEach(Sub(p) p.Dispose())
         End Sub
 
         Public Overrides Sub BeginInit()

@@ -75,7 +75,7 @@ Namespace DevExpress.XtraSplashScreen
         Public Sub ShowWaitForm()
             If IsSplashFormVisible Then Return
             _form = CType(Activator.CreateInstance(_waitFormType), XtraWaitForm.WaitForm)
-            Dim area = If(_parent IsNot Nothing AndAlso _parent.Visible, _parent.Bounds, Screen.PrimaryScreen.WorkingArea)
+            Dim area = If(_parent IsNot Nothing AndAlso _parent.Visible, _parent.RectangleToScreen(_parent.ClientRectangle), Screen.PrimaryScreen.WorkingArea)
             _form.Location = New Point(area.Left + (area.Width - _form.Width) \ 2, area.Top + (area.Height - _form.Height) \ 2)
             If _parent IsNot Nothing AndAlso _parent.Visible Then
                 _form.Show(If(_parent.MdiParent, _parent))

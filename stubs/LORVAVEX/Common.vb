@@ -1,7 +1,6 @@
 ' Stand-in for the host ERP: LORVAVEX.MINETRA.WinForms.Common (menu options, command-line
 ' arguments, permissions, check-mark selection on a grid) and its Classes (Excel export, file and
 ' folder dialogs).
-Imports System.Collections.ObjectModel
 Imports System.IO
 Imports System.Text
 Imports DevExpress.XtraGrid

@@ -30,7 +30,7 @@ End Namespace
 Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.DefaultBooks
 
     Friend Module BookRow
-        Friend Function Text(r As DataRow, column As String) As String
+        Friend Function BookText(r As DataRow, column As String) As String
             If Not r.Table.Columns.Contains(column) OrElse IsDBNull(r(column)) Then Return ""
             Return CStr(r(column))
         End Function
@@ -44,8 +44,8 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.DefaultBooks
             Dim t = HostDb.Query("SELECT * FROM [eFact_CompanyInfo] ORDER BY NUM_DOC LIMIT 1")
             If t.Rows.Count = 0 Then Return Nothing
             Dim r = t.Rows(0)
-            Return New CLS_CompaniaInfo With {.Id = CInt(r("NUM_DOC")), .RFC = Text(r, "RFC"), .RazonSocial = Text(r, "RazonSocial"),
-                .NombreComercial = Text(r, "NombreComercial"), .RegimenFiscal = Text(r, "RegimenFiscal"), .Email = Text(r, "Email"), .CodigoPostal = Text(r, "CodigoPostal")}
+            Return New CLS_CompaniaInfo With {.Id = CInt(r("NUM_DOC")), .RFC = BookText(r, "RFC"), .RazonSocial = BookText(r, "RazonSocial"),
+                .NombreComercial = BookText(r, "NombreComercial"), .RegimenFiscal = BookText(r, "RegimenFiscal"), .Email = BookText(r, "Email"), .CodigoPostal = BookText(r, "CodigoPostal")}
         End Function
 
     End Class
@@ -66,8 +66,8 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.DefaultBooks
         Private Shared Function Read(t As DataTable) As CLS_ClientInfo
             If t.Rows.Count = 0 Then Return Nothing
             Dim r = t.Rows(0)
-            Return New CLS_ClientInfo With {.Id = CInt(r("NUM_DOC")), .RFC = Text(r, "RFC"), .RazonSocial = Text(r, "RazonSocial"),
-                .NombreComercial = Text(r, "NombreComercial"), .Email = Text(r, "Email"), .CveCtaContable = Text(r, "CveCtaContable")}
+            Return New CLS_ClientInfo With {.Id = CInt(r("NUM_DOC")), .RFC = BookText(r, "RFC"), .RazonSocial = BookText(r, "RazonSocial"),
+                .NombreComercial = BookText(r, "NombreComercial"), .Email = BookText(r, "Email"), .CveCtaContable = BookText(r, "CveCtaContable")}
         End Function
 
     End Class
@@ -111,7 +111,7 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.DefaultBooks
             BookStore.EnsureSchema()
             Dim t = HostDb.Query("SELECT * FROM [eCuentasContables] WHERE Cuenta = @p0 LIMIT 1", cuenta)
             If t.Rows.Count = 0 Then Return Nothing
-            Return New CLS_CuentaContableInfo With {.Cuenta = cuenta, .Descripcion = Text(t.Rows(0), "Descripcion")}
+            Return New CLS_CuentaContableInfo With {.Cuenta = cuenta, .Descripcion = BookText(t.Rows(0), "Descripcion")}
         End Function
 
     End Class

@@ -41,7 +41,9 @@ Namespace LORVAVEX.StandIn
         ''' <summary>Runs a query; values go in as @p0, @p1…</summary>
         Public Shared Function Query(sql As String, ParamArray args As Object()) As DataTable
             Using cnn = Open(), cmd = Command(cnn, sql, args), reader = cmd.ExecuteReader()
-                Dim table As New DataTable()
+                ' Loaded without the source columns' constraints: joined or computed columns may be NULL.
+                Dim data As New DataSet() With {.EnforceConstraints = False}
+                Dim table = data.Tables.Add()
                 table.Load(reader)
                 Return table
             End Using

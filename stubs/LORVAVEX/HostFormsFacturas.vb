@@ -9,7 +9,7 @@ Imports LORVAVEX.MINETRA.Satelites.Dalvatix.EntityObjects.Complementos
 Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
 
     Friend Module PlainWindow
-        Friend Sub Setup(f As Form, title As String)
+        Friend Sub SetupPlainWindow(f As Form, title As String)
             f.Text = title
             f.Size = New Size(820, 520)
             f.StartPosition = FormStartPosition.CenterParent
@@ -22,7 +22,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Inherits Form
 
         Public Sub New()
-            Setup(Me, "Series")
+            SetupPlainWindow(Me, "Series")
             DalvatixDb.EnsureTables()
             Dim editor As New RowsEditor("DalvatixSerie", "Id", "SELECT Id, Serie, OperationType, OmitirFactura FROM DalvatixSerie ORDER BY Serie")
             editor.Fixed("BookId") = BookStore.Register("DalvatixOperacion", Nothing)
@@ -51,7 +51,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Inherits Form
 
         Public Sub New()
-            Setup(Me, "Control de folios")
+            SetupPlainWindow(Me, "Control de folios")
             DalvatixDb.EnsureTables()
             Dim editor As New RowsEditor("DalvatixFolio", "Id", "SELECT Id, SerieId, FolioInicial, FolioFinal, FolioSiguiente FROM DalvatixFolio ORDER BY SerieId, FolioInicial")
             editor.Choices("SerieId", DalvatixDb.Query("SELECT Id, Serie FROM DalvatixSerie ORDER BY Serie"), "Id", "Serie")
@@ -75,7 +75,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Inherits Form
 
         Public Sub New()
-            Setup(Me, "Certificados")
+            SetupPlainWindow(Me, "Certificados")
             DalvatixDb.EnsureTables()
             Dim editor As New RowsEditor("DalvatixCertificado", "Id", "SELECT Id, SerialNumber, RFC, Nombre, ValidFrom, ValidTo, Active FROM DalvatixCertificado ORDER BY Id")
             editor.Grid.AllowUserToAddRows = False
@@ -99,7 +99,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Private ReadOnly _path As New TextBox With {.Dock = DockStyle.Fill}
 
         Public Sub New()
-            Setup(Me, "Agregar certificado")
+            SetupPlainWindow(Me, "Agregar certificado")
             Size = New Size(560, 140)
             Dim browse As New Button With {.Text = "...", .Dock = DockStyle.Right, .Width = 40}
             Dim save As New Button With {.Text = "Guardar", .Dock = DockStyle.Bottom}
@@ -135,7 +135,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
     Public Class xFEC230210
         Inherits Form
         Public Sub New()
-            Setup(Me, "Certificados publicados por el SAT")
+            SetupPlainWindow(Me, "Certificados publicados por el SAT")
         End Sub
     End Class
 
@@ -143,7 +143,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
     Public Class xFEC640110
         Inherits Form
         Public Sub New()
-            Setup(Me, "Configuración de interfase")
+            SetupPlainWindow(Me, "Configuración de interfase")
         End Sub
     End Class
 
@@ -152,7 +152,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Inherits Form
         Public Property UrlDocumentation As String
         Public Sub New()
-            Setup(Me, "Plantillas de correo")
+            SetupPlainWindow(Me, "Plantillas de correo")
         End Sub
     End Class
 
@@ -160,7 +160,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
     Public Class xFEC840010
         Inherits Form
         Public Sub New()
-            Setup(Me, "Reglas de plantillas de correo")
+            SetupPlainWindow(Me, "Reglas de plantillas de correo")
         End Sub
     End Class
 
@@ -168,7 +168,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
     Public Class xFEC530011
         Inherits Form
         Public Sub New()
-            Setup(Me, "Plantillas de impresión")
+            SetupPlainWindow(Me, "Plantillas de impresión")
         End Sub
     End Class
 
@@ -176,7 +176,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
     Public Class xFEC710010
         Inherits Form
         Public Sub New()
-            Setup(Me, "Reglas de impresión")
+            SetupPlainWindow(Me, "Reglas de impresión")
         End Sub
     End Class
 
@@ -191,7 +191,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         Public Property Auto_OperacionList As List(Of CLS_OperacionInfo)
 
         Public Sub New()
-            Setup(Me, "Seguimiento del pago")
+            SetupPlainWindow(Me, "Seguimiento del pago")
         End Sub
 
         Protected Overrides Sub OnLoad(e As EventArgs)

@@ -33,7 +33,6 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook
 
     Public Class CLS_ReportInfo
         Public Property Id As Integer
-        Public Property Name As String
     End Class
 
     Public Class CLS_ReportBAL
@@ -42,8 +41,7 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook
             If String.IsNullOrWhiteSpace(name) Then Return Nothing
             HostDb.Execute("CREATE TABLE IF NOT EXISTS host_Reports(Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT NOT NULL UNIQUE COLLATE NOCASE)")
             HostDb.Execute("INSERT OR IGNORE INTO host_Reports(Name) VALUES(@p0)", name)
-            Dim t = HostDb.Query("SELECT Id, Name FROM host_Reports WHERE Name = @p0", name)
-            Return New CLS_ReportInfo With {.Id = CInt(t.Rows(0)("Id")), .Name = CStr(t.Rows(0)("Name"))}
+            Return New CLS_ReportInfo With {.Id = CInt(HostDb.Scalar("SELECT Id FROM host_Reports WHERE Name = @p0", name))}
         End Function
     End Class
 
@@ -108,8 +106,9 @@ Namespace LORVAVEX.StandIn
         Inherits Form
 
         Private ReadOnly _info As LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.InternalBooks.CLS_SubsetInfo
-        Private ReadOnly _grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells}
+        Private ReadOnly _grid As New DataGridView With {.Dock = DockStyle.Fill}
         Private ReadOnly _isView As Boolean
+        Private ReadOnly _bs As New BindingSource
         Private _table As DataTable
 
         Public Sub New(info As LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.InternalBooks.CLS_SubsetInfo)
@@ -141,12 +140,14 @@ Namespace LORVAVEX.StandIn
                 c.AutoIncrement = False
             Next
             _table.AcceptChanges()
-            _grid.DataSource = _table
+            _bs.DataSource = _table
+            _grid.DataSource = _bs
         End Sub
 
         Private Sub Save()
             Try
                 _grid.EndEdit()
+                _bs.EndEdit()
                 Dim book = BookStore.Q(_info.BookName)
                 For Each r As DataRow In _table.Rows
                     Select Case r.RowState
@@ -173,7 +174,7 @@ Namespace LORVAVEX.StandIn
     End Class
 
     ''' <summary>Shows files and texts the stand-in produces.</summary>
-    Public NotInheritable Class FileViewer
+    Friend NotInheritable Class FileViewer
 
         ''' <summary>Opens the file with the system's program for it, or tells its path when there is none.</summary>
         Public Shared Sub Open(path As String)
@@ -187,8 +188,10 @@ Namespace LORVAVEX.StandIn
         ''' <summary>Shows a text (written at path) in a read-only window.</summary>
         Public Shared Sub ShowText(title As String, text As String, path As String)
             Using frm As New Form With {.Text = String.Format("{0} - {1}", title, path), .Size = New Size(820, 600), .StartPosition = FormStartPosition.CenterParent}
-                frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
-                                                   .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9), .Text = text})
+                Dim box As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
+                                             .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9), .Text = text}
+                frm.Controls.Add(box)
+                AddHandler frm.Shown, Sub() box.Select(0, 0)
                 frm.ShowDialog(Form.ActiveForm)
             End Using
         End Sub
