@@ -12,7 +12,7 @@ export MONO_IOMAP=all
 display=()
 [ -n "${DISPLAY:-}" ] || display=(xvfb-run -a)
 "${display[@]}" mono "$runner" tests/CartaPorte.Tests/bin/Debug/CartaPorte.Tests.dll \
-  -noappdomain -parallel none -xml out/test-results.xml || true
+  -noshadow -parallel none -xml out/test-results.xml || true
 python3 - <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:

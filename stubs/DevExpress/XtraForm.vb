@@ -13,6 +13,11 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property IconOptions As FormIconOptions
         Public ReadOnly Property Appearance As New AppearanceObject
+
+        ' Mono stops at the first editor that cancels; the forms expect every editor validated.
+        Public Overrides Function ValidateChildren(validationConstraints As ValidationConstraints) As Boolean
+            Return ContainerValidation.ValidateChildrenOf(Me, validationConstraints)
+        End Function
     End Class
 
     ' The form's icon; Nothing keeps the default icon.

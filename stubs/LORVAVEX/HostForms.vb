@@ -138,6 +138,7 @@ Namespace LORVAVEX.StandIn
                 layout.Controls.Add(box)
                 _boxes(name) = box
             Next
+            layout.Controls.Add(New Label With {.AutoSize = True}) ' the last row takes the spare height
             Controls.Add(layout)
         End Sub
 

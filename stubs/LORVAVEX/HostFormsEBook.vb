@@ -1,6 +1,6 @@
 ' Stand-in for the host ERP's eBook screens the module opens: the document editor xEBC110014 (company
-' data and any other book record) and the integrator capture xEBC850020 (a pre-invoice of the
-' integrator's series, stored through DalvatixDb.SaveOperacion so the module lists it as pending).
+' data and any other book record) and the integrator capture xEBC850020 (a new pre-invoice of the
+' integrator's series, stored through DalvatixDb.SaveOperacion, or a new record of its book).
 Imports System.ComponentModel
 Imports LORVAVEX.StandIn
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
@@ -60,7 +60,12 @@ End Namespace
 
 Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
 
-    ''' <summary>Capture of a pre-invoice (operation with concept lines) for the integrator's series.</summary>
+    ''' <summary>
+    ''' Capture through an integrator. SelectedId is the book the capture goes into (the module passes
+    ''' the book of the series' operations); when it names no book, the integrator's book is used. In
+    ''' the operations book (DalvatixOperacion) a new pre-invoice of the integrator's series is captured
+    ''' with its concept lines; in any other book, a new document of that book.
+    ''' </summary>
     Public Class xEBC850020
         Inherits Form
 
@@ -74,9 +79,10 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
         Private ReadOnly _lines As New BindingList(Of CLS_OperacionDetalleInfo)
         Private _operacion As CLS_OperacionInfo
         Private _grid As DataGridView
+        Private _document As DocumentEditor
 
         Public Sub New()
-            Text = "Captura de prefactura"
+            Text = "Captura"
             Size = New Size(900, 640)
             StartPosition = FormStartPosition.CenterParent
         End Sub
@@ -84,46 +90,47 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)
             Try
-                If SelectedId > 0 Then _operacion = DalvatixDb.LoadOperacion(SelectedId)
-                If _operacion Is Nothing Then
-                    _operacion = New CLS_OperacionInfo With {.Moneda = "MXN", .UsoCFDI = "S01", .IsDraft = True}
-                    _operacion.Receptor.DomicilioFical.Pais = "MEX"
-                End If
-                If _operacion.Detalle IsNot Nothing Then _operacion.Detalle.ForEach(AddressOf _lines.Add)
-
-                _grid = New DataGridView With {.Dock = DockStyle.Fill, .DataSource = _lines, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+                Dim integrator = New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_IntegratorConfig_BAL().GetIntegratorConfig(IntegratorId)
+                If integrator Is Nothing Then Throw New Exception(String.Format("No existe el integrador {0}.", IntegratorId))
+                Dim book = If(SelectedId > 0, BookStore.BookName(SelectedId), Nothing)
+                If book Is Nothing Then book = BookStore.BookName(integrator.BookId)
                 Dim tools As New ToolStrip
                 tools.Items.Add("Guardar", Nothing, Sub() Save())
+                If book IsNot Nothing AndAlso Not String.Equals(book, "DalvatixOperacion", StringComparison.OrdinalIgnoreCase) Then
+                    Text = String.Format("{0} ({1})", integrator.Name, book)
+                    _document = New DocumentEditor(book)
+                    tools.Items.Add("Nuevo", Nothing, Sub() _document.Clear())
+                    Controls.Add(_document)
+                    Controls.Add(tools)
+                    Return
+                End If
+
+                _operacion = New CLS_OperacionInfo With {.Moneda = "MXN", .UsoCFDI = "S01", .IsDraft = True}
+                _operacion.Receptor.DomicilioFical.Pais = "MEX"
+                _grid = New DataGridView With {.Dock = DockStyle.Fill, .DataSource = _lines, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
                 Controls.Add(_grid)
                 Controls.Add(_header)
                 Controls.Add(_series)
                 Controls.Add(New Label With {.Text = "Serie", .Dock = DockStyle.Top, .AutoSize = True})
                 Controls.Add(tools)
                 AddHandler _header.Box("Receptor.Rfc").Leave, AddressOf FillFromClient
-
                 _series.DataSource = DalvatixDb.Query("SELECT Id, Serie FROM DalvatixSerie ORDER BY Serie")
                 _series.ValueMember = "Id"
                 _series.DisplayMember = "Serie"
-                Dim serieId = If(_operacion.Serie IsNot Nothing, _operacion.Serie.Id, IntegratorSerieId())
+                Dim serieId = IntegratorSerieId(integrator)
                 If serieId > 0 Then _series.SelectedValue = CLng(serieId)
                 _header.ShowValues(_operacion)
-                Text = String.Format("Captura de prefactura {0}", If(_operacion.Id > 0, _operacion.Id.ToString(), "(nueva)"))
+                Text = String.Format("{0}: prefactura nueva", integrator.Name)
             Catch ex As Exception
                 MessageBox.Show(String.Format("xEBC850020: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
         End Sub
 
         ''' <summary>The series of the integrator: from its subset PREF_&lt;SERIE&gt; or its key …_&lt;SERIE&gt;_I/_T.</summary>
-        Private Function IntegratorSerieId() As Integer
-            Dim integrator = New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_IntegratorConfig_BAL().GetIntegratorConfig(IntegratorId)
-            If integrator Is Nothing Then Return 0
+        Private Function IntegratorSerieId(integrator As LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.InternalBooks.CLS_IntegratorConfig_Info) As Integer
             Dim subset = New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_SubSet().GetSubSet(integrator.SubsetId)
-            Dim key = ""
-            If subset IsNot Nothing AndAlso subset.Key.StartsWith("PREF_", StringComparison.OrdinalIgnoreCase) Then
-                key = subset.Key.Substring(5)
-            Else
-                key = System.Text.RegularExpressions.Regex.Match(integrator.Key, "_([^_]+)_[IT]$").Groups(1).Value
-            End If
+            Dim key = System.Text.RegularExpressions.Regex.Match(integrator.Key, "_([^_]+)_[IT]$").Groups(1).Value
+            If subset IsNot Nothing AndAlso subset.Key.StartsWith("PREF_", StringComparison.OrdinalIgnoreCase) Then key = subset.Key.Substring(5)
             For Each r As DataRow In DalvatixDb.Query("SELECT Id, Serie FROM DalvatixSerie").Rows
                 If String.Equals(LORVAVEX.EVRERA.Funciones.RemoveSpecialCharacters(CStr(r("Serie"))), key, StringComparison.OrdinalIgnoreCase) Then Return CInt(r("Id"))
             Next
@@ -147,6 +154,10 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
 
         Private Sub Save()
             Try
+                If _document IsNot Nothing Then
+                    MessageBox.Show(String.Format("Documento {0} guardado.", _document.SaveDocument()), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return
+                End If
                 _grid.EndEdit()
                 If _series.SelectedValue Is Nothing Then Throw New Exception("Seleccione la serie de la prefactura.")
                 _header.StoreValues(_operacion)
@@ -173,10 +184,9 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
                 _operacion.TotalImporte = _operacion.Subtotal - _operacion.DescuentoImporte
                 _operacion.GranTotal = _operacion.TotalImporte + _operacion.TotalIva
                 If _operacion.FechaFactura = Date.MinValue Then _operacion.FechaFactura = Now
-                _operacion.IsDraft = True
-                SelectedId = DalvatixDb.SaveOperacion(_operacion)
-                Text = String.Format("Captura de prefactura {0}", SelectedId)
-                MessageBox.Show(String.Format("Prefactura {0} guardada en la serie {1}.", SelectedId, _operacion.Serie.Serie), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                DalvatixDb.SaveOperacion(_operacion)
+                Text = String.Format("Prefactura {0} de la serie {1}", _operacion.Id, _operacion.Serie.Serie)
+                MessageBox.Show(String.Format("Prefactura {0} guardada en la serie {1}.", _operacion.Id, _operacion.Serie.Serie), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 MessageBox.Show(String.Format("Guardar: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
