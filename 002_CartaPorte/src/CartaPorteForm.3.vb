@@ -88,7 +88,7 @@ Partial Public Class CartaPorteForm
                     Me.Text = Convert.ToString(IIf(m_IsReciboNet, "Recibos Emitidos", "Facturas Emitidas"))
 
                     'Si el subconjunto del folio en SubSet-GarberexFoliosEmitidos se encuentra activo
-                    If Not IsNothing(New CLS_SubSet().GetSubSetConfiguration("SubSet-GarberexFoliosEmitidos")) Then
+                    If Not IsNothing(New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_SubSet().GetSubSetConfiguration("SubSet-GarberexFoliosEmitidos")) Then
                         BuscarXFolioBarButtonItem.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                     End If
 

@@ -418,7 +418,7 @@ Partial Public Class CartaPorteForm
             Cursor = Cursors.WaitCursor
             ' This uses its own local wait form manager, separate from SplashScreenManager1, and
             ' creates it for this click only.
-            Dim SplashScreenManager As New SplashScreenManager(Me, GetType(WaitForm1), True, False)
+            Dim SplashScreenManager As New SplashScreenManager(Me, GetType(LORVAVEX.MINETRA.WinForms.WaitForm1), True, False)
 
             Try
                 SplashScreenManager.ShowWaitForm()

@@ -14,6 +14,7 @@ Imports CartaPorteCore.EntityObjects
 Imports CartaPorteCore.BusinessLayer
 Imports CartaPorteCore.BusinessLayer.Catalogos
 Imports CartaPorte.Classes
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Controles
 Public Class CTRL_Ubicacion

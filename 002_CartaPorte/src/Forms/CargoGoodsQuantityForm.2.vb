@@ -9,6 +9,7 @@ Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports LORVAVEX.MINETRA.Satelites
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Forms
 Partial Public Class CargoGoodsQuantityForm

@@ -5,6 +5,7 @@ Imports CartaPorteCore.General.CLS_Enumeradores
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
 Imports LORVAVEX.MINETRA.WinForms
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Forms
 Partial Public Class CartaPorteForm

@@ -14,6 +14,7 @@ Imports CartaPorteCore.BusinessLayer
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid
 Imports CartaPorte.Classes
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 
 Namespace Forms

@@ -3,6 +3,7 @@ Imports CartaPorteCore.General
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraLayout
 Imports CartaPorte.Classes
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Forms
 ''' <summary>

@@ -5,6 +5,7 @@ Imports CartaPorteCore.General
 Imports System.ComponentModel
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors.Controls
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Forms
 Public Class DerechoDePasoEditForm

@@ -6,6 +6,7 @@ Imports CartaPorteCore.EntityObjects
 Imports CartaPorteCore.General
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraLayout
+Imports CLS_Funciones = CartaPorte.Classes.CLS_Funciones
 
 Namespace Forms
 Public Class RemolqueEditForm
