@@ -8,7 +8,7 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //'
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 mkdir -p out
 rm -f out/test-results.xml
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=es_MX.UTF-8
 display=()
 [ -n "${DISPLAY:-}" ] || display=(xvfb-run -a)
 "${display[@]}" mono "$runner" tests/CartaPorte.Tests/bin/Debug/CartaPorte.Tests.dll \

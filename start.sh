@@ -5,6 +5,6 @@ set -eu
 cd "$(dirname "$0")"
 exe=002_CartaPorte/src/bin/Debug/CartaPorte.exe
 [ -f "$exe" ] || dotnet build CartaPorte.sln -nologo -v q -clp:ErrorsOnly
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=es_MX.UTF-8
 cd "$(dirname "$exe")"
 if [ -n "${DISPLAY:-}" ]; then exec mono CartaPorte.exe "$@"; else exec xvfb-run -a mono CartaPorte.exe "$@"; fi

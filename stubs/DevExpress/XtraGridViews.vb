@@ -227,8 +227,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             Dim row = GetRow(rowHandle)
             Dim pd = FindProperty(fieldName)
-            If row Is Nothing OrElse pd Is Nothing Then Return Nothing
-            Return pd.GetValue(row)
+            If row Is Nothing Then Return Nothing
+            If pd IsNot Nothing Then Return pd.GetValue(row)
+            ' A complex field name ("Domicilio.Pais") reads the property of the nested object.
+            For Each part In If(fieldName, "").Split("."c)
+                pd = If(row Is Nothing, Nothing, TypeDescriptor.GetProperties(row).Find(part, True))
+                If pd Is Nothing Then Return Nothing
+                row = pd.GetValue(row)
+            Next
+            Return row
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
@@ -473,6 +480,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Case TypeOf gc.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
                     e.Value = ""
                 Case Else
+                    If _grid.Columns(e.ColumnIndex).DataPropertyName = "" AndAlso gc.FieldName.Contains(".") Then e.Value = GetRowCellValue(e.RowIndex, gc)
                     e.Value = gc.DisplayFormat.GetDisplayText(e.Value)
                     If _findText <> "" AndAlso CStr(e.Value).IndexOf(_findText, StringComparison.CurrentCultureIgnoreCase) >= 0 Then e.CellStyle.BackColor = Color.Gold
             End Select

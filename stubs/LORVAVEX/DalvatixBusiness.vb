@@ -161,6 +161,15 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix
                 Dim pago = DalvatixDb.Insert("INSERT INTO DalvatixPago (Tipo, Fecha, Importe, CveCtaContable, ReceptorRfc) VALUES ('PUE', @p0, @p1, @p2, @p3)", Now, total, op.CveCtaContablePago, op.Receptor.Rfc)
                 DalvatixDb.Execute("INSERT INTO DalvatixPagoDocto (IdPago, UUID, Serie, Folio, Importe) VALUES (@p0, @p1, @p2, @p3, @p4)", pago, uuid, serie.Serie, folio, total)
             End If
+            ' SavePDFInDB: the printed form (the module's PDF, reached by type name) is kept with the comprobante.
+            Dim config = New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.Dalvatix.CLS_GeneralConfigBAL().LoadGeneralConfiguracion()
+            Dim printer = Type.GetType("CartaPorteCore.BusinessLayer.CLS_ComprobanteCartaPorte_BAL, CartaPorteCore", False)
+            If config IsNot Nothing AndAlso config.SavePDFInDB AndAlso printer IsNot Nothing Then
+                Dim folder = DalvatixDb.SettingFolder("PdfFolder", "Pdf")
+                Dim pdf As Object = Activator.CreateInstance(printer)
+                pdf.ExportCCPToPDF(DalvatixDb.LoadComprobante("Id = @p0", id), folder)
+                DalvatixDb.Execute("UPDATE DalvatixComprobante SET PdfPath = @p1 WHERE Id = @p0", id, IO.Path.Combine(folder, $"{serie.Serie}{folio}.pdf"))
+            End If
             Return DalvatixDb.LoadComprobante("Id = @p0", id)
         End Function
 

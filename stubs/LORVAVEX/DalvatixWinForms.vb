@@ -50,9 +50,14 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
             End Using
         End Sub
 
+        ''' <summary>A column is kept by its name (two columns may show the same field), else by its field.</summary>
+        Private Shared Function LayoutKey(col As DevExpress.XtraGrid.Columns.GridColumn) As String
+            Return If(String.IsNullOrEmpty(col.Name), col.FieldName, col.Name)
+        End Function
+
         Public Sub RestoreDevexpressLayout(owner As Form, view As GridView)
             For Each r As DataRow In DalvatixDb.Query("SELECT * FROM DalvatixGridLayout WHERE Form = @p0 ORDER BY VisibleIndex", owner.Name).Rows
-                Dim col = view.Columns(r("FieldName").ToString())
+                Dim col = view.Columns.FirstOrDefault(Function(c) LayoutKey(c) = r("FieldName").ToString())
                 If col Is Nothing Then Continue For
                 col.Visible = CBool(r("Visible"))
                 col.VisibleIndex = CInt(r("VisibleIndex"))
@@ -62,9 +67,9 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
 
         Public Sub SaveDevexpressLayout(owner As Form, view As GridView)
             For Each col As DevExpress.XtraGrid.Columns.GridColumn In view.Columns
-                If String.IsNullOrEmpty(col.FieldName) Then Continue For
+                If String.IsNullOrEmpty(LayoutKey(col)) Then Continue For
                 DalvatixDb.Execute("INSERT OR REPLACE INTO DalvatixGridLayout (Form, FieldName, Visible, VisibleIndex, Width) VALUES (@p0, @p1, @p2, @p3, @p4)",
-                                   owner.Name, col.FieldName, col.Visible, col.VisibleIndex, col.Width)
+                                   owner.Name, LayoutKey(col), col.Visible, col.VisibleIndex, col.Width)
             Next
         End Sub
 
@@ -81,7 +86,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
                 If pdf Is Nothing OrElse Not File.Exists(pdf.ToString()) Then
                     MessageBox.Show(owner, $"El comprobante {c.FolioSeries}-{c.FolioNumber} no tiene PDF almacenado.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
-                    Process.Start(New ProcessStartInfo(pdf.ToString()) With {.UseShellExecute = True})
+                    FileViewer.Open(pdf.ToString())
                 End If
             Next
         End Sub

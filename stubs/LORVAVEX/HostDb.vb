@@ -45,6 +45,8 @@ Namespace LORVAVEX.StandIn
                 Dim data As New DataSet() With {.EnforceConstraints = False}
                 Dim table = data.Tables.Add()
                 table.Load(reader)
+                ' Handed out on its own: callers put it into DataSets of theirs.
+                data.Tables.Remove(table)
                 Return table
             End Using
         End Function

@@ -10,13 +10,16 @@ Namespace LORVAVEX.StandIn
     Friend Class RowsEditor
         Inherits UserControl
 
-        Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        ' New rows come from "Agregar": the grid's own new row misbehaves on Mono when bound.
+        Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .AllowUserToAddRows = False}
         Friend ReadOnly Tools As New ToolStrip
         Friend Data As DataTable
         ''' <summary>Checks a new or changed row: "" when valid, else the message.</summary>
         Friend RowError As Func(Of DataRow, String) = Function(r) ""
         ''' <summary>Values written on insert (e.g. the book of a series).</summary>
         Friend ReadOnly Fixed As New Dictionary(Of String, Object)
+        ''' <summary>What "Agregar" does; by default an empty row to fill in.</summary>
+        Friend AddRow As Action = Sub() Data.Rows.Add(Data.NewRow())
         Private ReadOnly _table, _key, _select As String
 
         Friend Sub New(table As String, key As String, selectSql As String)
@@ -24,6 +27,7 @@ Namespace LORVAVEX.StandIn
             Dock = DockStyle.Fill
             Controls.Add(Grid)
             Controls.Add(Tools)
+            Tools.Items.Add("Agregar", Nothing, Sub() AddRow())
             Tools.Items.Add("Guardar", Nothing, Sub() SaveChanges())
             Tools.Items.Add("Eliminar", Nothing, Sub() DeleteCurrent())
             AddHandler Grid.DataError, Sub(s, e)
@@ -106,12 +110,18 @@ Namespace LORVAVEX.StandIn
             End Try
         End Function
 
-        ''' <summary>Shows a column as a list of choices (value column, text column of the source).</summary>
+        ''' <summary>Shows a column as a list of choices (value column, text column of the source). The list holds the
+        ''' values, named in the header: Mono's combo cells neither show nor parse a display text.</summary>
         Friend Sub Choices(column As String, source As DataTable, valueMember As String, displayMember As String)
             Dim index = Grid.Columns(column).Index
+            Dim combo As New DataGridViewComboBoxColumn With {.Name = column, .DataPropertyName = column,
+                .HeaderText = String.Format("{0} ({1})", column, String.Join(", ", source.Rows.Cast(Of DataRow).Select(Function(r) String.Format("{0} = {1}", r(valueMember), r(displayMember)))))}
+            For Each r As DataRow In source.Rows
+                combo.Items.Add(r(valueMember))
+            Next
             Grid.Columns.RemoveAt(index)
-            Grid.Columns.Insert(index, New DataGridViewComboBoxColumn With {.Name = column, .DataPropertyName = column, .HeaderText = column, .DataSource = source,
-                .ValueMember = valueMember, .DisplayMember = displayMember})
+            Grid.Columns.Insert(index, combo)
+            combo.AutoSizeMode = DataGridViewAutoSizeColumnMode.ColumnHeader
         End Sub
 
     End Class

@@ -107,7 +107,9 @@ Namespace LORVAVEX.MINETRA.WinForms.eBook.Forms
 
                 _operacion = New CLS_OperacionInfo With {.Moneda = "MXN", .UsoCFDI = "S01", .IsDraft = True}
                 _operacion.Receptor.DomicilioFical.Pais = "MEX"
-                _grid = New DataGridView With {.Dock = DockStyle.Fill, .DataSource = _lines, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+                ' Lines are added with "Agregar concepto": the grid's own new row misbehaves on Mono when bound.
+                _grid = New DataGridView With {.Dock = DockStyle.Fill, .DataSource = _lines, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .AllowUserToAddRows = False}
+                tools.Items.Add("Agregar concepto", Nothing, Sub() _lines.Add(New CLS_OperacionDetalleInfo))
                 Controls.Add(_grid)
                 Controls.Add(_header)
                 Controls.Add(_series)

@@ -29,11 +29,11 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
             Dim types As New DataTable
             types.Columns.Add("Value", GetType(Long))
             types.Columns.Add("Name", GetType(String))
-            types.Rows.Add(1L, "1 - Ingreso")
-            types.Rows.Add(2L, "2 - Nota de crédito")
-            types.Rows.Add(3L, "3 - Solo traslados")
-            types.Rows.Add(4L, "4 - Mibelix")
-            types.Rows.Add(5L, "5 - Traslado (Carta Porte)")
+            types.Rows.Add(1L, "Ingreso")
+            types.Rows.Add(2L, "Nota de crédito")
+            types.Rows.Add(3L, "Solo traslados")
+            types.Rows.Add(4L, "Mibelix")
+            types.Rows.Add(5L, "Traslado (Carta Porte)")
             editor.Choices("OperationType", types, "Value", "Name")
             editor.RowError = Function(r)
                                   If IsDBNull(r("Serie")) OrElse CStr(r("Serie")).Trim() = "" Then Return "Capture el nombre de la serie."
@@ -78,15 +78,14 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
             SetupPlainWindow(Me, "Certificados")
             DalvatixDb.EnsureTables()
             Dim editor As New RowsEditor("DalvatixCertificado", "Id", "SELECT Id, SerialNumber, RFC, Nombre, ValidFrom, ValidTo, Active FROM DalvatixCertificado ORDER BY Id")
-            editor.Grid.AllowUserToAddRows = False
             For Each c As DataGridViewColumn In editor.Grid.Columns
                 c.ReadOnly = c.Name <> "Active"
             Next
-            editor.Tools.Items.Add("Agregar", Nothing, Sub()
-                                                          Using f As New xFEC230110
-                                                              If f.ShowDialog(Me) = DialogResult.OK Then editor.Reload()
-                                                          End Using
-                                                      End Sub)
+            editor.AddRow = Sub()
+                                Using f As New xFEC230110
+                                    If f.ShowDialog(Me) = DialogResult.OK Then editor.Reload()
+                                End Using
+                            End Sub
             Controls.Add(editor)
         End Sub
 

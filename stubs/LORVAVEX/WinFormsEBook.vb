@@ -120,12 +120,15 @@ Namespace LORVAVEX.StandIn
             Dim buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .Height = 36}
             Dim closeBtn As New Button With {.Text = "Cerrar"}
             Dim saveBtn As New Button With {.Text = "Guardar", .Enabled = Not _isView}
-            buttons.Controls.AddRange(New Control() {closeBtn, saveBtn})
+            Dim addBtn As New Button With {.Text = "Agregar", .Enabled = Not _isView}
+            buttons.Controls.AddRange(New Control() {closeBtn, saveBtn, addBtn})
             Controls.AddRange(New Control() {_grid, buttons})
             AddHandler closeBtn.Click, Sub() Me.Close()
             AddHandler saveBtn.Click, Sub() Save()
+            AddHandler addBtn.Click, Sub() _table.Rows.Add(_table.NewRow())
             _grid.ReadOnly = _isView
-            _grid.AllowUserToAddRows = Not _isView
+            ' New rows come from Agregar: the grid's own new row misbehaves on Mono when bound.
+            _grid.AllowUserToAddRows = False
             _grid.AllowUserToDeleteRows = Not _isView
             LoadRows()
         End Sub
@@ -150,6 +153,8 @@ Namespace LORVAVEX.StandIn
                 _bs.EndEdit()
                 Dim book = BookStore.Q(_info.BookName)
                 For Each r As DataRow In _table.Rows
+                    ' A row added with Agregar and left empty is not a record.
+                    If r.RowState = DataRowState.Added AndAlso r.ItemArray.All(Function(v) IsDBNull(v)) Then Continue For
                     Select Case r.RowState
                         Case DataRowState.Deleted
                             HostDb.Execute("DELETE FROM " & book & " WHERE NUM_DOC = @p0", r("NUM_DOC", DataRowVersion.Original))

@@ -314,8 +314,8 @@ Public Class CartaPorteImportForm
 
             Dim EDICartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_EDICartaPorte_BAL
             ' Folder mode imports from the folder holding the first row's file, e.g. "C:\in\a.xml"
-            ' gives "C:\in\". A path with no "\" leaves Folder empty, and the guard below returns.
-            Dim PathFolder = FilePath.Split("\"c).Last
+            ' gives "C:\in\". A path with no "\" or "/" leaves Folder empty, and the guard below returns.
+            Dim PathFolder = FilePath.Split("\"c, "/"c).Last
             Dim Folder = FilePath.Replace(PathFolder, "")
             Dim TableValidate As DataTable = TryCast(ValidatedFilesGridControl.DataSource, DataTable)
 

@@ -29,7 +29,8 @@ Namespace General
             Origen = 1
             Destino = 2
             OrigenDestino = 3
-            DestinoFinal = 4
+            ' Every destination counts in the total distance (CartaPorteForm sums DestinoFinal).
+            DestinoFinal = 2
         End Enum
 
         Public Enum eCartaPorteSeccion
