@@ -599,7 +599,7 @@ Partial Public Class CargoGoodsQuantityForm
         'CargoGoodsQuantityForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(640, 890)
+        Me.ClientSize = New System.Drawing.Size(640, 700)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -3937,6 +3937,11 @@ Partial Public Class CartaPorteForm
         Me.EmptySpaceItem2.Name = "EmptySpaceItem2"
         Me.EmptySpaceItem2.Size = New System.Drawing.Size(860, 294)
         Me.EmptySpaceItem2.TextSize = New System.Drawing.Size(0, 0)
+        'Mandatory header fields (always checked by FormIsValid): dark red captions
+        For Each mandatoryItem In {Me.ExpedidoEnLayoutControlItem, Me.RFCReceptorLayoutControlItem, Me.RazonSocialLayoutControlItem, Me.CorreoLayoutControlItem, Me.UsoCFDILayoutControlItem, Me.PaisLayoutControlItem,
+                                   Me.CodigoPostalLayoutControlItem, Me.EstadoLayoutControlItem, Me.MunicipioLayoutControlItem, Me.CalleLayoutControlItem, Me.NumeroExteriorLayoutControlItem}
+            mandatoryItem.AppearanceItemCaption.ForeColor = System.Drawing.Color.FromArgb(192, 0, 0)
+        Next
         'CartaPorteForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

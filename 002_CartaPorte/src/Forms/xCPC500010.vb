@@ -75,7 +75,10 @@ Public Class xCPC500010
                 Using frm As New CartaPorteForm
                     frm.SerieInfo = serie
                     frm.OperationId = id
-                    frm.TipoTransporte = eTipoTransporte.None
+                    ' The transport of the saved complement ("01".."04" = 1..4), so its section opens as captured.
+                    Dim bal As New CartaPorteCore.BusinessLayer.CLS_OperacionCartaPorte_BAL
+                    Dim cp = bal.GetOperacionCartaPorte(bal.GetOperacionCartaPorteDataSet(serie.BookId, id))
+                    frm.TipoTransporte = If(cp Is Nothing, eTipoTransporte.None, CType(CInt(Val(cp.FiguraCveTransporte)), eTipoTransporte))
                     frm.ShowDialog()
                 End Using
                 LoadData()
