@@ -87,11 +87,11 @@ Public Class FuncionesEDICP
                     .S_NumRegIdTrib = UbicacionOrigen.NumRegIdTrib
                     .S_PesoGuiaIdentificacion = 0.0D
                     .S_PesoGuiaIdentificacionSpecified = True
-                    .S_ResidenciaFiscal = If(UbicacionOrigen.ResidenciaFiscal IsNot Nothing, [Enum].Parse(GetType(Cat_Pais), UbicacionOrigen.ResidenciaFiscal), 0)
+                    .S_ResidenciaFiscal = If(Not String.IsNullOrEmpty(UbicacionOrigen.ResidenciaFiscal), [Enum].Parse(GetType(Cat_Pais), UbicacionOrigen.ResidenciaFiscal), 0)
                     ' 1 and 0 convert implicitly to True and False. Only this flag decides
                     ' whether the residence is written; the 0 placeholder above is never
                     ' written on its own.
-                    .S_ResidenciaFiscalSpecified = If(UbicacionOrigen.ResidenciaFiscal IsNot Nothing, 1, 0)
+                    .S_ResidenciaFiscalSpecified = If(Not String.IsNullOrEmpty(UbicacionOrigen.ResidenciaFiscal), 1, 0)
                     .S_RFCRemitente = UbicacionOrigen.RFC
                     .Version = EDICartaPorteVersion.Item20
 

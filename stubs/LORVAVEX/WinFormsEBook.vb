@@ -72,7 +72,7 @@ Namespace LORVAVEX.StandIn
             sb.AppendLine(reportName).AppendLine(New String("="c, 78))
             sb.AppendFormat("Operación: {0} (libro {1})   Serie: {2}   Folio: {3}", operationId, operationBookId, op.FolioSerie, op.FolioNumber).AppendLine()
             sb.AppendFormat("Fecha: {0:dd/MM/yyyy HH:mm}   Moneda: {1}   Uso CFDI: {2}   Método de pago: {3}   Forma de pago: {4}",
-                            op.FechaFactura, op.Moneda, op.UsoCFDI, op.MetodoPago, op.FormaPago).AppendLine()
+                            op.InvoiceDate, op.Moneda, op.UsoCFDI, op.MetodoPago, op.FormaPago).AppendLine()
             If op.Receptor IsNot Nothing Then
                 sb.AppendLine().AppendFormat("Receptor: {0}  {1}", op.Receptor.Rfc, If(String.IsNullOrEmpty(op.Receptor.RazonSocial), op.Receptor.NombreComercial, op.Receptor.RazonSocial)).AppendLine()
                 Dim d = op.Receptor.DomicilioFical

@@ -95,7 +95,6 @@ Namespace Classes
                             ' Using disposes the capture form once its modal result has been read.
                             Using oForm2 = New Forms.CartaPorteForm
                                 oForm2.TipoTransporte = TipoTransporte
-                                oForm2.OperationId = operationId
                                 oForm2.SerieInfo = serieInfo
                                 Return oForm2.ShowDialog
 
