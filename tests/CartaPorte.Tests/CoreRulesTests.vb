@@ -21,25 +21,6 @@ Imports Xunit
 ''' <summary>Rules of CartaPorteCore that the forms and menu options rely on (issue 5).</summary>
 Public Class CoreRulesTests
 
-    ''' <summary>Points the core and the host stand-in at a new, empty SQLite file until disposed.</summary>
-    Private NotInheritable Class FreshDatabase
-        Implements IDisposable
-        Private Shared ReadOnly CoreDb As PropertyInfo = GetType(CLS_CHK_BAL).Assembly.GetType("CartaPorteCore.General.CLS_Db").GetProperty("ConnectionString")
-        Private ReadOnly _core As String = CStr(CoreDb.GetValue(Nothing)), _host As String = HostDb.ConnectionString
-        Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "cp-core-" & Guid.NewGuid().ToString("N") & ".db")
-
-        Public Sub New()
-            CoreDb.SetValue(Nothing, "Data Source=" & _file)
-            HostDb.ConnectionString = "Data Source=" & _file
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            CoreDb.SetValue(Nothing, _core)
-            HostDb.ConnectionString = _host
-            File.Delete(_file)
-        End Sub
-    End Class
-
     <Fact>
     Public Sub EnumAliasesAreOneValue()
         ' CLS_MenuOption numbers AT, TM, TA, TF as 1..4; the forms spell each mode in several ways.

@@ -8,25 +8,50 @@ Imports DevExpress.XtraBars.Ribbon
 ''' </summary>
 Public Module UI
 
-    ''' <summary>Runs the action; each message box it shows is read and closed. Returns their texts.</summary>
-    Public Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+    ''' <summary>
+    ''' Runs the action; each message box it shows is read and closed. Returns their texts. Each other
+    ''' window the action shows is handed once to onWindow (from within its modal loop, so the message
+    ''' boxes it leads to are answered too); a modal one still open when onWindow returns is closed, and
+    ''' what onWindow throws closes its window and is thrown again once the action is over.
+    ''' </summary>
+    Public Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional onWindow As Action(Of Form) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim failure As Exception = Nothing
+        Dim look As Action = Nothing
+        ' A timer does not tick again while its own Tick runs: each onWindow call gets a timer of its own.
+        Dim watch = Function()
+                        Dim timer As New Timer With {.Interval = 100}
+                        AddHandler timer.Tick, Sub() look()
+                        timer.Start()
+                        Return timer
+                    End Function
+        look =
             Sub()
                 For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                     texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                     box.DialogResult = answer
                     box.Close()
                 Next
+                If onWindow Is Nothing Then Return
+                For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso seen.Add(f)).ToList()
+                    Using watch()
+                        Try
+                            onWindow(window)
+                        Catch ex As Exception
+                            If failure Is Nothing Then failure = ex
+                            window.Close()
+                        End Try
+                    End Using
+                    If window.Modal AndAlso window.Visible Then window.Close()
+                Next
             End Sub
-        timer.Start()
-        Try
+        Using watch()
             action()
             Application.DoEvents()
-        Finally
-            timer.Dispose()
-        End Try
+            look()
+        End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return texts
     End Function
 
@@ -34,13 +59,16 @@ Public Module UI
         Return DirectCast(root.Controls.Find(name, True).Single(), T)
     End Function
 
-    ''' <summary>Clicks the ribbon item or the visible button that shows the given caption.</summary>
+    ''' <summary>Clicks the ribbon item, tool strip item or visible button (wizard buttons too) that shows the given caption.</summary>
     Public Sub Click(root As Control, caption As String)
         Dim item = All(root).OfType(Of RibbonControl)().SelectMany(Function(r) r.Items.OfType(Of BarItem)()).FirstOrDefault(Function(i) i.Caption = caption)
+        Dim tool = All(root).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.OfType(Of ToolStripItem)()).FirstOrDefault(Function(i) i.Text = caption)
         If item IsNot Nothing Then
             item.PerformClick()
+        ElseIf tool IsNot Nothing Then
+            tool.PerformClick()
         Else
-            All(root).OfType(Of Button)().First(Function(b) b.Text = caption AndAlso b.Visible).PerformClick()
+            All(root).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption AndAlso b.Visible).PerformClick()
         End If
         Application.DoEvents()
     End Sub
@@ -53,5 +81,38 @@ Public Module UI
             Next
         Next
     End Function
+
+    ''' <summary>The one control of that type under root (for the stand-ins' unnamed grids and boxes).</summary>
+    Public Function Only(Of T As Control)(root As Control) As T
+        Return All(root).OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>Raises the window's Activated, which Xvfb without a window manager never does.</summary>
+    Public Sub Activate(window As Form)
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Ticks (or unticks) a tree's check box as a click does; the path is the nodes' captions from the root.</summary>
+    Public Sub Tick(tree As Control, ParamArray path As String())
+        Dim nodes = Only(Of TreeView)(tree).Nodes
+        Dim node As TreeNode = Nothing
+        For Each caption In path
+            node = nodes.Cast(Of TreeNode)().First(Function(n) n.Text = caption)
+            nodes = node.Nodes
+        Next
+        node.Checked = Not node.Checked
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Pumps the message loop until done, failing after the time-out.</summary>
+    Public Sub WaitUntil(done As Func(Of Boolean), Optional seconds As Integer = 60)
+        Dim limit = Now.AddSeconds(seconds)
+        Do Until done()
+            If Now > limit Then Throw New TimeoutException("Tiempo de espera agotado.")
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
 
 End Module
