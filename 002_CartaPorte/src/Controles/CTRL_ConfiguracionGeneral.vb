@@ -58,6 +58,7 @@ Public Class CTRL_ConfiguracionGeneral
 
     Private Sub SetControlsValues()
         Try
+            VersionCFDIComboBoxEdit.Properties.Items.Clear()
             VersionCFDIComboBoxEdit.Properties.Items.AddRange([Enum].GetNames(GetType(LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.Dalvatix.CLS_GeneralConfigInfo.eCFDVersion)))
             VersionCFDIComboBoxEdit.SelectedIndex = GeneralConfigInfo.CFDVersion
             ' Stored versions below 4 are shown as index 4, so a stored 3 is saved as 4 on the
@@ -70,7 +71,7 @@ Public Class CTRL_ConfiguracionGeneral
             PSECFDIComboBoxEdit.SelectedIndex = GeneralConfigInfo.PSECFDI
 
             EnviarADalvatixCheckEdit.Checked = GeneralConfigInfo.EnviarADalvatix
-            DalvatixProjectIdLookUpEdit.EditValue = GeneralConfigInfo.DalvatixProjectId
+            DalvatixProjectIdLookUpEdit.EditValue = If(GeneralConfigInfo.DalvatixProjectId > 0, CObj(GeneralConfigInfo.DalvatixProjectId), Nothing)
 
             EnviarAlGenerarCheckEdit.Checked = GeneralConfigInfo.SeEnviaAlGenerar
             ImprimirAlGenerarCheckEdit.Checked = GeneralConfigInfo.SeImprimeAlGenerar
@@ -122,6 +123,7 @@ Public Class CTRL_ConfiguracionGeneral
 
     Sub SetupForm()
         ' The project lookup is enabled only while the send box is checked.
+        DalvatixProjectIdLookUpEdit.DataBindings.Clear()
         DalvatixProjectIdLookUpEdit.DataBindings.Add("Enabled", EnviarADalvatixCheckEdit, "Checked")
     End Sub
 
