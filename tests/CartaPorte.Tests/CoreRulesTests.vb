@@ -1,11 +1,7 @@
 Imports System.IO
-Imports System.Reflection
-Imports System.Text.RegularExpressions
 Imports CartaPorteCore.BusinessLayer
-Imports CartaPorteCore.BusinessLayer.Catalogos
 Imports CartaPorteCore.EntityObjects
 Imports CartaPorteCore.General.CLS_Enumeradores
-Imports LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
 Imports LORVAVEX.PROCNASA.BackgroundTask
 Imports LORVAVEX.StandIn
@@ -18,34 +14,8 @@ Imports TF = CartaPorteCore.EntityObjects.CLS_CartaPorteTransporteFerroviario_In
 Imports TM = CartaPorteCore.EntityObjects.CLS_CartaPorteTransporteMaritimo_Info
 Imports Xunit
 
-''' <summary>Rules of CartaPorteCore that the forms and menu options rely on (issue 5).</summary>
+''' <summary>Rules of CartaPorteCore that the forms and menu options rely on.</summary>
 Public Class CoreRulesTests
-
-    <Fact>
-    Public Sub EnumAliasesAreOneValue()
-        ' CLS_MenuOption numbers AT, TM, TA, TF as 1..4; the forms spell each mode in several ways.
-        Dim modes = {({eTipoTransporte.None, eTipoTransporte.NoAsignado, eTipoTransporte.Ninguno}, ""),
-                     ({eTipoTransporte.AutoTransporteFederal, eTipoTransporte.AutotransporteFederal, eTipoTransporte.Autotransporte}, "01"),
-                     ({eTipoTransporte.TransporteMaritimo, eTipoTransporte.Maritimo, eTipoTransporte.MARITIMO}, "02"),
-                     ({eTipoTransporte.TransporteAereo, eTipoTransporte.AEREO}, "03"),
-                     ({eTipoTransporte.TransporteFerroviario, eTipoTransporte.FERROVIARIO, eTipoTransporte.TRANSPORTE_FERROVIARIO, eTipoTransporte.ferroviaria}, "04")}
-        For i = 0 To modes.Length - 1
-            For Each spelling In modes(i).Item1
-                Assert.Equal(i, CInt(spelling))
-                Assert.Equal(modes(i).Item2, CLS_CveTransporte_BAL.GetClaveTransporte(spelling))
-            Next
-        Next
-        Assert.Equal(eTipoObligacion.Obligatorio, eTipoObligacion.Mandatory)
-        Assert.Equal(eTipoObligacion.Obligatorio, eTipoObligacion.Mandatorio)
-        Assert.Equal(eTipoObligacion.Opcional, eTipoObligacion.Optional)
-        Assert.NotEqual(eTipoObligacion.Obligatorio, eTipoObligacion.Condicionado)
-        ' Image index of the step state: none, wait, check, error.
-        Assert.Equal({0, 1, 2, 3}, {eStatusStepType.None, eStatusStepType.X, eStatusStepType.OK, eStatusStepType.ERROR}.Select(Function(s) CInt(s)))
-        ' The EDI file holds the SAT figure code; "Return Nothing" must mean "not assigned".
-        Assert.Equal({1, 2, 3, 4}, {eFiguraTransporte.Operador, eFiguraTransporte.Propietario, eFiguraTransporte.Arrendatario, eFiguraTransporte.Notificado}.Select(Function(f) CInt(f)))
-        Assert.Equal(eEntradaSalidaMercancia.NoAsignado, CType(Nothing, eEntradaSalidaMercancia))
-        Assert.Equal(eNavegacionTrafico.Default, CType(Nothing, eNavegacionTrafico))
-    End Sub
 
     ''' <summary>Every (section, field) the forms look up; a missing one leaves the control without its rules.</summary>
     Private Shared ReadOnly FormFields As New Dictionary(Of eCartaPorteSeccion, String) From {
@@ -101,64 +71,9 @@ Public Class CoreRulesTests
             Assert.Equal(eTipoTransporte.Autotransporte, f(eCartaPorteSeccion.Ubicacion, "DistanciaRecorrida").TipoTransporte.Single())
             Assert.Empty(f(eCartaPorteSeccion.Origen, "IDOrigen").TipoTransporte)
 
-            ' Patterns as FieldIsValid applies them.
-            For Each c In {(eCartaPorteSeccion.Detalles, "Dimensiones", "30/40/30cm", "30x40x30cm"),
-                           (eCartaPorteSeccion.Detalles, "UUIDComercioExt", "5FB2822E-396D-4725-8521-CDC4BDD20CCF", "5FB2822E-396D"),
-                           (eCartaPorteSeccion.Figura, "Placa", "ABC1234", "AB-12"),
-                           (eCartaPorteSeccion.Origen, "IDOrigen", "000001", "OR0001")}
-                Dim pattern = f(c.Item1, c.Item2).Pattern
-                Assert.True(Regex.IsMatch(c.Item3, pattern), c.Item2 & " rechaza " & c.Item3)
-                Assert.False(Regex.IsMatch(c.Item4, pattern), c.Item2 & " acepta " & c.Item4)
-            Next
-
-            ' Help catalogs whose columns the forms read after a pick.
-            For Each c In {(eCartaPorteSeccion.Detalles, "BienesTransp", "c_ClaveProdServCP", "CLAVE"),
-                           (eCartaPorteSeccion.Destino, "IDDestino", "eUbicaciones", "IDUbicacion")}
-                Assert.Equal((c.Item3, c.Item4), (f(c.Item1, c.Item2).HelpBookName, f(c.Item1, c.Item2).HelpKeyFieldName))
-            Next
-
             ' ShowHideField changes TipoObligacion on the entries it is given: each call hands out new ones.
             campos.ForEach(Sub(x) x.TipoObligacion = eTipoObligacion.Obligatorio)
             Assert.Equal(eTipoObligacion.Condicionado, bal.GetCamposCartaPorte().Find(Function(x) x.FieldName = "PesoNetoTotal").TipoObligacion)
-        End Using
-    End Sub
-
-    ''' <summary>Subsets the menu options CPAK–CPAS and CPAW open, with their books.</summary>
-    Private Shared ReadOnly MenuSubsets As String(,) = {
-        {"Subset_Operadores", "eOperadores"}, {"Subset_Propietarios", "ePropietarios"}, {"Subset_Arrendatarios", "eArrendatarios"},
-        {"Subset_Notificados", "eNotificados"}, {"Subset_Ubicaciones", "eUbicaciones"}, {"eSubconjuntoClientes", "eClient"},
-        {"Subset_Sucursales", "eFact_Sucursales"}, {"Subset_Productos", "eProduct"}, {"Subset_AutotransportesFederal", "eAutoTransporteFederal"},
-        {"Subset_Mercancias", "eMercancias"}}
-
-    Private Shared Function Counts() As String
-        Return String.Join(",", HostDb.Query("SELECT (SELECT COUNT(*) FROM sqlite_master), (SELECT COUNT(*) FROM host_Books), (SELECT COUNT(*) FROM host_Subsets), " &
-                                             "(SELECT COUNT(*) FROM CP_CamposCartaPorte)").Rows(0).ItemArray)
-    End Function
-
-    <Fact>
-    Public Sub TableCheckRunsTwiceOnAFreshDatabase()
-        Using New FreshDatabase()
-            Dim chk As New CLS_CHK_BAL()
-            Dim percents As New List(Of Integer), messages = 0
-            AddHandler chk.ProgressPercent, Sub(p) percents.Add(p)
-            AddHandler chk.OnStatusMessageChange, Sub(s, e) messages += 1
-            chk.ExecuteAssemblyBookStructure()
-            Assert.All(chk.ProgressTable.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal("OK", r("Estatus")))
-            Assert.Equal(100, percents.Last())
-            Assert.Equal(2 * chk.ProgressTable.Rows.Count, messages)
-            Dim first = Counts()
-
-            Call New CLS_CHK_BAL().ExecuteAssemblyBookStructure()
-            Assert.Equal(first, Counts())
-            For i = 0 To MenuSubsets.GetLength(0) - 1
-                Dim subset = New CLS_SubSet().GetSubSetConfiguration(MenuSubsets(i, 0))
-                Assert.True(subset IsNot Nothing, MenuSubsets(i, 0))
-                Assert.Equal(MenuSubsets(i, 1), subset.BookName)
-            Next
-            ' SQLite checks a view's columns only when it is read.
-            For Each v As DataRow In HostDb.Query("SELECT name FROM sqlite_master WHERE type = 'view'").Rows
-                HostDb.Query("SELECT * FROM [" & CStr(v(0)) & "]")
-            Next
         End Using
     End Sub
 

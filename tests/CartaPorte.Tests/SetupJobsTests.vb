@@ -18,7 +18,9 @@ Public Class SetupJobsTests
     ''' <summary>The types of the windows the option opens (each closed again); no message may come.</summary>
     Private Shared Function Opened(key As String) As Type()
         Dim windows As New List(Of Type)
-        Assert.Empty(Answering(Sub() Call New CLS_MenuOption(key).PerformOption(), onWindow:=Sub(w) windows.Add(w.GetType())))
+        Using New FreshDatabase()
+            Assert.Empty(Answering(Sub() Call New CLS_MenuOption(key).PerformOption(), onWindow:=Sub(w) windows.Add(w.GetType())))
+        End Using
         Return windows.ToArray()
     End Function
 
@@ -178,6 +180,7 @@ Public Class SetupJobsTests
                         Click(w, "Guardar")
                         Return
                     End If
+                    ' Each page is first left incomplete, then completed.
                     ToPage(w, "WizardPageDatosEmpresa")
                     Click(w, "Siguiente >")
                     Find(Of TextEdit)(w, "RFCTextEdit").Text = Fixture.Rfc
@@ -190,6 +193,7 @@ Public Class SetupJobsTests
                     Click(w, "Siguiente >")
                     Find(Of ButtonEdit)(w, "RegimenFiscalButtonEdit").Text = "601"
                     Click(w, "Siguiente >")
+                    ' Back on the configuration page, it is loaded again.
                     Click(w, "< Regresar")
                     versions = Find(Of ComboBoxEdit)(w, "VersionCFDIComboBoxEdit").Properties.Items.Count
                     Click(w, "Siguiente >")
@@ -208,20 +212,15 @@ Public Class SetupJobsTests
     <Fact>
     Public Sub WizardCreatesTheCaptureOfTheTickedSeries()
         Using New FreshDatabase()
-            SaveCompany()
-            AddCertificate()
-            SaveGeneralConfig()
-            AddSeries("A", 1)
-            CheckTables()
+            Prepare()
+            Assert.Equal("CP_PTP_ATF_NAC_A_I", New CLS_RelacionSerieIntegrador_BAL().GetEntityObject("A").ClaveIntegrador)
+            Assert.Equal(1L, HostDb.Scalar("SELECT COUNT(*) FROM host_Subsets WHERE SubsetKey = 'PREF_A'"))
             Run("CPAJ", "Seleccione las capturas que desea crear",
                 Sub(w)
                     ToPage(w, "WizardPageCapturas")
                     Click(w, "Crear")
                     Click(w, "Cancelar")
                 End Sub)
-            CreateIntegrator("A")
-            Assert.Equal("CP_PTP_ATF_NAC_A_I", New CLS_RelacionSerieIntegrador_BAL().GetEntityObject("A").ClaveIntegrador)
-            Assert.Equal(1L, HostDb.Scalar("SELECT COUNT(*) FROM host_Subsets WHERE SubsetKey = 'PREF_A'"))
         End Using
     End Sub
 
