@@ -27,8 +27,9 @@ Public NotInheritable Class FreshDatabase
     Private Shared Sub PointAt(core As String, host As String)
         CoreDb.SetValue(Nothing, core)
         HostDb.ConnectionString = host
-        ' The host's general configuration is read once and kept: it belongs to the previous database.
+        ' The host's general configuration and accounting connection are read once and kept: they belong to the previous database.
         LORVAVEX.MINETRA.Satelites.Dalvatix.MOD_General.gGeneralConfig = Nothing
+        LORVAVEX.MINETRA.Satelites.Dalvatix.MOD_General.gSinfConnectionString = Nothing
     End Sub
 End Class
 
