@@ -59,21 +59,30 @@ Public Class SetupJobsTests
         End Using
     End Sub
 
+    ''' <summary>What CHKAUTO sends over the pipe, run as a caller starts the program (its own .config names CartaPorte.db in the working folder); it must end with code 0.</summary>
+    Private Shared Function ChkAutoReport(folder As String) As String
+        Using server As New NamedPipeServerStream("ConnectionServer"),
+              program = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" admin admin CHKAUTO", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CartaPorte.exe"))) With
+                                      {.WorkingDirectory = folder, .UseShellExecute = False})
+            Assert.True(server.WaitForConnectionAsync().Wait(60000), "sin conexión")
+            Dim report = New StreamReader(server, Text.Encoding.ASCII).ReadToEnd()
+            Assert.True(program.WaitForExit(60000))
+            Assert.Equal(0, program.ExitCode)
+            Return report
+        End Using
+    End Function
+
     <Fact>
     Public Sub UnattendedTableCheckReportsOverThePipeAndEnds()
-        ' The program as a caller starts it: its own .config names CartaPorte.db in the working folder.
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "cp-test-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim db = Path.Combine(folder, "CartaPorte.db")
         Try
-            Using server As New NamedPipeServerStream("ConnectionServer"),
-                  program = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" admin admin CHKAUTO", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CartaPorte.exe"))) With
-                                          {.WorkingDirectory = folder, .UseShellExecute = False})
-                Assert.True(server.WaitForConnectionAsync().Wait(60000), "sin conexión")
-                Dim report = New StreamReader(server, Text.Encoding.ASCII).ReadToEnd()
-                Assert.True(program.WaitForExit(60000))
-                Assert.Equal(0, program.ExitCode)
-                Assert.Matches("^\[PROGRESS\]0(\[PROGRESS\]\d+)*\[PROGRESS\]100$", report)
-            End Using
-            Assert.True(New FileInfo(Path.Combine(folder, "CartaPorte.db")).Length > 0)
+            Assert.Matches("^\[PROGRESS\]0(\[PROGRESS\]\d+)*\[PROGRESS\]100$", ChkAutoReport(folder))
+            Assert.True(New FileInfo(db).Length > 0)
+            ' A database that cannot be opened: a folder in the file's place.
+            File.Delete(db)
+            Directory.CreateDirectory(db)
+            Assert.StartsWith("[PROGRESS]0[ERROR]:Tablas del complemento Carta Porte: Unable to open the database file", ChkAutoReport(folder))
         Finally
             Directory.Delete(folder, True)
         End Try
@@ -108,6 +117,17 @@ Public Class SetupJobsTests
                     Activate(w)
                     Find(Of CheckEdit)(w, "EnviarADalvatixCheckEdit").Checked = True
                     Click(w, "Guardar")
+                End Sub)
+            ' The same mistake on the wizard's page, which is saved when it is left.
+            SaveCompany()
+            AddCertificate()
+            Run("CPAJ", "WizardPageConfiguracionG_PageCommit: Guardar: No ha seleccionado el proyecto de dalvatix para hacer el envió de comprobantes.",
+                Sub(w)
+                    ToPage(w, "WizardPageConfiguracionG")
+                    Find(Of ButtonEdit)(w, "RegimenFiscalButtonEdit").Text = "601"
+                    Find(Of CheckEdit)(w, "EnviarADalvatixCheckEdit").Checked = True
+                    Click(w, "Siguiente >")
+                    Click(w, "Cancelar")
                 End Sub)
             Assert.Null(New CLS_GeneralConfig_BAL().GetGeneralConfig())
             SaveGeneralConfig()
@@ -151,21 +171,37 @@ Public Class SetupJobsTests
         End Using
     End Sub
 
+    ''' <summary>CPAI's "Descargar catálogos" clicked twice, the second time while the first download runs: its messages and its catalog rows once it has ended.</summary>
+    Private Shared Function Downloaded() As (List(Of String), DataTable)
+        Dim table As DataTable = Nothing
+        Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAI").PerformOption(), onWindow:=
+            Sub(w)
+                Dim control = Find(Of CTRL_ImportacionCatalogo)(w, "CtrL_ImportacionCatalogo1")
+                Dim idle = GetType(CTRL_ImportacionCatalogo).GetField("bEnableEvents", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Click(w, "Descargar catálogos")
+                Click(w, "Descargar catálogos")
+                WaitUntil(Function() CBool(idle.GetValue(control)))
+                table = control.ProcessTable.Copy()
+            End Sub)
+        Return (texts, table)
+    End Function
+
     <Fact>
     Public Sub CatalogDownloadRunsOnceAndReportsEveryCatalog()
         Using New FreshDatabase()
-            Dim pending = -1
-            Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAI").PerformOption(), onWindow:=
-                Sub(w)
-                    Dim control = Find(Of CTRL_ImportacionCatalogo)(w, "CtrL_ImportacionCatalogo1")
-                    Dim idle = GetType(CTRL_ImportacionCatalogo).GetField("bEnableEvents", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Click(w, "Descargar catálogos")
-                    Click(w, "Descargar catálogos")
-                    WaitUntil(Function() CBool(idle.GetValue(control)))
-                    pending = control.ProcessTable.Select("isnull([Mensaje], '') = ''").Length
-                End Sub)
-            Assert.Equal({"Se descargaron los 63 catálogos correctamente."}, texts)
-            Assert.Equal(0, pending)
+            Dim result = Downloaded()
+            Assert.Equal({"Se descargaron los 63 catálogos correctamente."}, result.Item1)
+            Assert.Equal(63, result.Item2.Select("isnull([Mensaje], '') <> ''").Length)
+            ' The catalog source (the CatalogosUrl folder) without one catalog's file.
+            Dim file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sat-catalogos", "CFDIMoneda.csv")
+            IO.File.Move(file, file & ".aparte")
+            Try
+                result = Downloaded()
+            Finally
+                IO.File.Move(file & ".aparte", file)
+            End Try
+            Assert.Equal({"No se pudieron descargar 1 de 63 catálogos: CFDIMoneda"}, result.Item1)
+            Assert.Contains("CFDIMoneda.csv", CStr(result.Item2.Select("Catalogo = 'CFDIMoneda'").Single()("Mensaje")))
         End Using
     End Sub
 
@@ -213,8 +249,13 @@ Public Class SetupJobsTests
     Public Sub WizardCreatesTheCaptureOfTheTickedSeries()
         Using New FreshDatabase()
             Prepare()
+            ' The series' view, its filter of pre-invoices, the subset on it, the integrator on the subset, and the relation.
+            Assert.Empty(HostDb.Query("SELECT * FROM CP_A").Rows)
+            Dim subset = New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_SubSet().GetSubSetConfiguration("PREF_A")
+            Assert.Equal("PREFACTURAS A", subset.Name)
+            Assert.Equal(CLng(subset.FiltersId), HostDb.Scalar("SELECT Id FROM host_Filters WHERE Description = 'FILTER_PREFACTURAS_A'"))
+            Assert.Equal(subset.Id, New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_IntegratorConfig_BAL().GetIntegratorConfig("CP_PTP_ATF_NAC_A_I").SubsetId)
             Assert.Equal("CP_PTP_ATF_NAC_A_I", New CLS_RelacionSerieIntegrador_BAL().GetEntityObject("A").ClaveIntegrador)
-            Assert.Equal(1L, HostDb.Scalar("SELECT COUNT(*) FROM host_Subsets WHERE SubsetKey = 'PREF_A'"))
             Run("CPAJ", "Seleccione las capturas que desea crear",
                 Sub(w)
                     ToPage(w, "WizardPageCapturas")
