@@ -164,11 +164,9 @@ Partial Public Class CartaPorteForm
 
 
     ''' <summary>
-    ''' Clicks on TMPermisoSCTButtonEdit and TAPermisoSCTButtonEdit are also handled by
-    ''' PermSCTButtonEdit_ButtonClick, so both handlers run for those buttons. Whichever editor is
-    ''' clicked, the picked row always fills the ATF fields.
+    ''' The vehicle picked in the eAutoTransporteFederal help fills the ATF fields.
     ''' </summary>
-    Private Sub ATFButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles TMPermisoSCTButtonEdit.ButtonClick, TAPermisoSCTButtonEdit.ButtonClick, ATFButtonEdit.ButtonClick
+    Private Sub ATFButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ATFButtonEdit.ButtonClick
 
         If Not Me.bEnableEvents Then Exit Sub
         Me.bEnableEvents = False
