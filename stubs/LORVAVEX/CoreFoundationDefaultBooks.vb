@@ -48,6 +48,17 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.DefaultBooks
                 .NombreComercial = BookText(r, "NombreComercial"), .RegimenFiscal = BookText(r, "RegimenFiscal"), .Email = BookText(r, "Email"), .CodigoPostal = BookText(r, "CodigoPostal")}
         End Function
 
+        ''' <summary>Stores the company: a new document of eFact_CompanyInfo when info.Id is 0, else that one.</summary>
+        Public Sub SaveCompaniaInfo(info As CLS_CompaniaInfo)
+            BookStore.EnsureSchema()
+            Dim values As Object() = {info.RFC, info.RazonSocial, info.NombreComercial, info.RegimenFiscal, info.Email, info.CodigoPostal, info.Id}
+            If info.Id <= 0 Then
+                HostDb.Execute("INSERT INTO [eFact_CompanyInfo] (RFC, RazonSocial, NombreComercial, RegimenFiscal, Email, CodigoPostal) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", values.Take(6).ToArray())
+            Else
+                HostDb.Execute("UPDATE [eFact_CompanyInfo] SET RFC = @p0, RazonSocial = @p1, NombreComercial = @p2, RegimenFiscal = @p3, Email = @p4, CodigoPostal = @p5 WHERE NUM_DOC = @p6", values)
+            End If
+        End Sub
+
     End Class
 
     ''' <summary>The client book (eClient).</summary>

@@ -94,6 +94,31 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix
             Return DalvatixDb.LoadOperacion(folio)
         End Function
 
+        ''' <summary>Stores the operation with its detail (a new one when op.Id is 0); returns op.Id.</summary>
+        Public Function SaveOperacion(op As CLS_OperacionInfo) As Integer
+            Return DalvatixDb.SaveOperacion(op)
+        End Function
+
+        ''' <summary>The operations of the series not stamped yet (of the order numeroOrden, when given), newest first.</summary>
+        Public Function GetOperacionesPendientesTable(series As IEnumerable(Of CLS_SerieInfo), numeroOrden As String) As DataTable
+            Dim args = series.Select(Function(x) CObj(x.Id)).DefaultIfEmpty(0).ToList()
+            Dim sql = "SELECT o.NUM_DOC, o.SerieId, s.Serie, o.FechaFactura, o.Receptor_Rfc, o.Receptor_RazonSocial, o.TotalImporte, o.Moneda, o.NumeroOrden, o.IsDraft " &
+                      "FROM DalvatixOperacion o JOIN DalvatixSerie s ON s.Id = o.SerieId WHERE IFNULL(o.UUID, '') = '' AND o.SerieId IN (" &
+                      String.Join(", ", args.Select(Function(x, i) "@p" & i)) & ")"
+            If Not String.IsNullOrEmpty(numeroOrden) Then
+                sql &= " AND o.NumeroOrden = @p" & args.Count
+                args.Add(numeroOrden)
+            End If
+            Return DalvatixDb.Query(sql & " ORDER BY o.NUM_DOC DESC", args.ToArray())
+        End Function
+
+        ''' <summary>Deletes the operation with its detail, unless it is stamped.</summary>
+        Public Sub DeleteOperacion(id As Integer)
+            If DalvatixDb.Execute("DELETE FROM DalvatixOperacion WHERE NUM_DOC = @p0 AND IFNULL(UUID, '') = ''", id) > 0 Then
+                DalvatixDb.Execute("DELETE FROM DalvatixOperacionDetalle WHERE OperacionId = @p0", id)
+            End If
+        End Sub
+
         ''' <summary>Stands in for the PAC: seals and stamps the operation as a CFDI 4.0 with the next
         ''' folio of its series and the active certificate, gives it a new UUID and stamping date and
         ''' stores it. Throws when the operation cannot be stamped.</summary>
@@ -248,6 +273,61 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
         Public Sub SetEstatusDeComprobanteRespectoAGuardata(c As CLS_ComprobanteInfo)
             DalvatixDb.Execute("UPDATE DalvatixComprobante SET IsCancelledInGuardata = @p1 WHERE Id = @p0", c.Id, c.IsCancelledInGuardata)
         End Sub
+
+        ''' <summary>Stores the cancellation state found at the SAT.</summary>
+        Public Sub SetEstatusDeComprobanteRespectoASAT(c As CLS_ComprobanteInfo)
+            Dim day = Function(d As Date) If(d = Date.MinValue, CObj(Nothing), d)
+            DalvatixDb.Execute("UPDATE DalvatixComprobante SET IsCancelled = @p1, IsCancelledSAT = @p2, CancelledOn = @p3, CancelledOnSAT = @p4 WHERE Id = @p0",
+                               c.Id, c.IsCancelled, c.IsCancelledSAT, day(c.CancelledOn), day(c.CancelledOnSAT))
+        End Sub
+
+        ''' <summary>The comprobantes issued in the month, with the columns of the issued-documents grid.</summary>
+        Public Function GetComprobantesEmitidosTable(year As Integer, month As Integer) As DataTable
+            Const paid = "(SELECT SUM(d.Importe) FROM DalvatixPagoDocto d JOIN DalvatixPago p ON p.IdPago = d.IdPago WHERE d.UUID = c.UUID AND p.IsCancelled = 0)"
+            Return DalvatixDb.Query(
+                "SELECT c.Id AS NUM_DOC, c.Email, c.FolioSeries, c.FolioNumber, c.UUID, c.InvoiceDate, c.FechaTimbrado, c.ReceptorRfc AS ReceptorRFC, " &
+                "c.ReceptorNombre AS ReceptorName, c.SubTotal, c.IVA, c.Total, c.IsCancelled AS isCancelled, c.IsCancelledSAT AS isCancelledSAT, " &
+                "c.EstatusCancelacion, c.cxcFolioPoliza, c.cxcFolioPolizaCanc, '' AS USUARIO, CAST(c.Id AS TEXT) AS NoControl, o.NumeroOrden AS NoDeOrden, " &
+                "'' AS NoRemision, c.Moneda, 1.0 AS Paridad, c.IsInGuardata, '' AS UltimoUsr, c.IsCancelledInGuardata, " &
+                "c.Total - COALESCE(" & paid & ", 0) AS Saldo, CASE WHEN c.Total - COALESCE(" & paid & ", 0) <= 0 THEN 1 ELSE 0 END AS Liquidado, " &
+                "c.OperationId, c.OperationBookId, CAST(c.ComprobanteBookId AS TEXT) AS CVE_BLOQ, c.ComprobanteBookId AS BookId " &
+                "FROM DalvatixComprobante c LEFT JOIN DalvatixOperacion o ON o.NUM_DOC = c.OperationId " &
+                "WHERE substr(c.InvoiceDate, 1, 7) = @p0 ORDER BY c.FolioSeries, c.FolioNumber", String.Format("{0:0000}-{1:00}", year, month))
+        End Function
+
+        ''' <summary>Copies the comprobante into the Dalvatix database of another project (its table created like
+        ''' this one when missing). Returns its Id there (the one already there for its UUID), -1 when it does not exist.</summary>
+        Public Function ImportComprobante(id As Integer, comprobanteBookId As Integer, connectionString As String) As Integer
+            Dim source = DalvatixDb.Query("SELECT * FROM DalvatixComprobante WHERE Id = @p0 AND ComprobanteBookId = @p1", id, comprobanteBookId)
+            If source.Rows.Count = 0 Then Return -1
+            Dim row = source.Rows(0)
+            Using cnn As New Mono.Data.Sqlite.SqliteConnection(connectionString), cmd = cnn.CreateCommand()
+                cnn.Open()
+                Dim run = Function(sql As String) As Object
+                              cmd.CommandText = sql
+                              Return cmd.ExecuteScalar()
+                          End Function
+                If CInt(run("SELECT COUNT(*) FROM sqlite_master WHERE type = 'table' AND name = 'DalvatixComprobante'")) = 0 Then
+                    run(CStr(DalvatixDb.Scalar("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = 'DalvatixComprobante'")))
+                End If
+                cmd.Parameters.AddWithValue("@uuid", row("UUID"))
+                Dim existing = run("SELECT Id FROM DalvatixComprobante WHERE UUID = @uuid")
+                If existing IsNot Nothing Then Return CInt(existing)
+                cmd.Parameters.Clear()
+                cmd.CommandText = "PRAGMA table_info(DalvatixComprobante)"
+                Dim target As New DataTable()
+                Using r = cmd.ExecuteReader()
+                    target.Load(r)
+                End Using
+                Dim names = source.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).
+                    Where(Function(n) n <> "Id" AndAlso target.Rows.Cast(Of DataRow)().Any(Function(t) CStr(t("name")) = n)).ToList()
+                For i = 0 To names.Count - 1
+                    cmd.Parameters.AddWithValue("@p" & i, row(names(i)))
+                Next
+                run($"INSERT INTO DalvatixComprobante ([{String.Join("], [", names)}]) VALUES ({String.Join(", ", names.Select(Function(n, i) "@p" & i))})")
+                Return CInt(run("SELECT last_insert_rowid()"))
+            End Using
+        End Function
     End Class
 
     Public Class CLS_GeneralConfigBAL
@@ -266,6 +346,12 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
         Public Property Interface2Guardata As eFacturasWinForms.CLS_Interface2Guardata
         ''' <summary>The invoice functions that cancelled (any type; the stand-in mails the receipt itself).</summary>
         Public Property InvoiceFunctions As Object
+
+        ''' <summary>Requests the cancellation of the comprobante with that Id (motivo "01".."04", "01" with the
+        ''' substituting UUID); returns it as it is left: cancelled, or waiting for the receiver.</summary>
+        Public Function SolicitarCancelacion(id As Integer, motivo As String, uuidSustitucion As String) As CLS_ComprobanteInfo
+            Return DalvatixDb.Cancelar(id, motivo, uuidSustitucion)
+        End Function
 
         Public Sub CancelarEnGuardata(uuid As String, projectId As Integer, ByRef wasSent As Boolean, ByRef wasCancelled As Boolean)
             Dim count = 0

@@ -1,7 +1,7 @@
 ' Stand-in for the host's Dalvatix database and for the servers behind it (PAC stamping and
 ' cancellation, the SAT status service, mail). The data lives in the shared SQLite file (HostDb);
-' every table is created on first use. Other parts of the stand-in and CartaPorteCore may read and
-' write these tables directly:
+' every table is created on first use. Other parts of the stand-in may read and write these tables
+' directly; the module reaches them only through the host's classes:
 '   DalvatixSerie(Id, Serie UNIQUE, OperationType, BookId, OmitirFactura)  OperationType: see CLS_SerieInfo;
 '       BookId: the host book that holds the series' operations
 '   DalvatixFolio(Id, SerieId, FolioInicial, FolioFinal, FolioSiguiente)   folio ranges; FolioSiguiente NULL = FolioInicial

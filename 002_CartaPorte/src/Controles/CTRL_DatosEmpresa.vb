@@ -45,16 +45,14 @@ Public Class CTRL_DatosEmpresa
 
     Public Sub Save()
         If Not FormIsValid() Then Return
-        Dim values As Object() = {RFCTextEdit.Text.Trim().ToUpper(), RazonSocialTextEdit.Text.Trim(), NombreComercialTextEdit.Text.Trim(),
-                                  RegimenFiscalTextEdit.Text.Trim(), EmailTextEdit.Text.Trim(), CodigoPostalTextEdit.Text.Trim(), 0}
-        Dim actual = New CLS_CompaniaBAL().GetCompaniaInfo()
-        If actual Is Nothing Then
-            LORVAVEX.StandIn.HostDb.Execute("INSERT INTO [eFact_CompanyInfo] (RFC, RazonSocial, NombreComercial, RegimenFiscal, Email, CodigoPostal) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", values.Take(6).ToArray())
-        Else
-            values(6) = actual.Id
-            LORVAVEX.StandIn.HostDb.Execute("UPDATE [eFact_CompanyInfo] SET RFC = @p0, RazonSocial = @p1, NombreComercial = @p2, RegimenFiscal = @p3, Email = @p4, CodigoPostal = @p5 WHERE NUM_DOC = @p6", values)
-        End If
-        GetCompaniaInfo = New CLS_CompaniaBAL().GetCompaniaInfo()
+        Dim bal As New CLS_CompaniaBAL()
+        Dim info = If(bal.GetCompaniaInfo(), New CLS_CompaniaInfo)
+        With info
+            .RFC = RFCTextEdit.Text.Trim().ToUpper() : .RazonSocial = RazonSocialTextEdit.Text.Trim() : .NombreComercial = NombreComercialTextEdit.Text.Trim()
+            .RegimenFiscal = RegimenFiscalTextEdit.Text.Trim() : .Email = EmailTextEdit.Text.Trim() : .CodigoPostal = CodigoPostalTextEdit.Text.Trim()
+        End With
+        bal.SaveCompaniaInfo(info)
+        GetCompaniaInfo = bal.GetCompaniaInfo()
     End Sub
 
 End Class

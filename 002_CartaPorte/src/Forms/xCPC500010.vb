@@ -2,7 +2,6 @@ Imports CartaPorte.Classes
 Imports CartaPorteCore.General.CLS_Enumeradores
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
-Imports LORVAVEX.StandIn
 
 Namespace Forms
 ''' <summary>
@@ -24,16 +23,7 @@ Public Class xCPC500010
 
     Private Sub LoadData()
         Try
-            Dim ids = xCPC110010.SeriesDe(ViewOperation, ViewSeries).Select(Function(s) CObj(s.Id)).ToList()
-            If ids.Count = 0 Then ids.Add(0)
-            Dim sql = "SELECT o.NUM_DOC, o.SerieId, s.Serie, o.FechaFactura, o.Receptor_Rfc, o.Receptor_RazonSocial, o.TotalImporte, o.Moneda, o.NumeroOrden, o.IsDraft " &
-                      "FROM DalvatixOperacion o JOIN DalvatixSerie s ON s.Id = o.SerieId WHERE IFNULL(o.UUID, '') = '' AND o.SerieId IN (" &
-                      String.Join(", ", ids.Select(Function(x, i) "@p" & i)) & ")"
-            If Pedido <> 0 Then
-                sql &= " AND o.NumeroOrden = @p" & ids.Count
-                ids.Add(Pedido.ToString())
-            End If
-            GridControl1.DataSource = DalvatixDb.Query(sql & " ORDER BY o.NUM_DOC DESC", ids.ToArray())
+            GridControl1.DataSource = New CLS_OperacionBAL().GetOperacionesPendientesTable(xCPC110010.SeriesDe(ViewOperation, ViewSeries), If(Pedido <> 0, Pedido.ToString(), Nothing))
         Catch ex As Exception
             MessageBox.Show(String.Format("LoadData: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -125,9 +115,7 @@ Public Class xCPC500010
             Dim id As Integer, serie As CLS_SerieInfo = Nothing
             If Seleccionada(id, serie) AndAlso
                MessageBox.Show(String.Format("¿Desea eliminar la prefactura {0}?", id), "Pregunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                If DalvatixDb.Execute("DELETE FROM DalvatixOperacion WHERE NUM_DOC = @p0 AND IFNULL(UUID, '') = ''", id) > 0 Then
-                    DalvatixDb.Execute("DELETE FROM DalvatixOperacionDetalle WHERE OperacionId = @p0", id)
-                End If
+                Call New CLS_OperacionBAL().DeleteOperacion(id)
                 LoadData()
             End If
         Catch ex As Exception

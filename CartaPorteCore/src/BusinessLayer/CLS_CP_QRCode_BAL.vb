@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 Imports CartaPorteCore.General
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
-Imports LORVAVEX.StandIn
+Imports LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
 
 Namespace BusinessLayer
 
@@ -10,8 +10,8 @@ Namespace BusinessLayer
 
         ''' <summary>Builds the QR of the document NUM_DOC of book CVE_BLOQ and stores it, replacing an earlier one.</summary>
         Public Sub BuildAndInsertQRCode(cveBloq As String, numDoc As String)
-            Dim c = DalvatixDb.LoadComprobante("Id = @p0 AND CAST(ComprobanteBookId AS TEXT) = @p1", CInt(numDoc), cveBloq)
-            If c Is Nothing Then Throw New Exception(String.Format("No se encontró el comprobante {0} del book {1}.", numDoc, cveBloq))
+            Dim c = New CLS_ComprobanteBAL().GetComprobante(New CLS_ComprobanteInfo With {.Id = CInt(numDoc)})
+            If c Is Nothing OrElse CStr(c.ComprobanteBookId) <> cveBloq Then Throw New Exception(String.Format("No se encontró el comprobante {0} del book {1}.", numDoc, cveBloq))
             Dim text = QRText(c)
             Dim png = New QRCoder.PngByteQRCode(New QRCoder.QRCodeGenerator().CreateQrCode(text, QRCoder.QRCodeGenerator.ECCLevel.M)).GetGraphic(4)
             CLS_Schema.EnsureSchema()

@@ -5,7 +5,7 @@ Imports CartaPorteCore.General
 Imports CartaPorteCore.General.CLS_Enumeradores
 Imports LORVAVEX.MINETRA.CoreFoundation.Estuder.EntityObjects
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
-Imports LORVAVEX.StandIn
+Imports LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
 
 Namespace BusinessLayer
 
@@ -14,23 +14,13 @@ Namespace BusinessLayer
 
         ''' <summary>The comprobantes issued in the month, with the columns of the issued-documents grid.</summary>
         Public Function GetComprobantesEmitidosTable33(year As Integer, month As Integer, filter As String) As DataTable
-            Const paid = "(SELECT SUM(d.Importe) FROM DalvatixPagoDocto d JOIN DalvatixPago p ON p.IdPago = d.IdPago WHERE d.UUID = c.UUID AND p.IsCancelled = 0)"
-            Return DalvatixDb.Query(
-                "SELECT c.Id AS NUM_DOC, c.Email, c.FolioSeries, c.FolioNumber, c.UUID, c.InvoiceDate, c.FechaTimbrado, c.ReceptorRfc AS ReceptorRFC, " &
-                "c.ReceptorNombre AS ReceptorName, c.SubTotal, c.IVA, c.Total, c.IsCancelled AS isCancelled, c.IsCancelledSAT AS isCancelledSAT, " &
-                "c.EstatusCancelacion, c.cxcFolioPoliza, c.cxcFolioPolizaCanc, '' AS USUARIO, CAST(c.Id AS TEXT) AS NoControl, o.NumeroOrden AS NoDeOrden, " &
-                "'' AS NoRemision, c.Moneda, 1.0 AS Paridad, c.IsInGuardata, '' AS UltimoUsr, c.IsCancelledInGuardata, " &
-                "c.Total - COALESCE(" & paid & ", 0) AS Saldo, CASE WHEN c.Total - COALESCE(" & paid & ", 0) <= 0 THEN 1 ELSE 0 END AS Liquidado, " &
-                "c.OperationId, c.OperationBookId, CAST(c.ComprobanteBookId AS TEXT) AS CVE_BLOQ, c.ComprobanteBookId AS BookId " &
-                "FROM DalvatixComprobante c LEFT JOIN DalvatixOperacion o ON o.NUM_DOC = c.OperationId " &
-                "WHERE substr(c.InvoiceDate, 1, 7) = @p0 ORDER BY c.FolioSeries, c.FolioNumber", String.Format("{0:0000}-{1:00}", year, month))
+            Return New CLS_ComprobanteBAL().GetComprobantesEmitidosTable(year, month)
         End Function
 
         ''' <summary>Copies the pre-invoice of the issued document, with its complement, into a new pending draft.</summary>
         Public Sub CopyAndCreateOperationFromCartaPorte(idFac As Integer, bookId As Integer, serie As String)
-            Dim c = DalvatixDb.LoadComprobante("Id = @p0 AND ComprobanteBookId = @p1", idFac, bookId)
-            If c Is Nothing Then c = DalvatixDb.LoadComprobante("Id = @p0", idFac)
-            Dim op = If(c Is Nothing, Nothing, DalvatixDb.LoadOperacion(c.OperationId))
+            Dim c = New CLS_ComprobanteBAL().GetComprobante(New CLS_ComprobanteInfo With {.Id = idFac})
+            Dim op = If(c Is Nothing, Nothing, New CLS_OperacionBAL().GetOperacionByComprobante(Nothing, c.OperationBookId, c.OperationId))
             If op Is Nothing Then Throw New Exception(String.Format("No se encontró la prefactura del comprobante {0} {1}.", serie, idFac))
             Dim operacion As New CLS_OperacionCartaPorte_BAL()
             Dim cp = operacion.Load(c.OperationBookId, c.OperationId)
@@ -45,9 +35,7 @@ Namespace BusinessLayer
 
         ''' <summary>Stores the cancellation state found at the SAT.</summary>
         Public Sub SetComprobanteEmitidoVigente(c As CLS_ComprobanteInfo)
-            Dim day = Function(d As Date) If(d = Date.MinValue, CObj(Nothing), d)
-            DalvatixDb.Execute("UPDATE DalvatixComprobante SET IsCancelled = @p1, IsCancelledSAT = @p2, CancelledOn = @p3, CancelledOnSAT = @p4 WHERE Id = @p0",
-                               c.Id, c.IsCancelled, c.IsCancelledSAT, day(c.CancelledOn), day(c.CancelledOnSAT))
+            Call New CLS_ComprobanteBAL().SetEstatusDeComprobanteRespectoASAT(c)
         End Sub
 
         ''' <summary>Mails the document's XML to c.Email through the host's mail configuration; 1 when sent, 0 without address.</summary>
@@ -68,7 +56,7 @@ Namespace BusinessLayer
         ''' <summary>Writes &lt;serie&gt;&lt;folio&gt;.pdf, the printed form of the document and its Carta Porte, into folder.</summary>
         Public Function ExportCCPToPDF(c As CLS_ComprobanteInfo, folder As String) As Boolean
             If c Is Nothing Then Return False
-            Dim op = DalvatixDb.LoadOperacion(c.OperationId)
+            Dim op = New CLS_OperacionBAL().GetOperacionByComprobante(Nothing, c.OperationBookId, c.OperationId)
             Dim cp = New CLS_OperacionCartaPorte_BAL().Load(c.OperationBookId, c.OperationId)
             Dim pdf As New CLS_Pdf()
             pdf.QRCode(New QRCoder.QRCodeGenerator().CreateQrCode(CLS_CP_QRCode_BAL.QRText(c), QRCoder.QRCodeGenerator.ECCLevel.M).ModuleMatrix, 100)

@@ -2,7 +2,7 @@ Imports LORVAVEX.MINETRA.Satelites.Dalvatix
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms.Forms
 Imports LORVAVEX.MINETRA.WinForms
 Imports LORVAVEX.MINETRA.WinForms.Common
-Imports LORVAVEX.StandIn
+Imports LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer
 
 Namespace BusinessLayer
 
@@ -28,7 +28,7 @@ Namespace BusinessLayer
                     uuid = dlg.UUID
                 End Using
             End If
-            Dim c = DalvatixDb.Cancelar(id, motivo, uuid)
+            Dim c = New CLS_CancelacionCFDI().SolicitarCancelacion(id, motivo, uuid)
             _seCancelo = c.IsCancelled
             If progress IsNot Nothing Then progress.PerformStep()
             Return True

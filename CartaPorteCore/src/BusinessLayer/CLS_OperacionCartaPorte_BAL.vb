@@ -3,7 +3,6 @@ Imports CartaPorteCore.EntityObjects
 Imports CartaPorteCore.General
 Imports CartaPorteCore.General.CLS_Enumeradores
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix
-Imports LORVAVEX.StandIn
 
 Namespace BusinessLayer
 
@@ -30,7 +29,7 @@ Namespace BusinessLayer
 
         ''' <summary>The stored operation, or Nothing.</summary>
         Public Function GetOperacion(serie As CLS_SerieInfo, operationId As Integer) As CLS_OperacionInfo
-            Dim op = DalvatixDb.LoadOperacion(operationId)
+            Dim op = New CLS_OperacionBAL().GetOperacion(serie, operationId)
             If op IsNot Nothing AndAlso op.Serie Is Nothing Then op.Serie = serie
             Return op
         End Function
@@ -58,7 +57,7 @@ Namespace BusinessLayer
         ''' </summary>
         Public Sub Save(bookId As Integer, op As CLS_OperacionInfo, cp As CLS_ComplementoCartaPorte_Info)
             op.BookId = bookId
-            DalvatixDb.SaveOperacion(op)
+            Call New CLS_OperacionBAL().SaveOperacion(op)
             If cp Is Nothing Then Return
             CLS_Schema.EnsureSchema()
             Using cnn = CLS_Db.Open(), tx = cnn.BeginTransaction()
