@@ -13,11 +13,6 @@ Namespace DevExpress.XtraEditors
     End Enum
 End Namespace
 
-Namespace DevExpress.XtraEditors.DXErrorProvider
-    Friend Module DXErrorProviderNamespace
-    End Module
-End Namespace
-
 Namespace DevExpress.XtraEditors.Controls
 
     Public Enum ButtonPredefines

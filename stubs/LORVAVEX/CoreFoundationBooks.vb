@@ -151,11 +151,6 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.InternalBooks
 
 End Namespace
 
-Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.InternalBooks.Enumerations
-    Friend Module InternalBooksEnumerationsNamespace
-    End Module
-End Namespace
-
 Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer
 
     Public Class CLS_Book

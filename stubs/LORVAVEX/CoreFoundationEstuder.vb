@@ -38,8 +38,3 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.Estuder.BusinessLayer
     End Class
 
 End Namespace
-
-Namespace LORVAVEX.MINETRA.CoreFoundation.Alert
-    Friend Module AlertNamespace
-    End Module
-End Namespace

@@ -144,22 +144,6 @@ Namespace LORVAVEX.EVRERA.[GLOBAL]
 
 End Namespace
 
-' Namespaces the module imports without using a name from them.
-Namespace LORVAVEX.EVRERA.ObjectModel
-    Friend Module EvreraObjectModelNamespace
-    End Module
-End Namespace
-
-Namespace LORVAVEX.EVRERA.Classes
-    Friend Module EvreraClassesNamespace
-    End Module
-End Namespace
-
-Namespace LORVAVEX.EVRERA.BusinessLayer
-    Friend Module EvreraBusinessLayerNamespace
-    End Module
-End Namespace
-
 Namespace LORVAVEX.StandIn
 
     ''' <summary>Raises callbacks on the thread that owns the windows (captured on creation or start).</summary>

@@ -11,29 +11,3 @@ Namespace MinetraLogic.Dalvatix.General
     End Class
 
 End Namespace
-
-' Namespaces the module imports without using a name from them.
-Namespace MinetraCore
-    Friend Module MinetraCoreNamespace
-    End Module
-End Namespace
-
-Namespace MinetraPresentation.DXForms.Config
-    Friend Module MinetraPresentationNamespace
-    End Module
-End Namespace
-
-Namespace LORVAVEX.MINETRA.Satelites.DalvatixLogicIn.Forms
-    Friend Module DalvatixLogicInNamespace
-    End Module
-End Namespace
-
-Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.Entities
-    Friend Module DalvatixEntitiesNamespace
-    End Module
-End Namespace
-
-Namespace LORVAVEX.MINETRA.Satelites.CartaPorte
-    Friend Module SatelitesCartaPorteNamespace
-    End Module
-End Namespace

@@ -174,9 +174,3 @@ Namespace LORVAVEX.MINETRA.WinForms
     End Class
 
 End Namespace
-
-' Namespaces the module imports without using a name from them.
-Namespace LORVAVEX.MINETRA.WinForms.DataEntryWinForms
-    Friend Module DataEntryWinFormsNamespace
-    End Module
-End Namespace
