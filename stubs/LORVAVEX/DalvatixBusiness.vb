@@ -102,7 +102,7 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix
         ''' <summary>The operations of the series not stamped yet (of the order numeroOrden, when given), newest first.</summary>
         Public Function GetOperacionesPendientesTable(series As IEnumerable(Of CLS_SerieInfo), numeroOrden As String) As DataTable
             Dim args = series.Select(Function(x) CObj(x.Id)).DefaultIfEmpty(0).ToList()
-            Dim sql = "SELECT o.NUM_DOC, o.SerieId, s.Serie, o.FechaFactura, o.Receptor_Rfc, o.Receptor_RazonSocial, o.TotalImporte, o.Moneda, o.NumeroOrden, o.IsDraft " &
+            Dim sql = "SELECT o.NUM_DOC, o.SerieId, s.Serie, o.FechaFactura, o.Receptor_Rfc, o.Receptor_RazonSocial, ROUND(o.Subtotal - o.DescuentoImporte + o.TotalIva, 2) AS TotalImporte, o.Moneda, o.NumeroOrden, o.IsDraft " &
                       "FROM DalvatixOperacion o JOIN DalvatixSerie s ON s.Id = o.SerieId WHERE IFNULL(o.UUID, '') = '' AND o.SerieId IN (" &
                       String.Join(", ", args.Select(Function(x, i) "@p" & i)) & ")"
             If Not String.IsNullOrEmpty(numeroOrden) Then
