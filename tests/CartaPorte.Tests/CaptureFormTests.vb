@@ -1,0 +1,263 @@
+Imports System.Reflection
+Imports CartaPorte.Classes
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraLayout
+Imports Xunit
+
+''' <summary>
+''' The capture form of a pre-invoice: "Pendientes por Emitir" (CPAG) › Nuevo › Autotransporte ›
+''' series, filled through its dialogs and lookups, saved, and reopened there with Editar.
+''' </summary>
+Public Class CaptureFormTests
+
+    ' Handlers of the next windows the program opens, in the order they open.
+    Private Shared ReadOnly Windows As New Queue(Of Action(Of Form))
+
+    ''' <summary>Runs CPAG and hands its list to onList; returns every message shown.</summary>
+    Private Shared Function Pending(onList As Action(Of Form), Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Windows.Clear()
+        Windows.Enqueue(onList)
+        Return Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), answer,
+            Sub(window)
+                Assert.True(Windows.Count > 0, "Ventana inesperada: " & window.Text)
+                Dim handle = Windows.Dequeue()
+                Activate(window)
+                Try
+                    handle(window)
+                Finally
+                    ' Mono cancels closing while any editor holds an invalid value: the step is over, let it close.
+                    AddHandler window.FormClosing, Sub(s, e) e.Cancel = False
+                End Try
+            End Sub)
+    End Function
+
+    ''' <summary>Runs action, handing the windows it opens to the handlers in order.</summary>
+    Private Shared Sub Opening(action As Action, ParamArray handlers As Action(Of Form)())
+        For Each h In handlers
+            Windows.Enqueue(h)
+        Next
+        action()
+    End Sub
+
+    ''' <summary>In the list: Nuevo › Autotransporte › the series › the capture form, handed to fill once its data has loaded.</summary>
+    Private Shared Sub NewCapture(list As Form, fill As Action(Of Forms.CartaPorteForm), Optional serie As String = "CP")
+        Opening(Sub() Click(list, "Nuevo"),
+                Sub(tipo) Click(tipo, "Aceptar"),
+                Sub(picker)
+                    Dim series = Find(Of ComboBox)(picker, "SerieComboBox")
+                    series.SelectedIndex = series.FindStringExact(serie)
+                    Click(picker, "Aceptar")
+                End Sub,
+                Sub(form) fill(DirectCast(form, Forms.CartaPorteForm)))
+    End Sub
+
+    ''' <summary>A new capture of the series, from a fresh pending list; returns every message shown.</summary>
+    Private Shared Function Capture(fill As Action(Of Forms.CartaPorteForm), Optional serie As String = "CP", Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Return Pending(Sub(list) NewCapture(list, fill, serie), answer)
+    End Function
+
+    ''' <summary>The control of that name on root itself, not inside one of its user controls (the location panels).</summary>
+    Private Shared Function Field(Of T As Control)(root As Control, name As String) As T
+        Return root.Controls.Find(name, True).OfType(Of T)().Single(Function(c)
+                                                                        Dim p = c.Parent
+                                                                        Do Until TypeOf p Is UserControl OrElse TypeOf p Is Form
+                                                                            p = p.Parent
+                                                                        Loop
+                                                                        Return p Is root
+                                                                    End Function)
+    End Function
+
+    Private Shared Sub Type(root As Control, ParamArray values As String())
+        For Each pair In values.Select(Function(v) v.Split({"="c}, 2))
+            Field(Of Control)(root, pair(0)).Text = pair(1)
+        Next
+    End Sub
+
+    Private Shared Function Value(root As Control, spin As String) As Decimal
+        Return Field(Of SpinEdit)(root, spin).Value
+    End Function
+
+    Private Shared Function Rows(root As Control, grid As String) As IList
+        Return DirectCast(Field(Of GridControl)(root, grid).DataSource, IList)
+    End Function
+
+    ''' <summary>Clicks the tab of that caption, as a user selects it.</summary>
+    Private Shared Sub Tab(root As Control, caption As String)
+        For Each host In FindHosts(root)
+            Dim headers = DirectCast(host.GetType().GetMethod("Headers", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, Nothing), List(Of KeyValuePair(Of Drawing.Rectangle, LayoutControlGroup)))
+            For Each hd In headers.Where(Function(h) h.Value.Text = caption)
+                Dim at = hd.Key.Location + New Drawing.Size(4, 4)
+                host.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
+                Application.DoEvents()
+                Return
+            Next
+        Next
+        Throw New Exception("No existe la pestaña " & caption)
+    End Sub
+
+    Private Shared Iterator Function FindHosts(root As Control) As IEnumerable(Of Control)
+        For Each c As Control In root.Controls
+            If c.GetType().Name = "LayoutGroupHost" Then Yield c
+            For Each h In FindHosts(c)
+                Yield h
+            Next
+        Next
+    End Function
+
+    ''' <summary>Clicks the named button of root (it must be visible and enabled, as for a user).</summary>
+    Private Shared Sub Press(root As Control, button As String)
+        Dim b = Field(Of Button)(root, button)
+        Assert.True(b.CanSelect, button)
+        b.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Presses the editor's button (F4 help) and picks in the lookup the row holding key.</summary>
+    Private Shared Sub Lookup(root As Control, editor As String, key As String)
+        Dim part = Field(Of ButtonEdit)(root, editor).Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "EditorButtonPart")
+        Opening(Sub()
+                    For Each m In {"OnMouseDown", "OnMouseUp"}
+                        GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(part, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                    Next
+                End Sub,
+                Sub(help)
+                    Dim grid = Only(Of DataGridView)(help)
+                    grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) DirectCast(r.DataBoundItem, DataRowView).Row.ItemArray.Contains(key)).Cells(0)
+                    Click(help, "Aceptar")
+                End Sub)
+    End Sub
+
+    ''' <summary>The setup, then the master-catalog rows the captures pick: client, branch, products, locations, operator, vehicle.</summary>
+    Private Shared Sub PrepareCatalogs()
+        Prepare()
+        AddSubsetRow("CPAP", "RFC=XAXX010101000", "RazonSocial=PUBLICO EN GENERAL", "Email=cliente@example.com", "UsoCFDI=S01", "Pais=MEX",
+                     "CodigoPostal=06000", "Estado=CMX", "Municipio=015", "Localidad=01", "Colonia=0001", "Calle=Reforma", "NoExterior=10")
+        AddSubsetRow("CPAQ", "RFC=" & Rfc, "Nombre=MATRIZ", "Pais=MEX", "CodigoPostal=42501", "Estado=HID", "Municipio=048", "Calle=Juarez", "NoExterior=1", "LugarExpedicion=42501")
+        AddSubsetRow("CPAR", "Clave=FLETE", "Descripcion=Flete local", "ClaveProdServ=78101800", "ClaveUnidad=E48", "Medida=Servicio", "Descuento=10", "ValorUnitario=50")
+        AddSubsetRow("CPAR", "Clave=MANIOBRA", "Descripcion=Maniobras", "ClaveProdServ=78101801", "ClaveUnidad=E48", "Medida=Servicio", "Descuento=0", "ValorUnitario=20")
+        AddSubsetRow("CPAO", "IDUbicacion=000001", "RFC=" & Rfc, "Nombre=BODEGA PACHUCA", "Pais=MEX", "Estado=HID", "CodigoPostal=42501", "Calle=Juarez")
+        AddSubsetRow("CPAO", "IDUbicacion=000002", "RFC=XAXX010101000", "Nombre=CLIENTE CENTRO", "Pais=MEX", "Estado=CMX", "CodigoPostal=06000", "Calle=Reforma")
+        AddSubsetRow("CPAK", "RFC=XIA190128J61", "Nombre=Juan Pérez", "NumLicencia=A1234567")
+        AddSubsetRow("CPAS", "Clave=T1", "PlacaVM=501AA2", "PermisoSCT=TPAF01", "NumPermisoSCT=SCT-123", "NumPolizaSeguro=POL-9", "NombreAseguradora=Seguros Unidos",
+                     "ConfigVehicular=C2", "AnioModeloVM=2020")
+    End Sub
+
+    ''' <summary>Agregar concept: the product from its lookup, then quantity and IVA rate.</summary>
+    Private Shared Sub AddConcept(form As Form, product As String, quantity As Decimal)
+        Tab(form, "Conceptos")
+        Opening(Sub() Press(form, "ConcAgregarSimpleButton"),
+                Sub(concept)
+                    Lookup(concept, "ClaveProductoButtonEdit", product)
+                    Field(Of SpinEdit)(concept, "CantidadSpinEdit").Value = quantity
+                    Field(Of SpinEdit)(concept, "IVAPorcientoSpinEdit").Value = 16
+                    Click(concept, "Aceptar")
+                End Sub)
+    End Sub
+
+    ''' <summary>Origin and destination panels from the location lookup, 120 km to the destination.</summary>
+    Private Shared Sub FillLocations(form As Form)
+        Tab(form, "Ubicaciones")
+        Tab(form, "Origen")
+        Lookup(Field(Of Control)(form, "CtrL_UbicacionOrigen"), "IDUbicacionButtonEdit", "000001")
+        Tab(form, "Destino")
+        Dim destino = Field(Of Control)(form, "CtrL_UbicacionDestino")
+        Lookup(destino, "IDUbicacionButtonEdit", "000002")
+        Field(Of SpinEdit)(destino, "DistanciaRecorridaSpinEdit").Value = 120
+    End Sub
+
+    ''' <summary>Agregar goods: 78101800 from its lookup, quantity with its unit and weight, and the quantity carried from the origin to the destination.</summary>
+    Private Shared Sub AddGoods(form As Form, quantity As Decimal)
+        Tab(form, "Mercancías")
+        Opening(Sub() Press(form, "MercAgregarSimpleButton"),
+                Sub(goods)
+                    Lookup(goods, "BienesTransportadosButtonEdit", "78101800")
+                    Field(Of SpinEdit)(goods, "CantidadSpinEdit").Value = quantity
+                    Type(goods, "ClaveUnidadButtonEdit=H87", "DimensionesTextEdit=30/40/30cm")
+                    Field(Of SpinEdit)(goods, "PesoEnKgSpinEdit").Value = 100
+                    Opening(Sub() Press(goods, "AgregarSimpleButton"),
+                            Sub(carried)
+                                Click(carried, "Aceptar")
+                                Lookup(carried, "IDOrigenButtonEdit", "000001")
+                                Lookup(carried, "IDDestinoButtonEdit", "000002")
+                                Field(Of SpinEdit)(carried, "CantidadSpinEdit").Value = quantity
+                                Click(carried, "Aceptar")
+                            End Sub)
+                    Click(goods, "Aceptar")
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A valid road capture: header, one concept with the locations and weights, one goods line with
+    ''' the vehicle, one operator; between runs after each of the first three parts.
+    ''' </summary>
+    Private Shared Sub FillRoadCapture(form As Form, Optional between As Action = Nothing)
+        Tab(form, "Comprobante")
+        Lookup(form, "ExpedidoEnButtonEdit", "MATRIZ")
+        Lookup(form, "RFCReceptorButtonEdit", "XAXX010101000")
+        Type(form, "UsoCFDIButtonEdit=S01")
+        between?.Invoke()
+        AddConcept(form, "FLETE", 2)
+        FillLocations(form)
+        Tab(form, "Mercancías")
+        Field(Of SpinEdit)(form, "MercPesoBrutoTotalSpinEdit").Value = 100
+        Type(form, "MercUnidadPesoButtonEdit=KGM")
+        between?.Invoke()
+        AddGoods(form, 10)
+        Tab(form, "Transporte")
+        Lookup(form, "ATFButtonEdit", "T1")
+        between?.Invoke()
+        Tab(form, "Figura Transporte")
+        Opening(Sub() Press(form, "OperAgregarSimpleButton"),
+                Sub(operador)
+                    Lookup(operador, "RFCButtonEdit", "XIA190128J61")
+                    Click(operador, "Aceptar")
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClientLookupFillsTheReceiverAndAnUnknownPostalCodeIsRefused()
+        Using New FreshDatabase()
+            PrepareCatalogs()
+            Dim texts = Capture(
+                Sub(form)
+                    Assert.Equal("CAPTURA DE PRE-FACTURA (AUTO-TRANSPORTE FEDERAL)", form.Text)
+                    Lookup(form, "RFCReceptorButtonEdit", "XAXX010101000")
+                    Assert.Equal({"PUBLICO EN GENERAL", "cliente@example.com", "S01", "MEX", "06000", "CMX", "015", "01", "0001", "Reforma", "10"},
+                                 {"RazonSocialTextEdit", "CorreoTextEdit", "UsoCFDIButtonEdit", "PaisButtonEdit", "CodigoPostalButtonEdit", "EstadoButtonEdit",
+                                  "MunicipioButtonEdit", "LocalidadButtonEdit", "ColoniaButtonEdit", "CalleTextEdit", "NumExteriorTextEdit"}.Select(Function(n) Field(Of Control)(form, n).Text))
+                    Type(form, "CodigoPostalButtonEdit=99999")
+                    Click(form, "Guardar")
+                    Assert.Equal("La clave ""99999"" no existe en el catálogo.", Field(Of ButtonEdit)(form, "CodigoPostalButtonEdit").ErrorText)
+                    Assert.True(form.Visible)
+                End Sub, "A")
+            Assert.Equal({"El valor del campo [Código Postal] no es válido: La clave ""99999"" no existe en el catálogo."}, texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConceptsAddUpToTheTotals()
+        Using New FreshDatabase()
+            PrepareCatalogs()
+            Dim texts = Capture(
+                Sub(form)
+                    Tab(form, "Conceptos")
+                    Opening(Sub() Press(form, "ConcAgregarSimpleButton"),
+                            Sub(concept)
+                                Click(concept, "Aceptar")
+                                Lookup(concept, "ClaveProductoButtonEdit", "FLETE")
+                                Click(concept, "Aceptar")
+                                Field(Of SpinEdit)(concept, "CantidadSpinEdit").Value = 2
+                                Field(Of SpinEdit)(concept, "IVAPorcientoSpinEdit").Value = 16
+                                Click(concept, "Aceptar")
+                            End Sub)
+                    Assert.Equal({100D, 10D, 14.4D, 104.4D}, {"SubtotalTextEdit", "DescuentoTextEdit", "IVACalculadoTextEdit", "TotalAPagarTextEdit"}.Select(Function(n) Value(form, n)))
+                    AddConcept(form, "MANIOBRA", 1)
+                    Assert.Equal(2, Rows(form, "ConceptosGridControl").Count)
+                    Assert.Equal({120D, 10D, 17.6D, 127.6D}, {"SubtotalTextEdit", "DescuentoTextEdit", "IVACalculadoTextEdit", "TotalAPagarTextEdit"}.Select(Function(n) Value(form, n)))
+                End Sub)
+            Assert.Equal({"El campo [Clave de Producto] es obligatorio.", "El campo [Cantidad] es obligatorio. Debe ser un valor mayor a 0."}, texts)
+        End Using
+    End Sub
+
+End Class
