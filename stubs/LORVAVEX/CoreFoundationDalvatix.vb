@@ -2,7 +2,8 @@
 ' (LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.Dalvatix / eBook.BusinessLayer.Dalvatix).
 ' It is what the user saved in the module's own configuration screen (CartaPorteCore's
 ' CLS_GeneralConfig_BAL, reached by type name because the core references this assembly), plus the
-' host-only switches of the optional row of host_DalvatixConfig (all off when there is none).
+' host-only switches of the optional row of host_DalvatixConfig (all off when there is none), which the
+' interface configuration window (xFEC640110) edits.
 Imports LORVAVEX.StandIn
 
 Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.EntityObjects.Dalvatix
@@ -82,9 +83,7 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.Dalvatix
                 .SeEnviaAlGenerar = CBool(moduleConfig.SeEnviaAlGenerar),
                 .SeImprimeAlGenerar = CBool(moduleConfig.SeImprimeAlGenerar)}
 
-            HostDb.Execute("CREATE TABLE IF NOT EXISTS host_DalvatixConfig(IdGuardataProject INTEGER DEFAULT 0, IdSINFProject INTEGER DEFAULT 0, idCxCProcesoDeContabilizacion INTEGER DEFAULT 0, " &
-                           "IsAutomaticSending2Guardata INTEGER DEFAULT 0, CxCContabilizaAutomatica INTEGER DEFAULT 0, IsAutoSendAcuse INTEGER DEFAULT 0, SavePDFInDB INTEGER DEFAULT 0, " &
-                           "IsDigitalizadorDalvatix INTEGER DEFAULT 0, FieldsOperation TEXT DEFAULT '', TipoPagoClientes INTEGER DEFAULT 0)")
+            EnsureHostConfig()
             Dim t = HostDb.Query("SELECT * FROM host_DalvatixConfig LIMIT 1")
             If t.Rows.Count > 0 Then
                 Dim r = t.Rows(0)
@@ -101,6 +100,13 @@ Namespace LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.Dalvatix
             End If
             Return info
         End Function
+
+        ''' <summary>The table of the host-only switches (edited in the interface configuration, xFEC640110).</summary>
+        Friend Shared Sub EnsureHostConfig()
+            HostDb.Execute("CREATE TABLE IF NOT EXISTS host_DalvatixConfig(IdGuardataProject INTEGER DEFAULT 0, IdSINFProject INTEGER DEFAULT 0, idCxCProcesoDeContabilizacion INTEGER DEFAULT 0, " &
+                           "IsAutomaticSending2Guardata INTEGER DEFAULT 0, CxCContabilizaAutomatica INTEGER DEFAULT 0, IsAutoSendAcuse INTEGER DEFAULT 0, SavePDFInDB INTEGER DEFAULT 0, " &
+                           "IsDigitalizadorDalvatix INTEGER DEFAULT 0, FieldsOperation TEXT DEFAULT '', TipoPagoClientes INTEGER DEFAULT 0)")
+        End Sub
 
     End Class
 

@@ -1,6 +1,7 @@
 ' Stand-in for the host ERP's e-invoicing screens (…Satelites.Dalvatix.eFacturasWinForms xFEC…). Those
 ' whose data the module reads later edit the Dalvatix tables of DalvatixDb.vb as simple rows:
-' series (xFEC240012), folio ranges (xFEC260010), certificates (xFEC230011 list, xFEC230110 add).
+' series (xFEC240012), folio ranges (xFEC260010), certificates (xFEC230011 list, xFEC230110 add);
+' the interface configuration (xFEC640110) edits the host-only switches of CoreFoundationDalvatix.vb.
 ' The others are plain windows.
 Imports LORVAVEX.StandIn
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix.EntityObjects
@@ -138,11 +139,21 @@ Namespace LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms
         End Sub
     End Class
 
-    ''' <summary>Interface configuration (plain window).</summary>
+    ''' <summary>Interface configuration: the host-only switches of the general configuration (one row of
+    ''' host_DalvatixConfig), e.g. IdGuardataProject, the Id of a registered project (CLS_Project).</summary>
     Public Class xFEC640110
         Inherits Form
         Public Sub New()
             SetupPlainWindow(Me, "Configuración de interfase")
+            LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.Dalvatix.CLS_GeneralConfigBAL.EnsureHostConfig()
+            Dim editor As New RowsEditor("host_DalvatixConfig", "rowid", "SELECT rowid, * FROM host_DalvatixConfig")
+            editor.RowError = Function(r)
+                                  For Each c As DataColumn In r.Table.Columns
+                                      If IsDBNull(r(c)) AndAlso c.ColumnName <> "rowid" Then r(c) = If(c.DataType Is GetType(String), CObj(""), 0)
+                                  Next
+                                  Return ""
+                              End Function
+            Controls.Add(editor)
         End Sub
     End Class
 
