@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Xml.Linq
 Imports System.Reflection
 Imports CartaPorte.Classes
 Imports DevExpress.XtraEditors
@@ -65,8 +66,208 @@ Public Class EdiAndSendingTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ImportsAFileAndAFolderWithABadFile()
+        Using New FreshDatabase()
+            Prepare()
+            Dim id = CaptureComplement()
+            InTempFolder(
+                Sub(folder)
+                    Dim exported = Export(id)
+                    Dim batch = Directory.CreateDirectory(Path.Combine(folder, "lote")).FullName
+                    File.Copy(exported, Path.Combine(batch, "bueno.xml"))
+                    File.WriteAllText(Path.Combine(batch, "malo.xml"), "<Factura Serie=""A"" Folio=""1"" />")
+
+                    Dim row = Import(exported).Single()
+                    Assert.Equal({Path.GetFileName(exported), "Documento importado correctamente.", "EKU9003173C9"}, {row("FileName"), row("ResultMessage"), row("S_RFCRemitente")})
+                    Dim rows = Import(batch).ToDictionary(Function(r) CStr(r("FileName")), Function(r) CStr(r("ResultMessage")))
+                    Assert.Equal("Documento importado correctamente.", rows("bueno.xml"))
+                    Assert.Equal("El archivo no es un documento EDI Carta Porte válido.", rows("malo.xml"))
+
+                    Dim names = Function(subfolder As String) Directory.GetFiles(Path.Combine(folder, "EDICartaPorteXML", subfolder)).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal)
+                    Assert.Equal({Path.GetFileName(exported), "bueno.xml"}, names("Procesados"))
+                    Assert.Equal({"malo.xml"}, names("Errores"))
+                    Assert.Empty(Directory.GetFiles(batch))
+                End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportsACapturedAndAnImportedComplement()
+        Using New FreshDatabase()
+            Prepare()
+            Dim id = CaptureComplement()
+            InTempFolder(
+                Sub(folder)
+                    Assert.Equal({"No se recibió el Id del complemento Carta Porte."}, Answering(Sub() Call Opt("CPAX").PerformOption()))
+                    Assert.Equal({"Id del complemento Carta Porte no es válido: abc"}, Answering(Sub() Call Opt("CPAX", "abc").PerformOption()))
+                    ' The captured origin is national: its fiscal residence is empty and is not written.
+                    Dim exported = Export(id)
+                    Dim captured = XElement.Load(exported)
+                    Assert.Equal({"2.0", "No", "EKU9003173C9", Nothing}, {"Version", "S_TranspInternac", "S_RFCRemitente", "S_ResidenciaFiscal"}.Select(Function(a) CStr(captured.Attribute(a))))
+                    Assert.Equal("Documento importado correctamente.", Import(exported).Single()("ResultMessage"))
+                    ' A provider's file names its stops OR… and DE…: so named, the stops import as origin and destination
+                    ' and the imported complement (the next Id but one) exports as the captured one did.
+                    Dim stops = captured.Descendants("UbicacionParada").ToList()
+                    stops(0).SetAttributeValue("S_IDUbicacion", "OR000001")
+                    stops(1).SetAttributeValue("S_IDUbicacion", "DE000002")
+                    captured.Save(Path.Combine(folder, "proveedor.xml"))
+                    Assert.Equal("Documento importado correctamente.", Import(Path.Combine(folder, "proveedor.xml")).Single()("ResultMessage"))
+                    Dim imported = XElement.Load(Export(id + 2))
+                    For Each name In {"Version", "S_TranspInternac", "S_RFCRemitente", "S_NombreRemitente", "RFCContratante"}
+                        Assert.Equal(CStr(captured.Attribute(name)), CStr(imported.Attribute(name)))
+                    Next
+                    Assert.Equal("Documento importado correctamente.", Import(Export(id + 2)).Single()("ResultMessage"))
+                End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A road-transport complement saved as a draft in the capture form ("Pendientes por Emitir" › Nuevo, series CP):
+    ''' national origin and destination (the form keeps their ResidenciaFiscal empty), one good and one trailer. Returns its Id.
+    ''' </summary>
+    Private Shared Function CaptureComplement() As Integer
+        Dim book = 0
+        Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), DialogResult.Yes,
+            Sub(window)
+                Select Case window.GetType().Name
+                    Case "xCPC500010"
+                        Click(window, "Nuevo")
+                        window.Close()
+                    Case "Form", "xCPC110010"
+                        ' The transport type (Autotransporte, the first) and the series.
+                        If TypeOf window Is CartaPorte.Forms.xCPC110010 Then Find(Of ComboBox)(window, "SerieComboBox").Text = "CP"
+                        Click(window, "Aceptar")
+                    Case "CartaPorteForm"
+                        Activate(window)
+                        book = DirectCast(window, CartaPorte.Forms.CartaPorteForm).SerieInfo.BookId
+                        Place(Find(Of Control)(window, "CtrL_UbicacionOrigen"), "EKU9003173C9", "ESCUELA KEMPER URGATE", "42501")
+                        Place(Find(Of Control)(window, "CtrL_UbicacionDestino"), "XAXX010101000", "CLIENTE DE PRUEBA", "64000")
+                        Assert.True(ShowTab(window, "Mercancías"))
+                        Find(Of SimpleButton)(window, "MercAgregarSimpleButton").PerformClick()
+                        Assert.True(ShowTab(window, "AutoTransporte Federal"))
+                        Find(Of SimpleButton)(window, "ATFRemolquesAgregarSimpleButton").PerformClick()
+                        Click(window, "Guardar borrador")
+                    Case "RemolqueEditForm"
+                        Activate(window)
+                        Find(Of ButtonEdit)(window, "SubTipoRemolqueButtonEdit").Text = "CTR002"
+                        Find(Of TextEdit)(window, "PlacaTextEdit").Text = "ABC1234"
+                        Click(window, "Aceptar")
+                    Case "CargoGoodsQuantityForm"
+                        Activate(window)
+                        For Each field In {({"BienesTransportadosButtonEdit", "10101500"}), ({"DescripcionTextEdit", "Animales vivos de granja"}), ({"ClaveUnidadButtonEdit", "H87"}),
+                                           ({"UnidadTextEdit", "Pieza"}), ({"MonedaButtonEdit", "MXN"})}
+                            Find(Of TextEdit)(window, field(0)).Text = field(1)
+                        Next
+                        Find(Of SpinEdit)(window, "CantidadSpinEdit").Value = 2
+                        Find(Of SpinEdit)(window, "PesoEnKgSpinEdit").Value = 500
+                        Find(Of SpinEdit)(window, "ValorMercanciaSpinEdit").Value = 1000
+                        Click(window, "Aceptar")
+                End Select
+            End Sub)
+        Expect(texts, "¿Guardar operación como borrador?", "Borrador guardado correctamente: Id (*)")
+        Assert.Equal(2, texts.Count)
+        ' The complement is kept under the series' book and the operation, as the pending list's Editar reads it.
+        Dim operation = CInt(Text.RegularExpressions.Regex.Match(texts.Last(), "\((\d+)\)").Groups(1).Value)
+        Dim bal As New CartaPorteCore.BusinessLayer.CLS_OperacionCartaPorte_BAL
+        Return bal.GetOperacionCartaPorte(bal.GetOperacionCartaPorteDataSet(book, operation)).Id
+    End Function
+
+    ''' <summary>Clicks the header of the layout tab that shows the caption; False when there is none under root.</summary>
+    Private Shared Function ShowTab(root As Control, caption As String) As Boolean
+        For Each host As Control In root.Controls
+            If host.GetType().Name = "LayoutGroupHost" Then
+                For Each header In CType(host.GetType().GetMethod("Headers", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, Nothing), IEnumerable)
+                    If header.Value.Text = caption Then
+                        Dim spot As Rectangle = header.Key
+                        host.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {New MouseEventArgs(MouseButtons.Left, 1, spot.X + 5, spot.Y + 5, 0)})
+                        Application.DoEvents()
+                        Return True
+                    End If
+                Next
+            End If
+            If ShowTab(host, caption) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>A national location: RFC, name, country MEX and postal code.</summary>
+    Private Shared Sub Place(location As Control, rfc As String, name As String, postalCode As String)
+        Find(Of ButtonEdit)(location, "RFCButtonEdit").Text = rfc
+        Find(Of TextEdit)(location, "NombreTextEdit").Text = name
+        Find(Of ButtonEdit)(location, "PaisButtonEdit").Text = "MEX"
+        Find(Of ButtonEdit)(location, "CodigoPostalButtonEdit").Text = postalCode
+    End Sub
+
+    ''' <summary>Runs the action in a new temporary folder made the current directory (where CPAX and CPAT work), then removes it.</summary>
+    Private Shared Sub InTempFolder(action As Action(Of String))
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "cp-edi-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim previous = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            action(folder)
+        Finally
+            Environment.CurrentDirectory = previous
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>CPAX: the complement's EDI file, written in the current directory without a message.</summary>
+    Private Shared Function Export(id As Integer) As String
+        Dim file = Path.Combine(Environment.CurrentDirectory, String.Format("CartaPorte_{0}.xml", id))
+        IO.File.Delete(file)
+        Assert.Empty(Answering(Sub() Call Opt("CPAX", CStr(id)).PerformOption()))
+        Assert.True(IO.File.Exists(file))
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' CPAT: the file ("Cargar xml", typed into the open-file dialog) or the folder ("Directorio", opened in the folder
+    ''' dialog's tree) is loaded and imported ("Iniciar Importación"); returns the rows of the result grid.
+    ''' </summary>
+    Private Shared Function Import(target As String) As DataRow()
+        Dim isFolder = Directory.Exists(target)
+        Dim rows As DataRow() = Nothing
+        Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAT").PerformOption(), DialogResult.Yes,
+            Sub(window)
+                If TypeOf window Is CartaPorte.Forms.CartaPorteImportForm Then
+                    Dim grid = Find(Of GridControl)(window, "ValidatedFilesGridControl")
+                    Click(window, If(isFolder, "Directorio", "Cargar xml"))
+                    Dim count = DirectCast(grid.DataSource, DataTable).Rows.Count
+                    Click(window, "Iniciar Importación")
+                    ' A folder is imported on a thread: each file's result row comes when it is done.
+                    WaitUntil(Function() DirectCast(grid.DataSource, DataTable).Rows.Count = count)
+                    rows = DirectCast(grid.DataSource, DataTable).Select()
+                    window.Close()
+                ElseIf isFolder Then
+                    ' Mono's folder dialog: My Computer's branches opened down to the folder, which is chosen.
+                    Dim tree = Only(Of TreeView)(window)
+                    Dim real = Function(n As TreeNode) CStr(n.GetType().GetProperty("RealPath", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(n, Nothing))
+                    Dim node = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "MyComputer://")
+                    Do Until real(node) = target
+                        node.Expand()
+                        Application.DoEvents()
+                        node = node.Nodes.Cast(Of TreeNode)().First(Function(n) real(n) IsNot Nothing AndAlso (target = real(n) OrElse target.StartsWith(real(n).TrimEnd("/"c) & "/")))
+                    Loop
+                    tree.SelectedNode = node
+                    Click(window, "OK")
+                Else
+                    ' Mono's open-file dialog: its folder typed as the name and opened, then the file's name.
+                    Dim name = window.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                    For Each typed In {Path.GetDirectoryName(target), Path.GetFileName(target)}
+                        name.Text = typed
+                        Click(window, "Open")
+                    Next
+                End If
+            End Sub)
+        Expect(texts, If(isFolder, "¿Desea Cargar los archivos xml de la carpeta seleccionada ?*", "¿Desea Cargar el archivo seleccionado?*"), "¿Desea iniciar la importación de los xml?")
+        Assert.Equal(2, texts.Count)
+        Return rows
+    End Function
+
     ''' <summary>A document of series A: captured through the series' integrator (CPAF 01), issued with "Emitir" in the pending list.</summary>
     Private Shared Sub Issue()
+        Dim capture As Form = Nothing
         Expect(Answering(Sub() Call Opt("CPAF", "01").PerformOption(), onWindow:=
             Sub(window)
                 If window.Name = "xCPC110010" Then
@@ -74,6 +275,7 @@ Public Class EdiAndSendingTests
                     Click(window, "Aceptar")
                     Return
                 End If
+                capture = window
                 For Each field In {({"Receptor.Rfc", "XAXX010101000"}), ({"Receptor.RazonSocial", "CLIENTE DE PRUEBA"}), ({"Receptor.Email", "cliente@example.com"}),
                                    ({"Receptor.DomicilioFical.CodigoPostal", "42501"}), ({"UsoCFDI", "G03"}), ({"MetodoPago", "PUE"}), ({"FormaPago", "01"})}
                     Find(Of TextBox)(window, field(0)).Text = field(1)
@@ -86,6 +288,8 @@ Public Class EdiAndSendingTests
                 Click(window, "Guardar")
                 window.Close()
             End Sub), "Prefactura * guardada en la serie A.")
+        ' The program leaves the capture undisposed; finalized when the runner unloads, it fails on Mono and the run ends without results.
+        capture.Dispose()
         Run("CPAG", "Se emitió el comprobante A-* con el folio fiscal *.",
             Sub(window)
                 Click(window, "Emitir")

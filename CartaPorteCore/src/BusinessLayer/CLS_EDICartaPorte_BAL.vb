@@ -21,7 +21,8 @@ Namespace BusinessLayer
             Dim cp = CLS_OperacionCartaPorte_BAL.Load(cartaPorteId)
             If cp Is Nothing Then Throw New Exception(String.Format("No existe el complemento Carta Porte con Id {0}.", cartaPorteId))
             If cp.Transporte Is Nothing Then cp.Transporte = New CLS_ComplementoCartaPorte_Info.CLS_TipoTransporte_Info
-            If cp.FiguraTransporte Is Nothing Then cp.FiguraTransporte = New CLS_ComplementoCartaPorte_Info.CLS_FiguraTransporte_Info
+            If cp.FiguraTransporte Is Nothing Then cp.FiguraTransporte = New CLS_ComplementoCartaPorte_Info.CLS_FiguraTransporte_Info With {.Operadores = New List(Of CLS_CartaPorteOperador_Info),
+                .Propietarios = New List(Of CLS_CartaPortePropietario_Info), .Arrendatarios = New List(Of CLS_CartaPorteArrendatario_Info), .Notificados = New List(Of CLS_CartaPorteNotificado_Info)}
             For Each u In cp.Ubicaciones
                 If u.Domicilio Is Nothing Then u.Domicilio = New CLS_Domicilio_Info
             Next
