@@ -41,6 +41,7 @@ Public Class EdiAndSendingTests
         Using New FreshDatabase()
             Prepare()
             Issue()
+            ' The general configuration sends to Dalvatix project 1, this program's own: a document already there keeps its Id.
             Run("CPAC", "Configuración guardada correctamente",
                 Sub(window)
                     Activate(window)
@@ -48,6 +49,7 @@ Public Class EdiAndSendingTests
                     Find(Of LookUpEdit)(window, "DalvatixProjectIdLookUpEdit").EditValue = 1
                     Click(window, "Guardar")
                 End Sub)
+            ' CPAY takes the book and number the list shows (CVE_BLOQ, NoControl).
             Dim result As String = Nothing, book As String = Nothing, id As String = Nothing
             Expect(InIssuedList(
                 Sub(list)
