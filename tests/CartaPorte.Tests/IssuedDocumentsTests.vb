@@ -1,0 +1,202 @@
+Imports System.IO
+Imports System.Reflection
+Imports CartaPorte.Classes
+Imports DevExpress.XtraLayout
+Imports Xunit
+
+''' <summary>The issued documents list (CPAH): every action works on the ticked rows.</summary>
+Public Class IssuedDocumentsTests
+
+    Private Const Email As String = "cliente@ejemplo.example"
+
+    ''' <summary>
+    ''' Issues n documents of series A as a user does in "Pendientes por Emitir": "Nuevo" (transport 01, series A,
+    ''' the capture form with the receiver and one concept, saved as a draft), then "Emitir" for each.
+    ''' </summary>
+    Private Shared Sub Issue(n As Integer)
+        AddSubsetRow("CPAR", "Clave=FLETE", "Descripcion=Flete", "ClaveProdServ=78101800", "ClaveUnidad=E48", "Medida=Servicio", "ValorUnitario=2000")
+        Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), DialogResult.Yes,
+            Sub(window)
+                        If TypeOf window Is CartaPorte.Forms.xCPC500010 Then
+                    For Each caption In Enumerable.Repeat("Nuevo", n).Concat(Enumerable.Repeat("Emitir", n))
+                        Click(window, caption)
+                    Next
+                    window.Close()
+                ElseIf TypeOf window Is CartaPorte.Forms.CartaPorteForm Then
+                    Activate(window)
+                    Find(Of Control)(window, "RFCReceptorButtonEdit").Text = "CACX7605101P8"
+                    Find(Of Control)(window, "RazonSocialTextEdit").Text = "CLIENTE DE PRUEBA"
+                    Find(Of Control)(window, "CorreoTextEdit").Text = Email
+                    ' The "Conceptos" tab, then its "Agregar".
+                    Dim pages = window.Controls.Find("LayoutControl1", True).OfType(Of LayoutControl)().SelectMany(Function(l) l.Root.Items.OfType(Of TabbedControlGroup)())
+                    Dim tabs = pages.Single(Function(t) t.TabPages.Cast(Of BaseLayoutItem)().Any(Function(g) g.Text = "Conceptos"))
+                    tabs.SelectedTabPage = tabs.TabPages.OfType(Of LayoutControlGroup)().Single(Function(g) g.Text = "Conceptos")
+                    Click(window, "Agregar")
+                    Click(window, "Guardar borrador")
+                ElseIf TypeOf window Is CartaPorte.Forms.ConceptoEditForm Then
+                    Activate(window)
+                    For Each field In {({"ClaveProductoButtonEdit", "FLETE"}), ({"ClaveProdServButtonEdit", "78101800"}), ({"ClaveUnidadButtonEdit", "E48"}), ({"CantidadSpinEdit", "1"}), ({"ValorUnitarioSpinEdit", "2000"})}
+                        Find(Of Control)(window, field(0)).Text = field(1)
+                    Next
+                    Click(window, "Aceptar")
+                Else
+                    ' The transport type (01 by default) and the series picker.
+                    Dim series = window.Controls.Find("SerieComboBox", True).OfType(Of ComboBox)().SingleOrDefault()
+                    If series IsNot Nothing Then series.SelectedIndex = series.FindStringExact("A")
+                    Click(window, "Aceptar")
+                End If
+            End Sub)
+        Assert.Equal(n, texts.Where(Function(t) t Like "Se emitió el comprobante A-#*").Count())
+    End Sub
+
+    ''' <summary>Opens the list (CPAH), searches the current month and hands the list, then every other window it opens (but wait forms), to onWindow.</summary>
+    Private Shared Function List(onWindow As Action(Of Form), Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+        Return Answering(Sub() Call New CLS_MenuOption("CPAH").PerformOption(), answer,
+            Sub(window)
+                If TypeOf window Is DevExpress.XtraWaitForm.WaitForm Then Return
+                If TypeOf window Is CartaPorte.CartaPorteForm Then Search(window)
+                onWindow(window)
+                If TypeOf window Is CartaPorte.CartaPorteForm Then window.Close()
+            End Sub)
+    End Function
+
+    Private Shared Sub Search(list As Form)
+        Find(Of Button)(list, "SearchSimpleButton").PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Grid(list As Form) As DataGridView
+        Return Only(Of DataGridView)(Find(Of Control)(list, "InvoicesGridControl"))
+    End Function
+
+    Private Shared Function Row(list As Form, folio As Integer) As DataGridViewRow
+        Return Grid(list).Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("GridColumnFolio").Value) = folio)
+    End Function
+
+    ''' <summary>Ticks the rows of the folios as a click on their check box does.</summary>
+    Private Shared Sub Mark(list As Form, ParamArray folios As Integer())
+        For Each folio In folios
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid(list), {New DataGridViewCellEventArgs(0, Row(list, folio).Index)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AMonthListsTheDocumentsIssuedInIt()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(1)
+            Dim texts = List(
+                Sub(window)
+                    Assert.Equal(String.Format("Facturas Generadas  [{0}]", MonthName(Now.Month)), window.Text)
+                    Dim r = Row(window, 1)
+                    Assert.Equal({"A", "CACX7605101P8", "2000"}, {"GridColumnSerie", "GridColumnRfc", "GridColumnTotal"}.Select(Function(c) Convert.ToString(r.Cells(c).Value)))
+                    ' Another month shows none of them.
+                    Find(Of Control)(window, "MonthComboBoxEdit").Text = MonthName(If(Now.Month = 1, 12, Now.Month - 1))
+                    Search(window)
+                    Assert.Equal(0, Grid(window).Rows.Count)
+                    Find(Of DevExpress.XtraEditors.SpinEdit)(window, "YearSpinEdit").Value = 2008
+                    Search(window)
+                End Sub)
+            Assert.Equal({"Especifique un año valido dentro del rango [2009-2050]"}, texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VisualizarShowsTheReportOfExactlyOneTickedDocument()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(2)
+            Dim report As String = Nothing, issued As Date
+            Dim texts = List(
+                Sub(window)
+                    If TypeOf window Is CartaPorte.CartaPorteForm Then
+                        Mark(window, 1, 2)
+                        Click(window, "Visualizar")
+                        Mark(window, 2)
+                        issued = CDate(Row(window, 2).Cells("GridColumnFecha").Value)
+                        Click(window, "Visualizar")
+                    Else
+                        report = Only(Of TextBox)(window).Text
+                    End If
+                End Sub)
+            Assert.Equal({String.Format("Se ha seleccionado más de una Factura para visualizar,{0}Debe seleccionar únicamente una factura a visualizar.{0}No se realizará ninguna acción.", vbNewLine)}, texts)
+            Assert.Contains("Serie: A   Folio: 2", report)
+            ' The date the document was issued with.
+            Assert.Contains(String.Format("Fecha: {0:dd/MM/yyyy HH:mm}", issued), report)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EachActionRefusesWhenNothingIsTicked()
+        Using New FreshDatabase()
+            Prepare()
+            Dim actions = {"Visualizar", "Reenviar", "Copiar Prefactura", "Cancelar", "Exportar PDF", "Validar en SAT"}
+            Dim texts = List(Sub(window) Array.ForEach(actions, Sub(caption) Click(window, caption)))
+            Assert.Equal({"Visualizar", "Reenviar", "Copiar", "Cancelar", "Exportar", "Validar"}.Select(Function(a) String.Format("No se ha seleccionado ninguna Factura para {0}.", a)), texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReenviarMailsTheXmlToTheAddressInTheGrid()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(1)
+            ' The pickup folder: App.config names no MailPickupFolder, so "Mail" beside the program.
+            Dim pickup = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mail")
+            Directory.CreateDirectory(pickup)
+            Dim before = Directory.GetFiles(pickup)
+            Dim uuid As String = Nothing
+            Dim texts = List(
+                Sub(window)
+                    ' The address as the user corrects it in the grid.
+                    Row(window, 1).Cells("GridColumnEmail").Value = "otro@ejemplo.example"
+                    uuid = CStr(Row(window, 1).Cells("UUIDGridColumn").Value)
+                    Mark(window, 1)
+                    Click(window, "Reenviar")
+                End Sub)
+            Assert.Equal({"¿Desea enviar la(s) [1] factura(s) seleccionada(s)?", "Proceso de envío terminado correctamente."}, texts)
+            ' The message as written, its quoted-printable attachment decoded.
+            Dim mail = Text.RegularExpressions.Regex.Replace(File.ReadAllText(Directory.GetFiles(pickup).Except(before).Single()), "=\r?\n", "").Replace("=3D", "=")
+            Assert.Contains("To: otro@ejemplo.example", mail)
+            Assert.Contains("attachment; filename=A1.xml", mail)
+            Assert.Contains(String.Format("UUID=""{0}""", uuid), mail)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportPdfAndXmlWriteTheTickedDocumentsIntoTheChosenFolder()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(1)
+            ' A folder the dialog's tree reaches: one in the user's personal folder.
+            Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "cp-test-" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(folder)
+            Dim uuid As String = Nothing
+            Try
+                Dim texts = List(
+                    Sub(window)
+                        If TypeOf window Is CartaPorte.CartaPorteForm Then
+                            uuid = CStr(Row(window, 1).Cells("UUIDGridColumn").Value)
+                            For Each caption In {"Exportar PDF", "Exportar XML"}
+                                Mark(window, 1)
+                                Click(window, caption)
+                            Next
+                        Else
+                            ' The folder dialog: the folder picked in its tree, then OK.
+                            Dim tree = Only(Of TreeView)(window)
+                            tree.GetType().GetProperty("SelectedPath", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(tree, folder)
+                            Click(window, "OK")
+                        End If
+                    End Sub)
+                Assert.Equal({String.Format("Se exportaron 1 archivo(s) a {0}.", folder)}, texts)
+                Dim pdf = File.ReadAllText(Path.Combine(folder, "A1.pdf"), Text.Encoding.GetEncoding("ISO-8859-1"))
+                Assert.Contains("(Serie y folio: A-1)", pdf)
+                Assert.Contains(String.Format("(Folio fiscal \(UUID\): {0})", uuid), pdf)
+                Assert.Contains(String.Format("UUID=""{0}""", uuid), File.ReadAllText(Path.Combine(folder, "A1.xml")))
+            Finally
+                Directory.Delete(folder, True)
+            End Try
+        End Using
+    End Sub
+
+End Class
