@@ -80,6 +80,29 @@ Public Class IssuedDocumentsTests
         Next
     End Sub
 
+    ''' <summary>The back colour the grid gives the folio's row when it formats its cells.</summary>
+    Private Shared Function Colour(list As Form, folio As Integer) As Color
+        Dim painted As Color
+        Dim look As DataGridViewCellFormattingEventHandler = Sub(s, e) painted = e.CellStyle.BackColor
+        AddHandler Grid(list).CellFormatting, look
+        Dim shown = Row(list, folio).Cells("GridColumnSerie").FormattedValue
+        RemoveHandler Grid(list).CellFormatting, look
+        Return painted
+    End Function
+
+    ''' <summary>Answers the cancellation-reason dialog: reason "0n" (with the replacing document's folio for 01), Aceptar.</summary>
+    Private Shared Sub Reason(dialog As Form, code As Integer, Optional folioFiscal As String = "")
+        Find(Of DevExpress.XtraEditors.ComboBoxEdit)(dialog, "MotivoCancelacionComboBoxEdit").SelectedIndex = code - 1
+        Find(Of DevExpress.XtraEditors.TextEdit)(dialog, "UUIDTextEdit").Text = folioFiscal
+        Click(dialog, "Aceptar")
+    End Sub
+
+    ''' <summary>Moves the local time zone, the clock the program reads (Nothing: back to the system's).</summary>
+    Private Shared Sub Zone(id As String)
+        Environment.SetEnvironmentVariable("TZ", id)
+        TimeZoneInfo.ClearCachedData()
+    End Sub
+
     <Fact>
     Public Sub AMonthListsTheDocumentsIssuedInIt()
         Using New FreshDatabase()
@@ -196,6 +219,95 @@ Public Class IssuedDocumentsTests
             Finally
                 Directory.Delete(folder, True)
             End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CopiarPrefacturaPutsACopyWithItsComplementAmongThePending()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(1)
+            Dim texts = List(
+                Sub(window)
+                    Mark(window, 1)
+                    Click(window, "Copiar Prefactura")
+                End Sub)
+            Assert.Equal({"¿Copiar la prefactura del comprobante seleccionado?", "Prefacturas copiadas y generadas correctamente. Puede verificarlas en la opción Facturas pendientes por emitir."}, texts)
+            ' "Editar" opens the copy in the capture of its complement's transport (a pre-invoice without one is refused).
+            Dim capture As String = Nothing, rfc As String = Nothing
+            texts = Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), DialogResult.Yes,
+                Sub(window)
+                    If TypeOf window Is CartaPorte.Forms.xCPC500010 Then
+                        Assert.Equal("CACX7605101P8", Only(Of DataGridView)(window).Rows.Cast(Of DataGridViewRow)().Single().Cells("RFCGridColumn").Value)
+                        Click(window, "Editar")
+                        window.Close()
+                    Else
+                        Activate(window)
+                        capture = window.Text
+                        rfc = Find(Of Control)(window, "RFCReceptorButtonEdit").Text
+                        ' Left as with the window's close box (Close() is refused by the editors' validation).
+                        window.DialogResult = DialogResult.Cancel
+                    End If
+                End Sub)
+            Assert.Empty(texts)
+            Assert.Equal("CAPTURA DE PRE-FACTURA (AUTO-TRANSPORTE FEDERAL)", capture)
+            Assert.Equal("CACX7605101P8", rfc)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancelarCancelsWithinADayAndLaterWaitsForTheReceiverWithTheRowsColoured()
+        ' Issued at UTC-12; the second cancellation is asked at UTC+14, 26 hours later on the program's clock.
+        Zone("Etc/GMT+12")
+        Try
+            Using New FreshDatabase()
+                Prepare()
+                Issue(2)
+                Dim code = 2
+                Dim texts = List(
+                    Sub(window)
+                        If TypeOf window Is CartaPorte.CartaPorteForm Then
+                            Mark(window, 1)
+                            Click(window, "Cancelar")
+                            Assert.Equal({Color.Salmon, SystemColors.Window}, {Colour(window, 1), Colour(window, 2)})
+                            Zone("Etc/GMT-14")
+                            code = 1
+                            For i = 1 To 2
+                                Mark(window, 2)
+                                Click(window, "Cancelar")
+                            Next
+                            Assert.Equal({Color.Salmon, Color.FromArgb(255, 200, 100)}, {Colour(window, 1), Colour(window, 2)})
+                        Else
+                            Reason(window, code, If(code = 1, "5FB2822E-396D-4725-8521-CDC4BDD20CCF", ""))
+                        End If
+                    End Sub)
+                Assert.Equal({"La cancelación de la factura Serie: A Folio: 2 requiere la aceptación del receptor.",
+                              "La factura Serie: A Folio: 2 ya se encuentra en proceso de cancelación."}, texts)
+            End Using
+        Finally
+            Zone(Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ValidarEnSatCountsTheCancelledAndTheValidDocuments()
+        Using New FreshDatabase()
+            Prepare()
+            Issue(2)
+            Dim texts = List(
+                Sub(window)
+                    If TypeOf window Is CartaPorte.CartaPorteForm Then
+                        Mark(window, 1)
+                        Click(window, "Cancelar")
+                        Mark(window, 1, 2)
+                        Click(window, "Validar en SAT")
+                        Assert.Equal({True, False}, {1, 2}.Select(Function(f) CBool(Row(window, f).Cells("GridColumnCancelledOnSAT").Value)))
+                    Else
+                        Reason(window, 2)
+                    End If
+                End Sub)
+            Assert.Equal({String.Join(vbCrLf, "El proceso de valicación ha finalizado, se encontraron: ", "1 comprobantes cancelados en SAT.", "1 comprobantes cancelados en el Sistema.",
+                                      "0 comprobantes NO encontrados en el SAT.", "")}, texts)
         End Using
     End Sub
 
