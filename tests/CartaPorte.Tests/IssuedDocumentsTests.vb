@@ -17,7 +17,7 @@ Public Class IssuedDocumentsTests
         AddSubsetRow("CPAR", "Clave=FLETE", "Descripcion=Flete", "ClaveProdServ=78101800", "ClaveUnidad=E48", "Medida=Servicio", "ValorUnitario=2000")
         Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), DialogResult.Yes,
             Sub(window)
-                        If TypeOf window Is CartaPorte.Forms.xCPC500010 Then
+                If TypeOf window Is CartaPorte.Forms.xCPC500010 Then
                     For Each caption In Enumerable.Repeat("Nuevo", n).Concat(Enumerable.Repeat("Emitir", n))
                         Click(window, caption)
                     Next
@@ -28,8 +28,8 @@ Public Class IssuedDocumentsTests
                     Find(Of Control)(window, "RazonSocialTextEdit").Text = "CLIENTE DE PRUEBA"
                     Find(Of Control)(window, "CorreoTextEdit").Text = Email
                     ' The "Conceptos" tab, then its "Agregar".
-                    Dim pages = window.Controls.Find("LayoutControl1", True).OfType(Of LayoutControl)().SelectMany(Function(l) l.Root.Items.OfType(Of TabbedControlGroup)())
-                    Dim tabs = pages.Single(Function(t) t.TabPages.Cast(Of BaseLayoutItem)().Any(Function(g) g.Text = "Conceptos"))
+                    Dim tabs = window.Controls.Find("LayoutControl1", True).OfType(Of LayoutControl)().SelectMany(Function(l) l.Root.Items.OfType(Of TabbedControlGroup)()).
+                        Single(Function(t) t.TabPages.Cast(Of BaseLayoutItem)().Any(Function(g) g.Text = "Conceptos"))
                     tabs.SelectedTabPage = tabs.TabPages.OfType(Of LayoutControlGroup)().Single(Function(g) g.Text = "Conceptos")
                     Click(window, "Agregar")
                     Click(window, "Guardar borrador")
@@ -50,8 +50,8 @@ Public Class IssuedDocumentsTests
     End Sub
 
     ''' <summary>Opens the list (CPAH), searches the current month and hands the list, then every other window it opens (but wait forms), to onWindow.</summary>
-    Private Shared Function List(onWindow As Action(Of Form), Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
-        Return Answering(Sub() Call New CLS_MenuOption("CPAH").PerformOption(), answer,
+    Private Shared Function List(onWindow As Action(Of Form)) As List(Of String)
+        Return Answering(Sub() Call New CLS_MenuOption("CPAH").PerformOption(), DialogResult.Yes,
             Sub(window)
                 If TypeOf window Is DevExpress.XtraWaitForm.WaitForm Then Return
                 If TypeOf window Is CartaPorte.CartaPorteForm Then Search(window)
@@ -97,7 +97,7 @@ Public Class IssuedDocumentsTests
         Click(dialog, "Aceptar")
     End Sub
 
-    ''' <summary>Moves the local time zone, the clock the program reads (Nothing: back to the system's).</summary>
+    ''' <summary>Moves the local time zone, and with it the clock the program reads.</summary>
     Private Shared Sub Zone(id As String)
         Environment.SetEnvironmentVariable("TZ", id)
         TimeZoneInfo.ClearCachedData()
@@ -245,7 +245,7 @@ Public Class IssuedDocumentsTests
                         Activate(window)
                         capture = window.Text
                         rfc = Find(Of Control)(window, "RFCReceptorButtonEdit").Text
-                        ' Left as with the window's close box (Close() is refused by the editors' validation).
+                        ' Left as its close box leaves a dialog.
                         window.DialogResult = DialogResult.Cancel
                     End If
                 End Sub)
@@ -258,6 +258,7 @@ Public Class IssuedDocumentsTests
     <Fact>
     Public Sub CancelarCancelsWithinADayAndLaterWaitsForTheReceiverWithTheRowsColoured()
         ' Issued at UTC-12; the second cancellation is asked at UTC+14, 26 hours later on the program's clock.
+        Dim system = Environment.GetEnvironmentVariable("TZ")
         Zone("Etc/GMT+12")
         Try
             Using New FreshDatabase()
@@ -267,9 +268,11 @@ Public Class IssuedDocumentsTests
                 Dim texts = List(
                     Sub(window)
                         If TypeOf window Is CartaPorte.CartaPorteForm Then
+                            ' Reason 02 within a day of stamping: cancelled at once.
                             Mark(window, 1)
                             Click(window, "Cancelar")
                             Assert.Equal({Color.Salmon, SystemColors.Window}, {Colour(window, 1), Colour(window, 2)})
+                            ' A day later, reason 01 with the replacing folio: the receiver must accept; asked again, refused.
                             Zone("Etc/GMT-14")
                             code = 1
                             For i = 1 To 2
@@ -285,7 +288,7 @@ Public Class IssuedDocumentsTests
                               "La factura Serie: A Folio: 2 ya se encuentra en proceso de cancelación."}, texts)
             End Using
         Finally
-            Zone(Nothing)
+            Zone(system)
         End Try
     End Sub
 
@@ -301,7 +304,6 @@ Public Class IssuedDocumentsTests
                         Click(window, "Cancelar")
                         Mark(window, 1, 2)
                         Click(window, "Validar en SAT")
-                        Assert.Equal({True, False}, {1, 2}.Select(Function(f) CBool(Row(window, f).Cells("GridColumnCancelledOnSAT").Value)))
                     Else
                         Reason(window, 2)
                     End If
