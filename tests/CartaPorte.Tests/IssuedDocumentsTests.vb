@@ -23,16 +23,23 @@ Public Class IssuedDocumentsTests
                     Next
                     window.Close()
                 ElseIf TypeOf window Is CartaPorte.Forms.CartaPorteForm Then
-                    Activate(window)
-                    Find(Of Control)(window, "RFCReceptorButtonEdit").Text = "CACX7605101P8"
-                    Find(Of Control)(window, "RazonSocialTextEdit").Text = "CLIENTE DE PRUEBA"
-                    Find(Of Control)(window, "CorreoTextEdit").Text = Email
-                    ' The "Conceptos" tab, then its "Agregar".
-                    Dim tabs = window.Controls.Find("LayoutControl1", True).OfType(Of LayoutControl)().SelectMany(Function(l) l.Root.Items.OfType(Of TabbedControlGroup)()).
-                        Single(Function(t) t.TabPages.Cast(Of BaseLayoutItem)().Any(Function(g) g.Text = "Conceptos"))
-                    tabs.SelectedTabPage = tabs.TabPages.OfType(Of LayoutControlGroup)().Single(Function(g) g.Text = "Conceptos")
-                    Click(window, "Agregar")
-                    Click(window, "Guardar borrador")
+                    Try
+                        Activate(window)
+                        Find(Of Control)(window, "RFCReceptorButtonEdit").Text = "CACX7605101P8"
+                        Find(Of Control)(window, "RazonSocialTextEdit").Text = "CLIENTE DE PRUEBA"
+                        Find(Of Control)(window, "CorreoTextEdit").Text = Email
+                        ' The "Conceptos" tab, then its "Agregar".
+                        Dim tabs = window.Controls.Find("LayoutControl1", True).OfType(Of LayoutControl)().SelectMany(Function(l) l.Root.Items.OfType(Of TabbedControlGroup)()).
+                            Single(Function(t) t.TabPages.Cast(Of BaseLayoutItem)().Any(Function(g) g.Text = "Conceptos"))
+                        tabs.SelectedTabPage = tabs.TabPages.OfType(Of LayoutControlGroup)().Single(Function(g) g.Text = "Conceptos")
+                        Click(window, "Agregar")
+                        Click(window, "Guardar borrador")
+                        Assert.Equal(DialogResult.OK, window.DialogResult)
+                    Catch
+                        ' The capture refuses Close() on Mono: a failure leaves it as its close box does.
+                        window.DialogResult = DialogResult.Cancel
+                        Throw
+                    End Try
                 ElseIf TypeOf window Is CartaPorte.Forms.ConceptoEditForm Then
                     Activate(window)
                     For Each field In {({"ClaveProductoButtonEdit", "FLETE"}), ({"ClaveProdServButtonEdit", "78101800"}), ({"ClaveUnidadButtonEdit", "E48"}), ({"CantidadSpinEdit", "1"}), ({"ValorUnitarioSpinEdit", "2000"})}
@@ -242,11 +249,11 @@ Public Class IssuedDocumentsTests
                         Click(window, "Editar")
                         window.Close()
                     Else
+                        ' Left as its close box leaves a dialog (it refuses Close() on Mono), once read.
+                        window.DialogResult = DialogResult.Cancel
                         Activate(window)
                         capture = window.Text
                         rfc = Find(Of Control)(window, "RFCReceptorButtonEdit").Text
-                        ' Left as its close box leaves a dialog.
-                        window.DialogResult = DialogResult.Cancel
                     End If
                 End Sub)
             Assert.Empty(texts)
