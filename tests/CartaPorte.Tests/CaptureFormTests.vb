@@ -3,7 +3,6 @@ Imports CartaPorte.Classes
 Imports CartaPorteCore.EntityObjects
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
-Imports DevExpress.XtraLayout
 Imports Xunit
 
 ''' <summary>
@@ -93,29 +92,6 @@ Public Class CaptureFormTests
                                 Concat(g.CantidadesTransportadas.SelectMany(Function(c) {c.IDOrigen, c.IDDestino, CStr(c.CantidadTransporta)})))
     End Function
 
-    ''' <summary>Clicks the tab of that caption, as a user selects it.</summary>
-    Private Shared Sub Tab(root As Control, caption As String)
-        For Each host In FindHosts(root)
-            Dim headers = DirectCast(host.GetType().GetMethod("Headers", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, Nothing), List(Of KeyValuePair(Of Drawing.Rectangle, LayoutControlGroup)))
-            For Each hd In headers.Where(Function(h) h.Value.Text = caption)
-                Dim at = hd.Key.Location + New Drawing.Size(4, 4)
-                host.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
-                Application.DoEvents()
-                Return
-            Next
-        Next
-        Throw New Exception("No existe la pestaña " & caption)
-    End Sub
-
-    Private Shared Iterator Function FindHosts(root As Control) As IEnumerable(Of Control)
-        For Each c As Control In root.Controls
-            If c.GetType().Name = "LayoutGroupHost" Then Yield c
-            For Each h In FindHosts(c)
-                Yield h
-            Next
-        Next
-    End Function
-
     ''' <summary>Clicks the named button of root (it must be visible and enabled, as for a user).</summary>
     Private Shared Sub Press(root As Control, button As String)
         Dim b = Field(Of Button)(root, button)
@@ -132,11 +108,7 @@ Public Class CaptureFormTests
                         GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(part, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
                     Next
                 End Sub,
-                Sub(help)
-                    Dim grid = Only(Of DataGridView)(help)
-                    grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) DirectCast(r.DataBoundItem, DataRowView).Row.ItemArray.Contains(key)).Cells(0)
-                    Click(help, "Aceptar")
-                End Sub)
+                Sub(help) Pick(help, key))
     End Sub
 
     ''' <summary>The setup, then the master-catalog rows the captures pick: client, branch, products, locations, operator, vehicle.</summary>

@@ -28,7 +28,7 @@ Public Class EdiAndSendingTests
             Dim marked As Object = Nothing
             Expect(InIssuedList(
                 Sub(list)
-                    TickRow(list, 0)
+                    TickRow(Grid(list).DataGridView, 0)
                     Click(list, "Enviar a Guardata")
                     marked = Grid(list).GetRowCellValue(0, "IsInGuardata")
                 End Sub), "¿Desea enviar al proyecto de guardata la(s) [1] factura(s) seleccionada(s)?", "1 facturas enviadas correctamente.*")
@@ -56,7 +56,7 @@ Public Class EdiAndSendingTests
                     book = CStr(Grid(list).GetRowCellValue(0, "CVE_BLOQ"))
                     id = CStr(Grid(list).GetRowCellValue(0, "NoControl"))
                     Click(list, "Enviar a Dalvatix")
-                    TickRow(list, 0)
+                    TickRow(Grid(list).DataGridView, 0)
                     Click(list, "Enviar a Dalvatix")
                 End Sub,
                 Sub(window) If TypeOf window Is CartaPorte.Forms.xCPE610010 Then result = Find(Of MemoEdit)(window, "MemoEditImport").Text),
@@ -145,9 +145,9 @@ Public Class EdiAndSendingTests
                         book = DirectCast(window, CartaPorte.Forms.CartaPorteForm).SerieInfo.BookId
                         Place(Find(Of Control)(window, "CtrL_UbicacionOrigen"), "EKU9003173C9", "ESCUELA KEMPER URGATE", "42501")
                         Place(Find(Of Control)(window, "CtrL_UbicacionDestino"), "XAXX010101000", "CLIENTE DE PRUEBA", "64000")
-                        Assert.True(ShowTab(window, "Mercancías"))
+                        Tab(window, "Mercancías")
                         Find(Of SimpleButton)(window, "MercAgregarSimpleButton").PerformClick()
-                        Assert.True(ShowTab(window, "AutoTransporte Federal"))
+                        Tab(window, "AutoTransporte Federal")
                         Find(Of SimpleButton)(window, "ATFRemolquesAgregarSimpleButton").PerformClick()
                         Click(window, "Guardar borrador")
                     Case "RemolqueEditForm"
@@ -173,24 +173,6 @@ Public Class EdiAndSendingTests
         Dim operation = CInt(Text.RegularExpressions.Regex.Match(texts.Last(), "\((\d+)\)").Groups(1).Value)
         Dim bal As New CartaPorteCore.BusinessLayer.CLS_OperacionCartaPorte_BAL
         Return bal.GetOperacionCartaPorte(bal.GetOperacionCartaPorteDataSet(book, operation)).Id
-    End Function
-
-    ''' <summary>Clicks the header of the layout tab that shows the caption; False when there is none under root.</summary>
-    Private Shared Function ShowTab(root As Control, caption As String) As Boolean
-        For Each host As Control In root.Controls
-            If host.GetType().Name = "LayoutGroupHost" Then
-                For Each header In CType(host.GetType().GetMethod("Headers", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, Nothing), IEnumerable)
-                    If header.Value.Text = caption Then
-                        Dim spot As Rectangle = header.Key
-                        host.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {New MouseEventArgs(MouseButtons.Left, 1, spot.X + 5, spot.Y + 5, 0)})
-                        Application.DoEvents()
-                        Return True
-                    End If
-                Next
-            End If
-            If ShowTab(host, caption) Then Return True
-        Next
-        Return False
     End Function
 
     ''' <summary>A national location: RFC, name, country MEX and postal code.</summary>
@@ -316,12 +298,6 @@ Public Class EdiAndSendingTests
     Private Shared Function Grid(list As Form) As GridView
         Return DirectCast(Find(Of GridControl)(list, "InvoicesGridControl").MainView, GridView)
     End Function
-
-    ''' <summary>Ticks the row's check mark as a click on it does.</summary>
-    Private Shared Sub TickRow(list As Form, row As Integer)
-        Dim rows = Grid(list).DataGridView
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rows, {New DataGridViewCellEventArgs(rows.Columns("CheckMarkSelection").Index, row)})
-    End Sub
 
     Private Shared Function Opt(key As String, ParamArray parameters As String()) As CLS_MenuOption
         Return New CLS_MenuOption(key) With {.ParameterList = parameters.ToList()}

@@ -83,7 +83,7 @@ Public Class IssuedDocumentsTests
     ''' <summary>Ticks the rows of the folios as a click on their check box does.</summary>
     Private Shared Sub Mark(list As Form, ParamArray folios As Integer())
         For Each folio In folios
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid(list), {New DataGridViewCellEventArgs(0, Row(list, folio).Index)})
+            TickRow(Grid(list), Row(list, folio).Index)
         Next
     End Sub
 

@@ -53,14 +53,6 @@ Public Class TransportSectionsTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>In the F4 lookup: types the key in its search box, chooses that row and accepts.</summary>
-    Private Shared Sub Pick(lookup As Form, key As String)
-        Only(Of TextBox)(lookup).Text = key
-        Dim grid = Only(Of DataGridView)(lookup)
-        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) Convert.ToString(c.Value) = key)).Cells(0)
-        Click(lookup, "Aceptar")
-    End Sub
-
     ''' <summary>The rows a grid of the window shows, each as the cells of the fields joined by "|".</summary>
     Private Shared Function Rows(window As Form, grid As String, ParamArray fields As String()) As String()
         Dim view = DirectCast(Find(Of GridControl)(window, grid).MainView, GridView)

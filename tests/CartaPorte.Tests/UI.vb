@@ -1,6 +1,7 @@
 Imports System.Reflection
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Ribbon
+Imports DevExpress.XtraLayout
 
 ''' <summary>
 ''' Drives windows as a user would: finds controls by name, clicks ribbon buttons by caption, and
@@ -113,6 +114,33 @@ Public Module UI
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
+    End Sub
+
+    ''' <summary>Clicks the tab of that caption, as a user selects it.</summary>
+    Public Sub Tab(root As Control, caption As String)
+        For Each host In All(root).Where(Function(c) c.GetType().Name = "LayoutGroupHost")
+            Dim headers = DirectCast(host.GetType().GetMethod("Headers", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, Nothing), List(Of KeyValuePair(Of Drawing.Rectangle, LayoutControlGroup)))
+            For Each hd In headers.Where(Function(h) h.Value.Text = caption)
+                Dim at = hd.Key.Location + New Drawing.Size(4, 4)
+                host.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(host, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
+                Application.DoEvents()
+                Return
+            Next
+        Next
+        Throw New Exception("No existe la pestaña " & caption)
+    End Sub
+
+    ''' <summary>In the F4 lookup: types the key in its search box, chooses that row and accepts.</summary>
+    Public Sub Pick(lookup As Form, key As String)
+        Only(Of TextBox)(lookup).Text = key
+        Dim grid = Only(Of DataGridView)(lookup)
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) Convert.ToString(c.Value) = key)).Cells(0)
+        Click(lookup, "Aceptar")
+    End Sub
+
+    ''' <summary>Ticks the row's check mark (column CheckMarkSelection) as a click on it does.</summary>
+    Public Sub TickRow(rows As DataGridView, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rows, {New DataGridViewCellEventArgs(rows.Columns("CheckMarkSelection").Index, row)})
     End Sub
 
 End Module
