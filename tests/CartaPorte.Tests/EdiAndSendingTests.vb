@@ -251,29 +251,7 @@ Public Class EdiAndSendingTests
 
     ''' <summary>A document of series A: captured through the series' integrator (CPAF 01), issued with "Emitir" in the pending list.</summary>
     Private Shared Sub Issue()
-        Dim capture As Form = Nothing
-        Expect(Answering(Sub() Call Opt("CPAF", "01").PerformOption(), onWindow:=
-            Sub(window)
-                If window.Name = "xCPC110010" Then
-                    Find(Of ComboBox)(window, "SerieComboBox").Text = "A"
-                    Click(window, "Aceptar")
-                    Return
-                End If
-                capture = window
-                For Each field In {({"Receptor.Rfc", "XAXX010101000"}), ({"Receptor.RazonSocial", "CLIENTE DE PRUEBA"}), ({"Receptor.Email", "cliente@example.com"}),
-                                   ({"Receptor.DomicilioFical.CodigoPostal", "42501"}), ({"UsoCFDI", "G03"}), ({"MetodoPago", "PUE"}), ({"FormaPago", "01"})}
-                    Find(Of TextBox)(window, field(0)).Text = field(1)
-                Next
-                Click(window, "Agregar concepto")
-                Dim row = Only(Of DataGridView)(window).Rows(0)
-                For Each cell In {({"ClaveProdServ", "78101800"}), ({"Descripcion", "Flete"}), ({"ClaveUnidad", "E48"}), ({"Cantidad", 1D}), ({"ValorUnitario", 1000D}), ({"IvaPorciento", 16D}), ({"IvaImporte", 160D})}
-                    row.Cells(CStr(cell(0))).Value = cell(1)
-                Next
-                Click(window, "Guardar")
-                window.Close()
-            End Sub), "Prefactura * guardada en la serie A.")
-        ' The program leaves the capture undisposed; finalized when the runner unloads, it fails on Mono and the run ends without results.
-        capture.Dispose()
+        CapturePreInvoice()
         Run("CPAG", "Se emitió el comprobante A-* con el folio fiscal *.",
             Sub(window)
                 Click(window, "Emitir")

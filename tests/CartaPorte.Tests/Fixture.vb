@@ -177,6 +177,40 @@ Public Module Fixture
         CreateIntegrator("A")
     End Sub
 
+    Public Sub PickSeries(window As Form, serie As String)
+        Dim box = Find(Of ComboBox)(window, "SerieComboBox")
+        box.SelectedIndex = box.FindStringExact(serie)
+        Click(window, "Aceptar")
+    End Sub
+
+    ''' <summary>One pre-invoice of series A captured in the integrator capture that open leads to (CPAF 01 by default); returns its id.</summary>
+    Public Function CapturePreInvoice(Optional open As Action = Nothing) As Integer
+        Dim capture As Form = Nothing
+        Dim texts = Answering(If(open, Sub() Call New CLS_MenuOption("CPAF") With {.ParameterList = {"01"}.ToList()}.PerformOption()), onWindow:=
+            Sub(window)
+                If TypeOf window Is CartaPorte.Forms.xCPC110010 Then
+                    PickSeries(window, "A")
+                    Return
+                End If
+                capture = window
+                ' The capture of the integrator the wizard created for series A.
+                Assert.Equal("Prefactura autotransporte federal (propietario, transporte propio) serie A: prefactura nueva", window.Text)
+                Find(Of TextBox)(window, "Receptor.Rfc").Text = "XAXX010101000"
+                Find(Of TextBox)(window, "Receptor.RazonSocial").Text = "PUBLICO EN GENERAL"
+                Click(window, "Agregar concepto")
+                Dim line = Only(Of DataGridView)(window).Rows(0)
+                For Each cell In {({"ClaveProdServ", "78101800"}), ({"Descripcion", "Flete"}), ({"Cantidad", 2D}), ({"ValorUnitario", 500D}), ({"IvaPorciento", 16D})}
+                    line.Cells(CStr(cell(0))).Value = cell(1)
+                Next
+                Click(window, "Guardar")
+            End Sub)
+        ' The program drops the closed capture undisposed; Mono's finalizer would fail on it when the tests end.
+        capture.Dispose()
+        Dim saved = Text.RegularExpressions.Regex.Match(String.Join(" | ", texts), "Prefactura (\d+) guardada en la serie A\.")
+        Assert.True(saved.Success, String.Join(" | ", texts))
+        Return CInt(saved.Groups(1).Value)
+    End Function
+
     ''' <summary>"Agregar" in a row list, the values typed into the new row, "Guardar".</summary>
     Private Sub AddRow(window As Form, ParamArray values As Object()())
         Click(window, "Agregar")
