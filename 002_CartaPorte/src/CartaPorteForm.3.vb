@@ -112,7 +112,9 @@ Partial Public Class CartaPorteForm
     ''' </summary>
     Private Sub xFEC540010_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Salvando la configuración del Grid
-        InvoiceFunctions.SaveDevexpressLayout(Me, InvoicesGridView)
+        If InvoiceFunctions IsNot Nothing Then
+            InvoiceFunctions.SaveDevexpressLayout(Me, InvoicesGridView)
+        End If
     End Sub
 
     ''' <summary>
