@@ -74,7 +74,7 @@ Partial Public Class CartaPorteForm
                     InvoicesGridControl.DataSource = Ds.Tables("Compr")
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(String.Format("SearchSimpleButton_Click: {0}", ex.Message))
             Finally
                 ' Ticked rows belong to the previous data source, so the selection is cleared
                 ' after every search.
@@ -329,7 +329,7 @@ Partial Public Class CartaPorteForm
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("BarButtonItemBRIDATO_ItemClick: {0}", ex.Message))
         End Try
     End Sub
 
@@ -338,9 +338,13 @@ Partial Public Class CartaPorteForm
             bEnableEvents = False
             Me.Cursor = Cursors.WaitCursor
             Try
-                ' The prompt names the focused row's series and folio. The call below receives the
+                ' The prompt names how many rows are ticked. The call below receives the
                 ' check-mark selection.
-                If MessageBox.Show(String.Format("¿Confirma que desea agendar la factura [{0}{1}]", InvoicesGridView.GetFocusedRowCellValue(GridColumnSerie), InvoicesGridView.GetFocusedRowCellValue(GridColumnFolio)), "Pregunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                If TempGridCheckMarksSelection.SelectedCount = 0 Then
+                    MessageBox.Show("No se ha seleccionado ninguna Factura para Agendar.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Try
+                End If
+                If MessageBox.Show(String.Format("¿Confirma que desea agendar las {0} facturas seleccionadas?", TempGridCheckMarksSelection.SelectedCount), "Pregunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                     Me.SetProgramMessage("Calendarizando factura seleccionada...")
                     Me.InvoiceFunctions.SendInvoiceToFacturasFijas(TempGridCheckMarksSelection, XtraProgressControl1)
