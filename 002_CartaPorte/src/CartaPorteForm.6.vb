@@ -217,7 +217,7 @@ Partial Public Class CartaPorteForm
     ''' <returns></returns>
     Public Function FindProjectSinfGuardata(ByVal Proyecto As String) As String
         ' Nothing is returned for an unknown Proyecto value, an empty project list, no matching
-        ' id, or any exception, because the Catch swallows it.
+        ' id, or any exception, which the Catch shows.
         Dim result As String = Nothing
 
         Try
@@ -268,7 +268,7 @@ Partial Public Class CartaPorteForm
                 End Select
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         Return result
@@ -448,6 +448,7 @@ Partial Public Class CartaPorteForm
                 If SplashScreenManager.IsSplashFormVisible Then
                     SplashScreenManager.CloseWaitForm()
                 End If
+                SplashScreenManager.Dispose()
 
                 SetProgramMessage(String.Empty)
                 Cursor = Cursors.Default
