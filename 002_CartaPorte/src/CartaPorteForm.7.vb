@@ -115,7 +115,7 @@ Partial Public Class CartaPorteForm
                     Dim VigenciaDate As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("FolioNumber").ToString
                     ' Read from the grid row before the cancel call. The receipt step below
                     ' uses this value.
-                    Dim IsCanceleldSAT As Boolean = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT")
+                    Dim IsCanceleldSAT As Boolean = Not IsDBNull(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT")) AndAlso CBool(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT"))
 
                     Dim IsEncancelled As Boolean = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelled")
 
@@ -291,6 +291,11 @@ Partial Public Class CartaPorteForm
                                     End If
                                 End If
                             End If
+                        End If
+
+                        If Not CanCFD Then
+                            MessageBox.Show("No se pudo cancelar la factura seleccionada. No se realizará la refacturación.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
                         End If
 
                         SplashScreenManager1.SetWaitFormDescription("Copiando prefactura de la factura seleccionada...")
@@ -659,13 +664,13 @@ Partial Public Class CartaPorteForm
                                                         ods = 1
                                                     End If
 
-                                                    If CxCContabilizaAutomatica Then
+                                                    If CxCContabilizaAutomatica AndAlso Not oComprobanteNota Is Nothing Then
                                                         Dim PolizasM As String = ""
                                                         Dim cls_ContabilizaM As New CLS_ContabilizaBAL
                                                         Dim SerieM As String = cOperacionNotaCreditoAnticipo.Serie.BookId
                                                         Dim FolioM As Integer = cOperacionNotaCreditoAnticipo.FolioNumber
 
-                                                        Dim oPolizaM As CLS_Book_Document = cls_ContabilizaM.ObtenInfoFACTURA(cSerie.Serie, FolioM)
+                                                        Dim oPolizaM As CLS_Book_Document = cls_ContabilizaM.ObtenInfoFACTURA(cOperacionNotaCreditoAnticipo.Serie.Serie, FolioM)
                                                         PolizasM = cls_ContabilizaM.ContabilizaNotaDeCredito("N", oPolizaM, Nothing, "")
                                                         MessageBox.Show("CxC Contabilización Nota de Crédito del anticipo: " & PolizasM, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                                     End If
