@@ -58,9 +58,12 @@ Partial Public Class CartaPorteForm
                                     SplashScreenManager1.SetWaitFormDescription(String.Format("Enviando comprobante {0} de {1}", iRow + 1, TempGridCheckMarksSelection.SelectedCount))
 
                                     ' UUID, folio series and folio number live outside the
-                                    ' loop so the Catch can name the invoice. If a row fails
-                                    ' before they are read, they still hold the previous row's
-                                    ' values.
+                                    ' loop so the Catch can name the invoice. They are cleared
+                                    ' first, so a row that fails before they are read shows
+                                    ' them empty.
+                                    UUID = String.Empty
+                                    FolioSerieFloat = String.Empty
+                                    FolioNumber = 0
                                     Dim SelectedRow As DataRowView = TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView)
                                     Dim BookId As Integer = CInt(SelectedRow("BookId"))
                                     Dim NumDoc As Integer = CInt(SelectedRow("NUM_DOC"))
@@ -315,17 +318,18 @@ Partial Public Class CartaPorteForm
                             If TempColumn.Length > 1 Then
 
                                 Campos &= String.Format("{0}{1} as {2}", IIf(Campos = "", "", ","), TempColumnName, TempColumnCaption)
-                                CamposSimples &= String.Format("{0}FE_Operation.{1}", IIf(Campos = "", "", ","), TempColumnCaption)
+                                CamposSimples &= String.Format("{0}FE_Operation.{1}", IIf(CamposSimples = "", "", ","), TempColumnCaption)
 
                             Else
 
                                 Campos &= String.Format("{0}{1}", IIf(Campos = "", "", ","), TempColumnName)
-                                CamposSimples &= String.Format("{0}FE_Operation.{1}", IIf(Campos = "", "", ","), TempColumnName)
+                                CamposSimples &= String.Format("{0}FE_Operation.{1}", IIf(CamposSimples = "", "", ","), TempColumnName)
+                                TempColumnCaption = TempColumnName
 
                             End If
 
                             ' The column binds to the alias, matching the "as" name written
-                            ' into Campos above.
+                            ' into Campos above, or to the field name when there is no alias.
                             cpeOperationColumn.FieldName = TempColumnCaption
                             cpeOperationColumn.Caption = TempColumnCaption
                             ' Every added column shows its values as currency with two
@@ -389,9 +393,12 @@ Partial Public Class CartaPorteForm
                 If fCHKProjectInfo Is Nothing Then
                     fCHKProjectInfo = fLicenseService.GetProject(LORVAVEX.MINETRA.Satelites.Dalvatix.MOD_General.gGeneralConfig.IdGuardataProject)
                 End If
-                ' This runs outside the Try below, so if neither lookup finds the project the
-                ' failure reaches the caller instead of the message box, and both flags stay
+                ' If neither lookup finds the project, a message is shown and both flags stay
                 ' False.
+                If fCHKProjectInfo Is Nothing Then
+                    MessageBox.Show("No encontré la configuracion del proyecto de guardata.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return 0
+                End If
                 strCnnGuardata = SqlHelper.BuildSQLConnectionString(fCHKProjectInfo.EbookServer, fCHKProjectInfo.EbookUser, fCHKProjectInfo.EbookPassword, fCHKProjectInfo.EbookDatabase)
 
             End If
@@ -416,7 +423,7 @@ Partial Public Class CartaPorteForm
 
 
                         fgMaestraBAL.Save(fgMaestraInfo, Nothing, Nothing, strCnnGuardata)
-                        Business.CLS_BitacoraBAL.PushBitacora("Canceladas", String.Format("{0}{1}.xml", fgMaestraInfo.Serie, fgMaestraInfo.Folio), "", 0, "Válido", fgMaestraInfo.Origen, "")
+                        Business.CLS_BitacoraBAL.PushBitacora("Canceladas", String.Format("{0}{1}.xml", fgMaestraInfo.Serie, fgMaestraInfo.Folio), "", 0, "Cancelada OK", fgMaestraInfo.Origen, "")
                         CanceladoEnGuardata = True
                     Else
                         'Para Actualización de estatus de cancelación
@@ -425,7 +432,7 @@ Partial Public Class CartaPorteForm
                         fgMaestraInfo.Informacion = "Documento Valido."
 
                         fgMaestraBAL.Save(fgMaestraInfo, Nothing, Nothing, strCnnGuardata)
-                        Business.CLS_BitacoraBAL.PushBitacora("Envío a Guardata", String.Format("{0}{1}.xml", fgMaestraInfo.Serie, fgMaestraInfo.Folio), "", 0, "Cancelada OK", fgMaestraInfo.Origen, "")
+                        Business.CLS_BitacoraBAL.PushBitacora("Envío a Guardata", String.Format("{0}{1}.xml", fgMaestraInfo.Serie, fgMaestraInfo.Folio), "", 0, "Válido", fgMaestraInfo.Origen, "")
 
                         CanceladoEnGuardata = False
                     End If
@@ -551,10 +558,9 @@ Partial Public Class CartaPorteForm
                                     SplashScreenManager1.SetWaitFormDescription(String.Format("Enviando xml {0} de {1}", iRow + 1, TempGridCheckMarksSelection.SelectedCount))
                                     hshErrores = fInterface.StartImportation(CStr((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("UUID")), strCnnGuardata, SplashScreenManager1, "Clientes", iRowSuccess)
 
-                                    ' This runs before the error check, so a cancelled invoice
-                                    ' is marked as cancelled in Guardata even when
-                                    ' StartImportation reported errors for it.
-                                    If CBool((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("IsCancelledSAT")) Then
+                                    ' A cancelled invoice is marked as cancelled in Guardata
+                                    ' only when StartImportation reported no errors for it.
+                                    If (hshErrores Is Nothing OrElse hshErrores.Keys.Count = 0) AndAlso CBool((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("IsCancelledSAT")) Then
                                         Dim uuidComprobante As String = (TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("UUID").ToString
                                         Dim FComprobanteBAL As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_ComprobanteBAL
                                         Dim FComprobante As New LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_ComprobanteInfo
