@@ -108,8 +108,8 @@ Partial Public Class CartaPorteForm
                     End If
 
                     ' The voucher part of the message is added only when OperacionExterna is set.
-                    Dim MensajeComprobante As String = IIf(OperacionExterna IsNot Nothing, String.Format(" y el comprobante [{0}-{1}]", OperacionExterna.FolioSerie, OperacionExterna.FolioNumber), "")
-                    MessageBox.Show(String.Format("Pago generado correctamente con la poliza [{0}]{1}.", OperacionExterna.cxcFolioPoliza, MensajeComprobante), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Dim MensajeComprobante As String = If(OperacionExterna IsNot Nothing, String.Format(" y el comprobante [{0}-{1}]", OperacionExterna.FolioSerie, OperacionExterna.FolioNumber), "")
+                    MessageBox.Show(String.Format("Pago generado correctamente con la poliza [{0}]{1}.", If(OperacionExterna IsNot Nothing, OperacionExterna.cxcFolioPoliza, ""), MensajeComprobante), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
         Catch ex As Exception
@@ -250,8 +250,8 @@ Partial Public Class CartaPorteForm
                         SplashScreenManager1.CloseWaitForm()
                     End If
 
-                    Dim MensajeComprobante As String = IIf(OperacionExterna IsNot Nothing, String.Format(" y el comprobante [{0}-{1}]", OperacionExterna.FolioSerie, OperacionExterna.FolioNumber), "")
-                    MessageBox.Show(String.Format("Pago generado correctamente con la poliza [{0}]{1}.", OperacionExterna.cxcFolioPoliza, MensajeComprobante), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Dim MensajeComprobante As String = If(OperacionExterna IsNot Nothing, String.Format(" y el comprobante [{0}-{1}]", OperacionExterna.FolioSerie, OperacionExterna.FolioNumber), "")
+                    MessageBox.Show(String.Format("Pago generado correctamente con la poliza [{0}]{1}.", If(OperacionExterna IsNot Nothing, OperacionExterna.cxcFolioPoliza, ""), MensajeComprobante), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
         Catch ex As Exception
