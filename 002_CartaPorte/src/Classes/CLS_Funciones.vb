@@ -666,9 +666,8 @@ Namespace Classes
                         ' FormatException.
                         Throw New Exception(String.Format(format_error_msg, field.Description))
                     Else
-                        ' A custom message without {0} is not shown. The user gets the "es
-                        ' obligatorio" text instead.
-                        Throw New Exception(msg_obligatorio)
+                        ' A custom message without {0} is shown as it is.
+                        Throw New Exception(format_error_msg)
                     End If
                 End If
             End If
@@ -769,6 +768,7 @@ Namespace Classes
                 End If
 
                 ctrl.ShowDialog()
+                ctrl.Dispose()
                 ctrl = Nothing
             Catch ex As Exception
                 MessageBox.Show(String.Format("ShowIntegratorCapture: {0}", ex.Message), "Información",
@@ -786,6 +786,7 @@ Namespace Classes
             Try
                 Dim com_bal = New CLS_ComprobanteBAL()
                 Dim Result As Integer
+                Dim HasErrors As Boolean = False
                 ' The Return below still runs Finally, so the selection is cleared even when
                 ' nothing is sent. The same happens when the user answers No.
                 If TempGridCheckMarksSelection.SelectedCount = 0 Then
@@ -831,10 +832,13 @@ Namespace Classes
 
                         Dim cp_com_bal = New CLS_ComprobanteCartaPorte_BAL()
                         Dim estuder_config = New CLS_ClientConfiguration().GetConfig()
-                        ' Result is overwritten on each pass, so the final message reflects only
-                        ' the last invoice sent. An exception in any invoice stops the loop, and
+                        ' Result is overwritten on each pass, and HasErrors records whether any
+                        ' invoice failed. An exception in any invoice stops the loop, and
                         ' the remaining invoices are not sent.
                         Result = cp_com_bal.SendByMail(Comprobante, estuder_config, Nothing, Nothing)
+                        If Result <= 0 Then
+                            HasErrors = True
+                        End If
 
                         If Not IsRefact Then
                             XtraProgressControl1.PerformStep()
@@ -844,7 +848,7 @@ Namespace Classes
                     If Not IsRefact Then
                         XtraProgressControl1.Visible = False
                     End If
-                    If Result > 0 Then
+                    If Result > 0 AndAlso Not HasErrors Then
                         MessageBox.Show("Proceso de envío terminado correctamente.",
                                         "Presione el boton para continuar",
                                         MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -886,6 +890,7 @@ Namespace Classes
                     xFec.Show()
                 Else
                     xFec.ShowDialog()
+                    xFec.Dispose()
                 End If
             Catch ex As Exception
                 MessageBox.Show("PerformMenuCorreoTemplateClick: " + ex.Message, "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
