@@ -142,9 +142,11 @@ Namespace Classes
                         ' This runs even when the check throws. Setting the field to Nothing makes
                         ' any later status event skip the refresh instead of touching a disposed
                         ' form.
-                        Me.frmProgress.Close()
-                        Me.frmProgress.Dispose()
-                        Me.frmProgress = Nothing
+                        If Me.frmProgress IsNot Nothing Then
+                            Me.frmProgress.Close()
+                            Me.frmProgress.Dispose()
+                            Me.frmProgress = Nothing
+                        End If
                     End Try
 
                 End If
@@ -524,8 +526,7 @@ Namespace Classes
 
                 End If
             Catch ex As Exception
-                ' This message shows the stack trace, not ex.Message.
-                MessageBox.Show(String.Format("PerformSendInvoiceToDalvatix: {0}", ex.StackTrace),
+                MessageBox.Show(String.Format("PerformSendInvoiceToDalvatix: {0}", ex.Message),
                                 "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
 
