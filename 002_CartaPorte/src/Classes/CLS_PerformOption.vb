@@ -34,6 +34,7 @@ Namespace Classes
                     oForm.ViewOperation = ViewOperation
                     oForm.ViewSeries = ViewSeries
                     oForm.ShowDialog()
+                    oForm.Dispose()
                 End If
             End If
         End Sub
@@ -51,6 +52,7 @@ Namespace Classes
                 Dim serieInfo As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_SerieInfo = Nothing
 
                 oForm = New Forms.xCPC110010
+                Using oForm
                 With oForm
                     .ViewOperation = ViewOperation
                     .ViewSeries = ViewSeries
@@ -102,11 +104,13 @@ Namespace Classes
                         End If
                     End If
                 End With
+                End Using
 
                 ' This is reached when the series dialog is not confirmed with OK.
                 Return DialogResult.None
             Catch ex As Exception
                 Console.WriteLine(String.Format("PerformFormNuevaPrefactura: {0}", ex.Message))
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return DialogResult.None
             End Try
         End Function
@@ -119,6 +123,7 @@ Namespace Classes
                 Dim serieInfo As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_SerieInfo = Nothing
 
                 oForm = New Forms.xCPC110010
+                Using oForm
                 With oForm
                     .ViewOperation = ViewOperation
                     .ViewSeries = ViewSeries
@@ -152,6 +157,9 @@ Namespace Classes
                         End If
                         If allowAdd Then
                             Dim relInfo As CartaPorteCore.EntityObjects.CLS_RelacionSerieIntegrador_Info
+                            If serieInfo Is Nothing Then
+                                serieInfo = (New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_SerieBAL).GetSerie(.SerieComboBox.SelectedValue)
+                            End If
                             ' The integrator relation is looked up by the trimmed series code, so
                             ' surrounding spaces in the stored series do not matter.
                             relInfo = (New CartaPorteCore.BusinessLayer.CLS_RelacionSerieIntegrador_BAL).GetEntityObject(serieInfo.Serie.Trim)
@@ -167,10 +175,12 @@ Namespace Classes
                         End If
                     End If
                 End With
+                End Using
 
                 Return DialogResult.None
             Catch ex As Exception
                 Console.WriteLine(String.Format("PerformFormNuevaPrefactura: {0}", ex.Message))
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return DialogResult.None
             End Try
         End Function
@@ -193,6 +203,7 @@ Namespace Classes
                 End If
                 oForm.ViewSeries = ViewSeries
                 oForm.ShowDialog()
+                oForm.Dispose()
             End If
         End Sub
     End Class
