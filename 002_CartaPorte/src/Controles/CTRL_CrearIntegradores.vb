@@ -336,7 +336,7 @@ Public Class CTRL_CrearIntegradores
                             Try
                                 ItemProcess = integrador
 
-                                If (Not integrador.Contains(operationKEy)) Then Continue For
+                                If (Not integrador.EndsWith(operationKEy, StringComparison.Ordinal)) Then Continue For
                                 ' For an existing integrator, the config is still loaded so that
                                 ' the Finally records its relation to this series.
                                 If (Me.IntegradorExists(integrador)) Then
@@ -358,7 +358,7 @@ Public Class CTRL_CrearIntegradores
                                            .Estatus = CartaPorteCore.General.CLS_Enumeradores.eStatusStepType.X
                                            }})
 
-                                    Select Case integrador.Replace(operationKEy, "")
+                                    Select Case integrador.Substring(0, integrador.Length - operationKEy.Length)
                                         Case "CP_PTP_ATF_NAC"
                                             integratorConfigInfo = cpATFBAL.getOrCreateIntegradorPropietarioTP_ATF_NAC(Book.Name, Serie, OperationType, SubsetInfo)
                                             Exit Select
