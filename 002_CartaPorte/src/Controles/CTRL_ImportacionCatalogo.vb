@@ -145,6 +145,7 @@ Public Class CTRL_ImportacionCatalogo
                                                                    CatalogosBAL.DescargarCatalogos(CallBack)
                                                                End Sub))
             Catch ex As Exception
+                bEnableEvents = True
                 MessageBox.Show(String.Format("DescargarCatalogos: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
 
