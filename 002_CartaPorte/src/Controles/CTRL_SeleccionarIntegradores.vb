@@ -184,7 +184,7 @@ Public Class CTRL_SeleccionarIntegradores
             For Each _node As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeListSeries.GetAllCheckedNodes()
                 If _node.CheckState = CheckState.Checked Then
                     ' Group nodes are skipped, so only series leaves map to rows.
-                    If _node.HasChildren Then Continue For
+                    If _node.HasChildren OrElse _node.ParentNode Is Nothing Then Continue For
 
                     ' Quotes are doubled for the DataTable filter syntax. With repeated captions
                     ' the first row wins.
