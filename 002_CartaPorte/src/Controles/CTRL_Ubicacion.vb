@@ -51,10 +51,13 @@ Public Class CTRL_Ubicacion
     End Property
 
     Private Sub CTRL_Ubicacion_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Any exception from setup is swallowed, and the control is shown as far as setup got.
+        ' Any exception from setup is shown, the layout update begun by setup is ended, and the
+        ' control is shown as far as setup got.
         Try
             SetupCapture()
-        Catch
+        Catch ex As Exception
+            LayoutControl1.EndUpdate()
+            MessageBox.Show(String.Format("CTRL_Ubicacion_Load: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
