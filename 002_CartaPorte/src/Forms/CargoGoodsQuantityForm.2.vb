@@ -88,6 +88,7 @@ Partial Public Class CargoGoodsQuantityForm
         Try
             Dim info = TryCast(CantidadTransportaGridView.GetFocusedRow,
                                CLS_CartaPorteMercancia_Info.CLS_CantidadTransporta_Info)
+            If info Is Nothing Then Return
 
             Using frm As New CantidadTransportaForm
                 frm.Ubicaciones = Ubicaciones
