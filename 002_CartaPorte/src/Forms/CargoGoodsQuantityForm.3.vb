@@ -302,7 +302,7 @@ Partial Public Class CargoGoodsQuantityForm
 			Return ds_helps.Tables(catalogo)
 		Else
 			Dim dt As DataTable = CartaPorteCore.BusinessLayer.CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-			ds_helps.Tables.Add(dt)
+			If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt)
 			Return dt
 		End If
 	End Function
