@@ -50,14 +50,15 @@ Public Class CartaPorteWizardForm
     End Sub
 
     ''' <summary>
-    ''' Only a valid form sets Valid here; an invalid form leaves Valid at the value it arrived
-    ''' with.
+    ''' A valid form sets Valid to True here; an invalid form sets it to False.
     ''' </summary>
     Private Sub WizardPageDatosEmpresa_PageValidating(sender As Object, e As WizardPageValidatingEventArgs) Handles WizardPageDatosEmpresa.PageValidating
         Try
             If e.Direction = Direction.Forward Then
                 If CtrL_DatosEmpresa1.FormIsValid Then
                     e.Valid = True
+                Else
+                    e.Valid = False
                 End If
             End If
         Catch ex As Exception
@@ -77,6 +78,7 @@ Public Class CartaPorteWizardForm
                 End If
             End If
         Catch ex As Exception
+            e.Valid = False
             MessageBox.Show("No existen CERTIFICADOS disponibles para generar CFD. Favor de revisar sus certificados.", "Atencion", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
@@ -250,7 +252,7 @@ Public Class CartaPorteWizardForm
                 If Integradores IsNot Nothing AndAlso Integradores.Count > 0 Then
                     Series = CTRL_SeleccionarIntegradores1.getSeries
                     ' Next, Back, Cancel and this button stay disabled until
-                    ' CtrL_CrearIntegradores1 raises OnFinish.
+                    ' CtrL_CrearIntegradores1 raises OnFinish or creation throws.
                     HideButtons(False)
                     ' The selection list and the progress list take turns in the same layout, so
                     ' only one is visible at a time.
@@ -268,6 +270,7 @@ Public Class CartaPorteWizardForm
                 Me.ProgresoLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             End If
         Catch ex As Exception
+            HideButtons(True)
             MessageBox.Show(String.Format("CrearIntegradorWizardButton_Click: {0}", ex.Message))
         End Try
 
