@@ -18,7 +18,7 @@ Public Class xFEC830010
             ' one.
             If MotivoCancelacionComboBoxEdit.SelectedIndex > 0 Then Return True
             If String.IsNullOrEmpty(UUIDTextEdit.Text.Trim) Then Throw New Exception("Debe ingresar el folio fiscal del comprobante.")
-            If Not System.Text.RegularExpressions.Regex.IsMatch(UUIDTextEdit.Text.Trim, "[a-f0-9A-F]{8}-[a-f0-9A-F]{4}-[a-f0-9A-F]{4}-[a-f0-9A-F]{4}-[a-f0-9A-F]{12}") Then Throw New Exception("La estructura del folio fiscal no es válido.")
+            If Not System.Text.RegularExpressions.Regex.IsMatch(UUIDTextEdit.Text.Trim, "\A[a-f0-9A-F]{8}-[a-f0-9A-F]{4}-[a-f0-9A-F]{4}-[a-f0-9A-F]{4}-[a-f0-9A-F]{12}\z") Then Throw New Exception("La estructura del folio fiscal no es válido.")
             Return True
         Catch ex As Exception
             Throw New Exception(String.Format("FormIsValid: {0}", ex.Message))
