@@ -908,6 +908,7 @@ Namespace Classes
                     x_mailrules.Show()
                 Else
                     x_mailrules.ShowDialog()
+                    x_mailrules.Dispose()
                 End If
             Catch ex As Exception
                 MessageBox.Show("PerformReglasPlantillasCorreo: " + ex.Message, "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -925,6 +926,7 @@ Namespace Classes
                     x_print_template.Show()
                 Else
                     x_print_template.ShowDialog()
+                    x_print_template.Dispose()
                 End If
             Catch ex As Exception
                 MessageBox.Show("PerformMenuFormatoImpresionClick: " + ex.Message, "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -942,6 +944,7 @@ Namespace Classes
                     x_print_rule.Show()
                 Else
                     x_print_rule.ShowDialog()
+                    x_print_rule.Dispose()
                 End If
             Catch ex As Exception
                 MessageBox.Show("PerformReglasDeImpresionClick: " + ex.Message, "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
