@@ -560,7 +560,7 @@ Partial Public Class CartaPorteForm
 
                                     ' A cancelled invoice is marked as cancelled in Guardata
                                     ' only when StartImportation reported no errors for it.
-                                    If (hshErrores Is Nothing OrElse hshErrores.Keys.Count = 0) AndAlso CBool((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("IsCancelledSAT")) Then
+                                    If (hshErrores Is Nothing OrElse hshErrores.Keys.Count = 0) AndAlso Not IsDBNull((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("IsCancelledSAT")) AndAlso CBool((TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("IsCancelledSAT")) Then
                                         Dim uuidComprobante As String = (TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView))("UUID").ToString
                                         Dim FComprobanteBAL As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_ComprobanteBAL
                                         Dim FComprobante As New LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_ComprobanteInfo
