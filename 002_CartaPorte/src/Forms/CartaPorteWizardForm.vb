@@ -115,6 +115,7 @@ Public Class CartaPorteWizardForm
                 End If
             End If
         Catch ex As Exception
+            e.Valid = False
             MessageBox.Show(String.Format("WizardPageSeriesFolios_PageValidating: {0}", ex.Message), "Atencion", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
