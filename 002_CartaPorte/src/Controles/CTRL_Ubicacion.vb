@@ -480,8 +480,8 @@ Public Class CTRL_Ubicacion
             ds_helps = New DataSet("Ayudas")
         End If
         ' A filtered request always drops the cached table and reloads it, because a filter
-        ' narrows the rows. An unfiltered request returns whatever table is cached under that
-        ' catalog name, including one last loaded with a filter.
+        ' narrows the rows, and does not cache it. An unfiltered request returns the whole table
+        ' cached under that catalog name.
         If ds_helps.Tables.Contains(catalogo) AndAlso String.IsNullOrWhiteSpace(filter) = False Then
             ds_helps.Tables.Remove(catalogo)
         End If
@@ -489,7 +489,7 @@ Public Class CTRL_Ubicacion
             Return ds_helps.Tables(catalogo)
         Else
             Dim dt_temp As DataTable = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(dt_temp)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt_temp)
             Return dt_temp
         End If
     End Function

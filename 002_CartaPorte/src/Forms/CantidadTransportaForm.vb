@@ -338,8 +338,8 @@ Public Class CantidadTransportaForm
             Me.ds_helps = New DataSet("Ayudas")
         End If
 
-        ' A non-blank filter discards the cached catalog table and reloads it filtered. A blank
-        ' filter reuses whatever table is cached under that name.
+        ' A non-blank filter discards the cached catalog table and reloads it filtered, without
+        ' caching it. A blank filter reuses the whole table cached under that name.
         If Me.ds_helps.Tables.Contains(catalogo) AndAlso Not String.IsNullOrWhiteSpace(filter) Then
             Me.ds_helps.Tables.Remove(catalogo)
         End If
@@ -348,7 +348,7 @@ Public Class CantidadTransportaForm
             result = Me.ds_helps.Tables(catalogo)
         Else
             Dim dt As DataTable = CartaPorteCore.BusinessLayer.CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            Me.ds_helps.Tables.Add(dt)
+            If String.IsNullOrWhiteSpace(filter) Then Me.ds_helps.Tables.Add(dt)
             result = dt
         End If
 

@@ -334,7 +334,7 @@ Public Class CarroForm
         Else
 
             Dim dt = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(dt)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt)
 
             Return dt
 

@@ -125,14 +125,13 @@ Namespace Forms
 
         Private Function GetHelpTable(ByVal catalogo As String, ByVal filter As String) As DataTable
             If ds_helps Is Nothing Then ds_helps = New DataSet("Ayudas")
-            ' A non-blank filter always forces a fresh query for that catalog. Its result then
-            ' replaces the cached table under the same catalog key, and later calls without a
-            ' filter reuse it.
+            ' A non-blank filter always forces a fresh query for that catalog. Its result is not
+            ' cached, so later calls without a filter load the whole catalog again.
             If ds_helps.Tables.Contains(catalogo) AndAlso Not String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Remove(catalogo) 'Catalogo unidad de medida debe depender de producto y servicio
             If ds_helps.Tables.Contains(catalogo) Then Return ds_helps.Tables.Item(catalogo)
 
             Dim dt_help = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(dt_help)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt_help)
             Return dt_help
         End Function
 #End Region

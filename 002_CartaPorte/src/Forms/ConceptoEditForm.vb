@@ -320,8 +320,8 @@ Public Class ConceptoEditForm
             ds_helps = New DataSet("Ayudas")
         End If
 
-        ' A non-blank filter drops the cached table so it is reloaded with that filter. Unfiltered
-        ' calls reuse whatever table is cached under the catalog name.
+        ' A non-blank filter drops the cached table so it is reloaded with that filter, and not
+        ' cached. Unfiltered calls reuse the whole table cached under the catalog name.
         If ds_helps.Tables.Contains(catalogo) AndAlso Not String.IsNullOrWhiteSpace(filter) Then
             ds_helps.Tables.Remove(catalogo)
         End If
@@ -330,7 +330,7 @@ Public Class ConceptoEditForm
             Return ds_helps.Tables(catalogo)
         Else
             Dim tb As DataTable = CartaPorteCore.BusinessLayer.CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(tb)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(tb)
 
             Return tb
         End If

@@ -239,7 +239,7 @@ Namespace Forms
                 Return ds_helps.Tables(catalogo)
             Else
                 Dim dataSource As DataTable = BusinessLayer.CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-                ds_helps.Tables.Add(dataSource)
+                If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dataSource)
                 Return dataSource
             End If
 

@@ -273,8 +273,8 @@ Public Class ContenedorEditForm
         End If
 
         ' A non-blank filter drops the cached table, so the filtered fetch below replaces it. That
-        ' filtered table then stays cached under the catalogue name, and later calls with an empty
-        ' filter return it as it is.
+        ' filtered table is not cached, so later calls with an empty filter load the whole
+        ' catalogue again.
         If ds_helps.Tables.Contains(catalogo) AndAlso Not String.IsNullOrWhiteSpace(filter) Then
             ds_helps.Tables.Remove(catalogo)
         End If
@@ -292,7 +292,7 @@ Public Class ContenedorEditForm
         Dim tb As DataTable = CartaPorteCore.BusinessLayer.CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
         ' The cache lookups above match on the catalogue name, so this table is found again only
         ' if its TableName equals catalogo.
-        ds_helps.Tables.Add(tb)
+        If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(tb)
 
         Return tb
     End Function

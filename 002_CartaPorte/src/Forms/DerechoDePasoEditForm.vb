@@ -208,7 +208,7 @@ Public Class DerechoDePasoEditForm
             Return ds_helps.Tables.Item(catalogo)
         Else
             Dim dt As DataTable = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(dt)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt)
 
             Return dt
         End If

@@ -493,7 +493,7 @@ Public Class InvolvedPartyForm
             Return ds_helps.Tables(catalogo)
         Else
             Dim dt As DataTable = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(dt)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(dt)
             Return dt
         End If
     End Function

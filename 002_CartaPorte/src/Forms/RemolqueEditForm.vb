@@ -264,7 +264,7 @@ Public Class RemolqueEditForm
             Return ds_helps.Tables(catalogo)
         Else
             Dim tabla As DataTable = CLS_Catalogos_BAL.GetSimpleHelpTable(catalogo, filter)
-            ds_helps.Tables.Add(tabla)
+            If String.IsNullOrWhiteSpace(filter) Then ds_helps.Tables.Add(tabla)
             Return tabla
         End If
 
