@@ -24,10 +24,12 @@ Public Class CancelReasonDialogTests
             Assert.Contains("Debe ingresar el folio fiscal del comprobante.", texts.Single())
             Assert.Equal(DialogResult.None, dialog.DialogResult)
 
-            folioEdit.Text = "5FB2822E-396D-4725"
-            texts = Answering(Sub() Click(dialog, "Aceptar"))
-            Assert.Contains("La estructura del folio fiscal no es válido.", texts.Single())
-            Assert.Equal(DialogResult.None, dialog.DialogResult)
+            For Each malformed In {"5FB2822E-396D-4725", Folio & "0"}
+                folioEdit.Text = malformed
+                texts = Answering(Sub() Click(dialog, "Aceptar"))
+                Assert.Contains("La estructura del folio fiscal no es válido.", texts.Single())
+                Assert.Equal(DialogResult.None, dialog.DialogResult)
+            Next
 
             folioEdit.Text = Folio
             Assert.Empty(Answering(Sub() Click(dialog, "Aceptar")))

@@ -170,12 +170,12 @@ Public Class IssuedDocumentsTests
     Public Sub ReenviarMailsTheXmlToTheAddressInTheGrid()
         Using New FreshDatabase()
             Prepare()
-            Issue(1)
+            Issue(2)
             ' The pickup folder: App.config names no MailPickupFolder, so "Mail" beside the program.
             Dim pickup = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mail")
             Directory.CreateDirectory(pickup)
             Dim before = Directory.GetFiles(pickup)
-            Dim uuid As String = Nothing
+            Dim uuid As String = Nothing, sent As String = Nothing
             Dim texts = List(
                 Sub(window)
                     ' The address as the user corrects it in the grid.
@@ -183,10 +183,16 @@ Public Class IssuedDocumentsTests
                     uuid = CStr(Row(window, 1).Cells("UUIDGridColumn").Value)
                     Mark(window, 1)
                     Click(window, "Reenviar")
+                    sent = Directory.GetFiles(pickup).Except(before).Single()
+                    ' A document without an address is not sent, even when the one after it is.
+                    Row(window, 2).Cells("GridColumnEmail").Value = ""
+                    Mark(window, 2, 1)
+                    Click(window, "Reenviar")
                 End Sub)
-            Assert.Equal({"¿Desea enviar la(s) [1] factura(s) seleccionada(s)?", "Proceso de envío terminado correctamente."}, texts)
+            Assert.Equal({"¿Desea enviar la(s) [1] factura(s) seleccionada(s)?", "Proceso de envío terminado correctamente.",
+                          "¿Desea enviar la(s) [2] factura(s) seleccionada(s)?", "Proceso de envío con errores."}, texts)
             ' The message as written, its quoted-printable attachment decoded.
-            Dim mail = Text.RegularExpressions.Regex.Replace(File.ReadAllText(Directory.GetFiles(pickup).Except(before).Single()), "=\r?\n", "").Replace("=3D", "=")
+            Dim mail = Text.RegularExpressions.Regex.Replace(File.ReadAllText(sent), "=\r?\n", "").Replace("=3D", "=")
             Assert.Contains("To: otro@ejemplo.example", mail)
             Assert.Contains("attachment; filename=A1.xml", mail)
             Assert.Contains(String.Format("UUID=""{0}""", uuid), mail)

@@ -276,6 +276,8 @@ Public Class SetupJobsTests
                 Sub(w)
                     Click(w, "Crear")
                     Tick(Find(Of Control)(w, "TreeListCapturas"), "Propietario", "Transporte Propio", "Prefactura Autotransp. Federal")
+                    ' There is no income series: its group, ticked too, is empty and adds nothing.
+                    Tick(Find(Of Control)(w, "TreeListSeries"), "Serie Ingreso")
                     Tick(Find(Of Control)(w, "TreeListSeries"), "Serie Traslado", "CP")
                     Click(w, "Crear")
                     ' "Crear" turns into "Ocultar" once the background creation has ended.
