@@ -3,7 +3,7 @@
 # Uses the display in DISPLAY, or Xvfb where there is none. Builds first when needed.
 set -eu
 cd "$(dirname "$0")"
-exe=002_CartaPorte/src/bin/Debug/CartaPorte.exe
+exe=CartaPorte/src/bin/Debug/CartaPorte.exe
 [ -f "$exe" ] || dotnet build CartaPorte.sln -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all LANG=es_MX.UTF-8
 cd "$(dirname "$exe")"

@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Imports LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms.Forms
 Imports Xunit
 
-''' <summary>The cancellation-reason dialog (part 003).</summary>
+''' <summary>The cancellation-reason dialog (LORVAVEXMINETRASatelitesDalvatix).</summary>
 Public Class CancelReasonDialogTests
 
     Private Const Folio As String = "5FB2822E-396D-4725-8521-CDC4BDD20CCF"
