@@ -34,7 +34,7 @@ Partial Public Class CartaPorteForm
             bEnableEvents = False
             Cursor = Cursors.WaitCursor
 
-            Dim Seriepolizamail As Integer
+            Dim FolioPrefactura As Integer
 
             ' Holds Date.MinValue until the original invoice's date is loaded.
             Dim FechaRefacturacion As Date = Nothing
@@ -105,19 +105,16 @@ Partial Public Class CartaPorteForm
                 For i As Integer = 0 To TotalRegistros - 1
                     Dim ComprobanteId As Integer = CType(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView)("num_doc")
                     Dim BookId As Integer = CType(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView)("BookId")
-                    Dim Total As Double = Convert.ToDouble(CDec(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("Total").ToString))
-                    Dim Saldo As Double = Convert.ToDouble(CDec(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("Saldo").ToString))
-                    ' MoneyTotal holds the UUID column, MoneySaldo the FolioSeries column and
-                    ' VigenciaDate the FolioNumber column. The calls below rely on these
-                    ' contents, not on the names.
-                    Dim MoneyTotal As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("UUID").ToString
-                    Dim MoneySaldo As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("FolioSeries").ToString
-                    Dim VigenciaDate As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("FolioNumber").ToString
+                    Dim Total As Double = CDbl(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("Total"))
+                    Dim Saldo As Double = CDbl(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("Saldo"))
+                    Dim UUID As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("UUID").ToString
+                    Dim FolioSeries As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("FolioSeries").ToString
+                    Dim FolioNumber As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("FolioNumber").ToString
                     ' Read from the grid row before the cancel call. The receipt step below
                     ' uses this value.
-                    Dim IsCanceleldSAT As Boolean = Not IsDBNull(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT")) AndAlso CBool(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT"))
+                    Dim IsCancelledSAT As Boolean = Not IsDBNull(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT")) AndAlso CBool(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT"))
 
-                    Dim IsEncancelled As Boolean = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelled")
+                    Dim IsCancelled As Boolean = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelled")
 
                     oComprobante.Id = ComprobanteId
                     oComprobante.ComprobanteBookId = BookId
@@ -125,7 +122,7 @@ Partial Public Class CartaPorteForm
                     ' original date passed to the copy step.
                     oComprobante = oComprobanteBal.GetComprobante(oComprobante)
                     FechaRefacturacion = oComprobante.InvoiceDate
-                    cSerie = cSerieBal.GetSeriesBySerie(MoneySaldo)
+                    cSerie = cSerieBal.GetSeriesBySerie(FolioSeries)
 
                     Dim cTipoComprobanteBAL As New LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_TipoComprobanteBAL
                     Dim cTipoComprobanteInfo As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_TipoComprobanteInfo
@@ -144,7 +141,7 @@ Partial Public Class CartaPorteForm
                     ' other configured version, or a comprobante whose Version is not "3.3",
                     ' the iteration ends without changing anything.
                     If gGeneralConfig.CFDVersion = CLS_GeneralConfigInfo.eCFDVersion.CFDiVer33 And oComprobante.Version = "3.3" Then
-                        If IsEncancelled Then
+                        If IsCancelled Then
                             MessageBox.Show("Solo pueden refacturarse facturas no canceladas.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
                         End If
@@ -189,7 +186,7 @@ Partial Public Class CartaPorteForm
 
                             Try
 
-                                Dim oWebServiceErrors As Hashtable = cIoxml2Guardata.StartCancelacion(MoneyTotal, nProjectConection2GuardataModule, SplashScreenManager1, "Clientes", nResult)
+                                Dim oWebServiceErrors As Hashtable = cIoxml2Guardata.StartCancelacion(UUID, nProjectConection2GuardataModule, SplashScreenManager1, "Clientes", nResult)
 
                                 ' Only the first error key is thrown. The Catch below shows it
                                 ' and the process goes on, so a failed archive cancellation
@@ -216,7 +213,7 @@ Partial Public Class CartaPorteForm
                         Dim cResult As String = Nothing
 
                         If CanCFD Then
-                            cResult = cOperacionBal.GetOperacionByFolioNumber(cSerie, VigenciaDate)
+                            cResult = cOperacionBal.GetOperacionByFolioNumber(cSerie, FolioNumber)
                             ' Cancellation entries are posted only when the cancel succeeded,
                             ' automatic posting is on, and the operation lookup by folio
                             ' returns something other than empty or "0".
@@ -226,11 +223,10 @@ Partial Public Class CartaPorteForm
                                 If gGeneralConfig.idCxCProcesoDeContabilizacion = 0 Then
                                     Dim StrPolizas As String = ""
                                     Dim cls_Contabiliza As New CLS_ContabilizaBAL
-                                    Dim Serie As String = cSerie.BookId
-                                    ' VigenciaDate is converted to Integer here. A folio text
+                                    ' FolioNumber is converted to Integer here. A folio text
                                     ' that is not numeric throws and ends the process in the
                                     ' outer handler.
-                                    Dim Folio As Integer = VigenciaDate
+                                    Dim Folio As Integer = FolioNumber
 
                                     Dim oPoliza As CLS_Book_Document = cls_Contabiliza.ObtenInfoFACTURA(cSerie.Serie, Folio)
 
@@ -252,8 +248,7 @@ Partial Public Class CartaPorteForm
                                         Case 2
                                             Dim StrPolizas As String = ""
                                             Dim cls_Contabiliza As New DorlaTix.CLS_ContabilizaBAL
-                                            Dim Serie As String = cSerie.BookId
-                                            Dim Folio As Integer = VigenciaDate
+                                            Dim Folio As Integer = FolioNumber
 
                                             Dim oPoliza As CLS_Book_Document = cls_Contabiliza.ObtenInfoFACTURA(cSerie.Serie, Folio)
 
@@ -275,7 +270,7 @@ Partial Public Class CartaPorteForm
                         ' True when the row was read, automatic sending switched on, and a
                         ' stored cancellation receipt on the record.
                         If Not IsDBNull(CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView)("IsCancelledSAT")) Then 'cfdiVersion 3.3 0=No cancelado 1=cancelado
-                            If IsCanceleldSAT Then
+                            If IsCancelledSAT Then
                                 If gGeneralConfig.IsAutoSendAcuse Then
                                     If Not oComprobante Is Nothing Then
                                         If oComprobante.Id > 0 Then
@@ -304,7 +299,7 @@ Partial Public Class CartaPorteForm
                         ' The copy receives the original's id, book, series, UUID and invoice
                         ' date, plus relation code "04". The returned folio identifies the
                         ' copied draft and is used to load it for stamping.
-                        Seriepolizamail = InvoiceFunctions.CopyOperationRefacturacion(TotalRegistros, ComprobanteId, BookId, MoneySaldo, "04", MoneyTotal, FechaRefacturacion)
+                        FolioPrefactura = InvoiceFunctions.CopyOperationRefacturacion(TotalRegistros, ComprobanteId, BookId, FolioSeries, "04", UUID, FechaRefacturacion)
 
                         SplashScreenManager1.SetWaitFormDescription("Timbrando prefactura copiada de la factura seleccionada...")
                         SetProgramMessage("Intentando timbrar la prefactura de la factura seleccionada...")
@@ -369,7 +364,7 @@ Partial Public Class CartaPorteForm
 
                                 ' Loads the copied draft from the original's series using the
                                 ' folio returned by the copy.
-                                cOperacion = cOperacionBal.GetOperacion(cSerie, Seriepolizamail)
+                                cOperacion = cOperacionBal.GetOperacion(cSerie, FolioPrefactura)
                                 ' Both dates get the current time, which is what places the
                                 ' new invoice in the current month.
                                 cOperacion.InvoiceDate = PostedDate
@@ -416,7 +411,7 @@ Partial Public Class CartaPorteForm
                                     If gGeneralConfig.idCxCProcesoDeContabilizacion = 0 Then
                                         If String.IsNullOrEmpty(oCliente.CveCtaContable) AndAlso gGeneralConfig.CFDVersion = CLS_GeneralConfigInfo.eCFDVersion.CFDiVer33 Then
                                             If CxCContabilizaAutomatica Then
-                                                MessageBox.Show("El Cliente " & oCliente.RFC & " no Tiene una CveCtaContable. Prefactura: " & MoneySaldo & Seriepolizamail, "Clientes", MessageBoxButtons.OK)
+                                                MessageBox.Show("El Cliente " & oCliente.RFC & " no Tiene una CveCtaContable. Prefactura: " & FolioSeries & FolioPrefactura, "Clientes", MessageBoxButtons.OK)
                                                 Continue For
                                             End If
                                         End If
@@ -456,7 +451,7 @@ Partial Public Class CartaPorteForm
                                         oCliente = cls_Contabiliza.GetClient(cOperacion.Receptor.Rfc, cOperacion.Receptor.NombreComercial)
 
                                         If oCliente Is Nothing Then
-                                            MessageBox.Show("El Cliente RFC[" & cOperacion.Receptor.Rfc & "], Nombre comercial [" & cOperacion.Receptor.NombreComercial & "] no existe en Catálogo de Clientes. Prefactura: " & MoneySaldo & Seriepolizamail, "Clientes", MessageBoxButtons.OK)
+                                            MessageBox.Show("El Cliente RFC[" & cOperacion.Receptor.Rfc & "], Nombre comercial [" & cOperacion.Receptor.NombreComercial & "] no existe en Catálogo de Clientes. Prefactura: " & FolioSeries & FolioPrefactura, "Clientes", MessageBoxButtons.OK)
                                             Continue For
                                         End If
 
@@ -466,7 +461,7 @@ Partial Public Class CartaPorteForm
                                         If cOperacion.Moneda = "MXN" Then
                                             If String.IsNullOrEmpty(oCliente.CveCtaContable) AndAlso gGeneralConfig.CFDVersion = CLS_GeneralConfigInfo.eCFDVersion.CFDiVer33 Then
                                                 If CxCContabilizaAutomatica Then
-                                                    MessageBox.Show("El Cliente " & oCliente.RFC & " no Tiene una CveCtaContable. Prefactura: " & MoneySaldo & Seriepolizamail, "Clientes", MessageBoxButtons.OK)
+                                                    MessageBox.Show("El Cliente " & oCliente.RFC & " no Tiene una CveCtaContable. Prefactura: " & FolioSeries & FolioPrefactura, "Clientes", MessageBoxButtons.OK)
                                                     Continue For
                                                 End If
                                             End If
@@ -475,7 +470,7 @@ Partial Public Class CartaPorteForm
                                         If cOperacion.Moneda = "USD" Then
                                             Dim strCuentasConfiguradas As String = cls_Contabiliza.ValidaCuentasConfiguradasDolares(oCliente.RFC, oCliente.NombreComercial)
                                             If Not String.IsNullOrEmpty(strCuentasConfiguradas) Then
-                                                MessageBox.Show("Factura en Dólares. " & strCuentasConfiguradas & " Cliente RFC: " & oCliente.RFC & " Prefactura: " & MoneySaldo & Seriepolizamail, "Clientes", MessageBoxButtons.OK)
+                                                MessageBox.Show("Factura en Dólares. " & strCuentasConfiguradas & " Cliente RFC: " & oCliente.RFC & " Prefactura: " & FolioSeries & FolioPrefactura, "Clientes", MessageBoxButtons.OK)
                                                 Continue For
                                             End If
                                         End If
@@ -487,7 +482,7 @@ Partial Public Class CartaPorteForm
                                             Dim strClaveProd As String = cOperacion.Detalle.Item(n).Identificacion.ToString.Trim
                                             Dim strProductosMsg As String = cls_Contabiliza.ValidaProductosSin2cuentas(strClaveProd)
                                             If Not String.IsNullOrEmpty(strProductosMsg) Then
-                                                strMsgP = strMsgP & "Producto: " & strClaveProd & ". " & strProductosMsg & " Prefactura: " & MoneySaldo & Seriepolizamail & vbCrLf
+                                                strMsgP = strMsgP & "Producto: " & strClaveProd & ". " & strProductosMsg & " Prefactura: " & FolioSeries & FolioPrefactura & vbCrLf
                                             End If
                                         Next
 
@@ -536,15 +531,15 @@ Partial Public Class CartaPorteForm
                                                         ' cancel and copy steps above have already run by
                                                         ' then.
                                                         Dim pago As DialogResult = MessageBox.Show("Se ha seleccionado el método de pago 'PUE', se generará la FACTURA junto con el PAGO SIN TIMBRAR, ¿Desea continuar?", "Pago", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                                                        cOperacion.GenPago = IIf(pago = DialogResult.Yes, True, False)
+                                                        cOperacion.GenPago = (pago = DialogResult.Yes)
                                                         If pago = DialogResult.Yes Then
                                                             ' A draft without a payment account gets one from
                                                             ' the bank-account picker.
                                                             If String.IsNullOrEmpty(cOperacion.CveCtaContablePago) Then
-                                                                Dim Moneda As New DevExpress.XtraEditors.ButtonEdit
-                                                                oRecepcionPagos.AyudaCuentasPago(Moneda)
-                                                                If Moneda.EditValue IsNot Nothing Then
-                                                                    cOperacion.CveCtaContablePago = Moneda.EditValue
+                                                                Dim CuentaPagoButtonEdit As New DevExpress.XtraEditors.ButtonEdit
+                                                                oRecepcionPagos.AyudaCuentasPago(CuentaPagoButtonEdit)
+                                                                If CuentaPagoButtonEdit.EditValue IsNot Nothing Then
+                                                                    cOperacion.CveCtaContablePago = CuentaPagoButtonEdit.EditValue
                                                                 Else
                                                                     MessageBox.Show("Debe seleccionar una cuenta de banco para el pago.")
                                                                     Exit Sub
@@ -610,7 +605,6 @@ Partial Public Class CartaPorteForm
                                                 If gGeneralConfig.idCxCProcesoDeContabilizacion = 0 Then
                                                     Dim Polizas As String = ""
                                                     Dim cls_Contabiliza As New CLS_ContabilizaBAL
-                                                    Dim Serie As String = cSerie.BookId
                                                     Dim Folio As String = cOperacion.FolioNumber
 
                                                     Dim oPoliza As CLS_Book_Document = cls_Contabiliza.ObtenInfoFACTURA(cSerie.Serie, Folio)
@@ -625,7 +619,6 @@ Partial Public Class CartaPorteForm
                                                         Case 2
                                                             Dim Polizas As String = ""
                                                             Dim cls_Contabiliza As New DorlaTix.CLS_ContabilizaBAL
-                                                            Dim Serie As String = cSerie.BookId
                                                             Dim Folio As Integer = cOperacion.FolioNumber
 
                                                             Dim oPoliza As CLS_Book_Document = cls_Contabiliza.ObtenInfoFACTURA(cSerie.Serie, Folio)
@@ -667,7 +660,6 @@ Partial Public Class CartaPorteForm
                                                     If CxCContabilizaAutomatica AndAlso Not oComprobanteNota Is Nothing Then
                                                         Dim PolizasM As String = ""
                                                         Dim cls_ContabilizaM As New CLS_ContabilizaBAL
-                                                        Dim SerieM As String = cOperacionNotaCreditoAnticipo.Serie.BookId
                                                         Dim FolioM As Integer = cOperacionNotaCreditoAnticipo.FolioNumber
 
                                                         Dim oPolizaM As CLS_Book_Document = cls_ContabilizaM.ObtenInfoFACTURA(cOperacionNotaCreditoAnticipo.Serie.Serie, FolioM)
@@ -678,7 +670,7 @@ Partial Public Class CartaPorteForm
                                             End If
                                         End With
                                     Else
-                                        MessageBox.Show("El Producto " & CveProducto & vbCrLf & " no tiene Configurado una CveCtaContable. Pre-Factura: " & MoneySaldo & Seriepolizamail, "Productos", MessageBoxButtons.OK)
+                                        MessageBox.Show("El Producto " & CveProducto & vbCrLf & " no tiene Configurado una CveCtaContable. Pre-Factura: " & FolioSeries & FolioPrefactura, "Productos", MessageBoxButtons.OK)
                                     End If
                                 End If
                             Next
