@@ -37,8 +37,8 @@ Partial Public Class CartaPorteForm
                     If MessageBox.Show(String.Format("¿Desea enviar al proyecto de Dalvatix la(s) [{0}] factura(s) seleccionada(s)?", TempGridCheckMarksSelection.SelectedCount), "Seleccione una opción", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         Dim InvoicesErrors As New System.Text.StringBuilder
-                        Dim InvoicesSucceders As Integer = 0
-                        Dim InvoicesFailders As Integer = 0
+                        Dim InvoicesSucceeded As Integer = 0
+                        Dim InvoicesFailed As Integer = 0
                         Dim importInvoicesResult As Integer = 0
 
                         Try
@@ -47,7 +47,7 @@ Partial Public Class CartaPorteForm
 
                             Dim fInterfaseDalvatix As New CartaPorteCore.BusinessLayer.CLS_InterfaseDalvatix_BAL
                             Dim UUID As String = String.Empty
-                            Dim FolioSerieFloat As String = String.Empty
+                            Dim FolioSeries As String = String.Empty
 
                             Dim FolioNumber As Integer
 
@@ -62,13 +62,13 @@ Partial Public Class CartaPorteForm
                                     ' first, so a row that fails before they are read shows
                                     ' them empty.
                                     UUID = String.Empty
-                                    FolioSerieFloat = String.Empty
+                                    FolioSeries = String.Empty
                                     FolioNumber = 0
                                     Dim SelectedRow As DataRowView = TryCast(TempGridCheckMarksSelection.GetSelectedRow(iRow), DataRowView)
                                     Dim BookId As Integer = CInt(SelectedRow("BookId"))
                                     Dim NumDoc As Integer = CInt(SelectedRow("NUM_DOC"))
                                     UUID = CStr(SelectedRow("UUID"))
-                                    FolioSerieFloat = CStr(SelectedRow("FolioSeries"))
+                                    FolioSeries = CStr(SelectedRow("FolioSeries"))
                                     FolioNumber = CInt(SelectedRow("FolioNumber"))
 
                                     importInvoicesResult = fInterfaseDalvatix.ImportInvoiceToDalvatix(BookId, NumDoc)
@@ -82,7 +82,7 @@ Partial Public Class CartaPorteForm
 
                                     Else
 
-                                        InvoicesSucceders = InvoicesSucceders + 1
+                                        InvoicesSucceeded = InvoicesSucceeded + 1
 
                                     End If
 
@@ -91,8 +91,8 @@ Partial Public Class CartaPorteForm
                                     ' Series and number are joined with no separator, e.g.
                                     ' series "A" and number 15 print as [A15]. AppendLine plus
                                     ' NewLine leaves a blank line between entries.
-                                    InvoicesErrors.AppendLine(String.Format("Fallo de envio en la factura [{0}{1}] [UUID:{2}] Error:{3}{4}", FolioSerieFloat, FolioNumber, UUID, ex.Message, System.Environment.NewLine))
-                                    InvoicesFailders = InvoicesFailders + 1
+                                    InvoicesErrors.AppendLine(String.Format("Fallo de envio en la factura [{0}{1}] [UUID:{2}] Error:{3}{4}", FolioSeries, FolioNumber, UUID, ex.Message, System.Environment.NewLine))
+                                    InvoicesFailed = InvoicesFailed + 1
 
                                 End Try
 
@@ -109,14 +109,14 @@ Partial Public Class CartaPorteForm
 
 
                         Dim strMsgFail As String = ""
-                        If InvoicesFailders > 0 Then
-                            strMsgFail = String.Format(" {0} facturas No pudieron ser enviadas.", InvoicesFailders)
+                        If InvoicesFailed > 0 Then
+                            strMsgFail = String.Format(" {0} facturas No pudieron ser enviadas.", InvoicesFailed)
                         End If
 
                         ' Put first so the totals head the list. For example, 3 sent and 1
                         ' failed gives "3 facturas enviadas correctamente. 1 facturas No
                         ' pudieron ser enviadas." followed by a blank line.
-                        InvoicesErrors.Insert(0, String.Format("{0} facturas enviadas correctamente.{1}", InvoicesSucceders, strMsgFail) & System.Environment.NewLine & System.Environment.NewLine)
+                        InvoicesErrors.Insert(0, String.Format("{0} facturas enviadas correctamente.{1}", InvoicesSucceeded, strMsgFail) & System.Environment.NewLine & System.Environment.NewLine)
 
                         Using xForm As New CartaPorte.Forms.xCPE610010
 
@@ -353,12 +353,12 @@ Partial Public Class CartaPorteForm
     Private Sub SetCxcColumns()
         Try
 
-            Dim BookIncomes As String = "eConfigGral"
+            Dim ConfigBookName As String = "eConfigGral"
             Dim fBookBAL As New LORVAVEX.MINETRA.CoreFoundation.eBOOK.BusinessLayer.CLS_Book
-            Dim fBookInfoSales As LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.InternalBooks.CLS_BookInfo = fBookBAL.GetBook(BookIncomes)
+            Dim fConfigBookInfo As LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.InternalBooks.CLS_BookInfo = fBookBAL.GetBook(ConfigBookName)
             ' The two columns are hidden only when the eConfigGral book is missing. Otherwise
             ' their visibility is left as it is.
-            If fBookInfoSales Is Nothing Then
+            If fConfigBookInfo Is Nothing Then
                 GridColumnCxcFolioPoliza.Visible = False
                 GridColumnCxcFolioPolizaCanc.Visible = False
             End If
@@ -405,7 +405,7 @@ Partial Public Class CartaPorteForm
 
             Dim SendGuardata As New Business.CLS_IoXMLBAL.CLS_Interface2GuardataCore
             Dim fInterface As New LORVAVEX.MINETRA.Satelites.Dalvatix.eFacturasWinForms.CLS_Interface2Guardata
-            Dim lRowError As Integer = 0
+            Dim lRowSuccess As Integer = 0
 
             Try
 
@@ -439,10 +439,10 @@ Partial Public Class CartaPorteForm
                 Else
                     If ComprobanteInfo.isCancelledSAT Then
 
-                        fInterface.StartCancelacion(ComprobanteInfo.UUID, strCnnGuardata, SplashScreenManager1, "Proveedores", lRowError)
+                        fInterface.StartCancelacion(ComprobanteInfo.UUID, strCnnGuardata, SplashScreenManager1, "Proveedores", lRowSuccess)
                         CanceladoEnGuardata = True
                     Else
-                        fInterface.StartImportation(ComprobanteInfo.UUID, strCnnGuardata, SplashScreenManager1, "Proveedores", lRowError)
+                        fInterface.StartImportation(ComprobanteInfo.UUID, strCnnGuardata, SplashScreenManager1, "Proveedores", lRowSuccess)
                         CanceladoEnGuardata = False
                     End If
 
@@ -465,7 +465,7 @@ Partial Public Class CartaPorteForm
 
         Try
 
-            Using fconsultacfdersebusiness As New LORVAVEX.MINETRA.Satelites.Dalvatix.ConsultaCFDI.ConsultaCFDIServiceClient
+            Using consultaCfdiClient As New LORVAVEX.MINETRA.Satelites.Dalvatix.ConsultaCFDI.ConsultaCFDIServiceClient
 
                 ' An & inside the RFC is written as &amp; so it is not read as the separator
                 ' between the expression's parameters.
@@ -474,10 +474,10 @@ Partial Public Class CartaPorteForm
                 ' Six decimals, e.g. a total of 1234.5 becomes 1234.500000. The decimal
                 ' separator follows the current culture.
                 Dim tt As String = Convert.ToDecimal(ComprobanteInfo.Total).ToString("F6")
-                Dim uuid As String = ComprobanteInfo.UUID.ToString.Trim
+                Dim uuid As String = ComprobanteInfo.UUID.Trim
 
                 Dim onlineStatusExpresion As String = String.Format("?re={0}&rr={1}&tt={2}&id={3}", re, rr, tt, uuid)
-                Dim fAcuse As LORVAVEX.MINETRA.Satelites.Dalvatix.ConsultaCFDI.Acuse = fconsultacfdersebusiness.Consulta(onlineStatusExpresion)
+                Dim fAcuse As LORVAVEX.MINETRA.Satelites.Dalvatix.ConsultaCFDI.Acuse = consultaCfdiClient.Consulta(onlineStatusExpresion)
 
 
                 If fAcuse IsNot Nothing Then
