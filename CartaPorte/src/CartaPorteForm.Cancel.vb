@@ -21,11 +21,11 @@ Partial Public Class CartaPorteForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            Dim _execute As Boolean = False
+            Dim CanCFD As Boolean = False
 
             Dim pOperationId As String = Nothing
-            Dim DbsOperationTypes As New CLS_SerieInfo
-            Dim DbsOperationTypesBAL As New CLS_SerieBAL
+            Dim SerieInfo As New CLS_SerieInfo
+            Dim SerieBAL As New CLS_SerieBAL
             Dim CancelCompPag As Boolean = False
 
 
@@ -92,8 +92,8 @@ Partial Public Class CartaPorteForm
                 SetProgramMessage("Intentando cancelar la factura seleccionada...")
 
                 ' Cancel's return value and GetSeCancelo are separate outcomes. The archive step
-                ' below depends on GetSeCancelo, while the accounting step depends on _execute.
-                _execute = InvoiceFunctions.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, CancelCompPag, False)
+                ' below depends on GetSeCancelo, while the accounting step depends on CanCFD.
+                CanCFD = InvoiceFunctions.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, CancelCompPag, False)
 
                 If InvoiceFunctions.GetSeCancelo() Then
                     If gGeneralConfig IsNot Nothing Then
@@ -164,17 +164,17 @@ Partial Public Class CartaPorteForm
                 End If
 
 
-                If _execute Then
+                If CanCFD Then
 
                     Dim SerieF As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView).Item("FolioSeries").ToString()
                     Dim dbsOperation As New CLS_OperacionBAL
                     'Obteniendo el Tipo de serie
-                    DbsOperationTypes = DbsOperationTypesBAL.GetSeriesBySerie(SerieF)
+                    SerieInfo = SerieBAL.GetSeriesBySerie(SerieF)
 
                     Dim folio As String = CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView).Item("FolioNumber").ToString()
                     ' A blank result or "0" means no operation exists for this series and folio,
                     ' and accounting is skipped.
-                    pOperationId = dbsOperation.GetOperacionByFolioNumber(DbsOperationTypes, CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView).Item("FolioNumber").ToString())
+                    pOperationId = dbsOperation.GetOperacionByFolioNumber(SerieInfo, CType(TempGridCheckMarksSelection.GetSelectedRow(0), DataRowView).Item("FolioNumber").ToString())
 
                     If gGeneralConfig.CxCContabilizaAutomatica Then
                         If Not String.IsNullOrWhiteSpace(pOperationId) And pOperationId <> "0" Then
@@ -182,16 +182,15 @@ Partial Public Class CartaPorteForm
                                 Dim cDoc As CLS_ContabilizaBAL
                                 Dim _res As String = ""
                                 cDoc = New CLS_ContabilizaBAL
-                                Dim elBookId As Integer = DbsOperationTypes.BookId
                                 ' The folio text is converted implicitly to Integer. A non-numeric
                                 ' folio raises an exception that ends the handler in the outer
                                 ' Catch.
-                                Dim elDocumentsId As Integer = folio
-                                Dim book_document As LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.CLS_Book_Document = cDoc.ObtenInfoFACTURA(DbsOperationTypes.Serie, elDocumentsId)
+                                Dim FolioNumber As Integer = folio
+                                Dim book_document As LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.CLS_Book_Document = cDoc.ObtenInfoFACTURA(SerieInfo.Serie, FolioNumber)
 
                                 ' The document type of the series decides whether the invoice or
                                 ' the credit note reversal is posted.
-                                Dim infoComprobante As CLS_TipoComprobanteInfo = New CLS_TipoComprobanteBAL().GetTipoComprobante(DbsOperationTypes.OperationType)
+                                Dim infoComprobante As CLS_TipoComprobanteInfo = New CLS_TipoComprobanteBAL().GetTipoComprobante(SerieInfo.OperationType)
                                 If infoComprobante.TipoCfd = TypeCFD.Ingreso Then
                                     _res = cDoc.ContabilizaFactura("C", book_document)
                                     MessageBox.Show("CxC Contabilización Cancelación Factura: " & _res, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -208,11 +207,10 @@ Partial Public Class CartaPorteForm
                                 Dim cDoc As Procesos.DorlaTix.CLS_ContabilizaBAL
                                 Dim _res As String = ""
                                 cDoc = New Procesos.DorlaTix.CLS_ContabilizaBAL
-                                Dim elBookId As Integer = DbsOperationTypes.BookId
-                                Dim elDocumentsId As Integer = folio
-                                Dim book_document As LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.CLS_Book_Document = cDoc.ObtenInfoFACTURA(DbsOperationTypes.Serie, elDocumentsId)
+                                Dim FolioNumber As Integer = folio
+                                Dim book_document As LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.CLS_Book_Document = cDoc.ObtenInfoFACTURA(SerieInfo.Serie, FolioNumber)
 
-                                Dim infoComprobante As CLS_TipoComprobanteInfo = New CLS_TipoComprobanteBAL().GetTipoComprobante(DbsOperationTypes.OperationType)
+                                Dim infoComprobante As CLS_TipoComprobanteInfo = New CLS_TipoComprobanteBAL().GetTipoComprobante(SerieInfo.OperationType)
                                 If infoComprobante.TipoCfd = TypeCFD.Ingreso Then
                                     _res = cDoc.ContabilizaFactura("C", book_document)
                                     MessageBox.Show("CxC Contabilización Cancelación Factura: " & _res, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -290,7 +288,7 @@ Partial Public Class CartaPorteForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            Dim _execute As Boolean = False
+            Dim CanCFD As Boolean = False
             Dim CancelCompPag As Boolean = False
 
             ' This local manager shadows the SplashScreenManager1 field for the whole handler and
@@ -358,13 +356,13 @@ Partial Public Class CartaPorteForm
 
                 SetProgramMessage("Intentando cancelar la factura seleccionada...")
 
-                _execute = InvoiceFunctionsCP.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, CancelCompPag, False)
+                CanCFD = InvoiceFunctionsCP.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, CancelCompPag, False)
 
                 'InvoiceFunctionCP: se volvio a realizar la consulta para obtener el estatus correcto, cuando el comprobante requiere autorización del receptor.
                 ComprobanteInfo = oComprobanteBAL.GetComprobante(ComprobanteInfo)
 
                 ' SeCancelo gates only the archive step. Accounting and the receipt depend on
-                ' _execute, and the approval notice depends on the re-queried status.
+                ' CanCFD, and the approval notice depends on the re-queried status.
                 Dim SeCancelo As Boolean = InvoiceFunctionsCP.GetSeCancelo()
 
                 Dim oCancelacionCFDI As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_CancelacionCFDI
@@ -411,7 +409,7 @@ Partial Public Class CartaPorteForm
                 End If
 
 
-                If _execute Then
+                If CanCFD Then
                     If gGeneralConfig IsNot Nothing Then
 
                         If gGeneralConfig.CxCContabilizaAutomatica Then
@@ -473,7 +471,7 @@ Partial Public Class CartaPorteForm
                 End If
 
                 ' This relies on the status re-read after Cancel, and it runs whether or not
-                ' _execute is True. Invoices waiting for the receiver's approval trigger a request
+                ' CanCFD is True. Invoices waiting for the receiver's approval trigger a request
                 ' email and a notice.
                 If ComprobanteInfo.EstatusCancelacion = CLS_ComprobanteInfo.eEstatusCancelacion.EnProcesoDeCancelacion Then
                     SplashScreenManager1.ShowWaitForm()
