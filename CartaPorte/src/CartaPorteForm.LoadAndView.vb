@@ -121,7 +121,7 @@ Partial Public Class CartaPorteForm
     ''' Negative row handles are skipped, so only data rows are coloured. A cancelled row gets the
     ''' salmon colour even if it also has EstatusCancelacion 6.
     ''' </summary>
-    Private Sub GridView1_RowStyle(ByVal sender As Object, ByVal e As RowStyleEventArgs) Handles InvoicesGridView.RowStyle
+    Private Sub InvoicesGridView_RowStyle(ByVal sender As Object, ByVal e As RowStyleEventArgs) Handles InvoicesGridView.RowStyle
         Dim View As GridView = DirectCast(sender, GridView)
         If e.RowHandle >= 0 Then
             If CBool(View.GetRowCellValue(e.RowHandle, View.Columns("isCancelled"))) = True Then

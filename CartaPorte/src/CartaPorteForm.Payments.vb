@@ -188,13 +188,13 @@ Partial Public Class CartaPorteForm
         For i As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
             Dim IDDocumento As Integer = CType(TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView).Item("num_doc"), Integer)
             Dim BookIDDocumento As Integer = CType(TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView).Item("BookId"), Integer)
-            Dim sfolio As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView).Item("FolioSeries").ToString()
+            Dim FolioSeries As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView).Item("FolioSeries").ToString()
 
             Dim SerieInfo As New CLS_SerieInfo()
 
             Dim Comprobante As New CLS_ComprobanteInfo()
 
-            SerieInfo = SerieBAL.GetSeriesBySerie(sfolio)
+            SerieInfo = SerieBAL.GetSeriesBySerie(FolioSeries)
             Comprobante.Id = IDDocumento
             Comprobante.ComprobanteBookId = BookIDDocumento
             ' Only Id and ComprobanteBookId are set before the lookup. The returned object

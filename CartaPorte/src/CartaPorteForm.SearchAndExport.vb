@@ -21,7 +21,7 @@ Partial Public Class CartaPorteForm
                 Dim l_ComprobanteCartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_ComprobanteCartaPorte_BAL
 
                 Dim anyo As Integer = CInt(Me.YearSpinEdit.Value)
-                Dim mes As String = GetMesNumber(MonthComboBoxEdit.Text)
+                Dim mes As Integer = GetMesNumber(MonthComboBoxEdit.Text)
 
                 ' The title changes before validation, so it shows the chosen month even when the
                 ' search is rejected below.
@@ -36,7 +36,7 @@ Partial Public Class CartaPorteForm
 
                 ' A month name that maps to 0 or less stops the search with a warning and leaves
                 ' the current grid contents in place.
-                If CDbl(mes) <= 0 Then
+                If mes <= 0 Then
                     MessageBox.Show("Especifique un mes dentro del rango [enero-diciembre]", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Try
                 End If
@@ -58,7 +58,7 @@ Partial Public Class CartaPorteForm
                         ' The grid is unbound before the query, so if the query throws, the grid
                         ' is left empty rather than showing the previous month.
                         Me.InvoicesGridControl.DataSource = Nothing
-                        V_ComprobanteDt = l_ComprobanteCartaPorteBAL.GetComprobantesEmitidosTable33(anyo, CInt(mes), String.Empty)
+                        V_ComprobanteDt = l_ComprobanteCartaPorteBAL.GetComprobantesEmitidosTable33(anyo, mes, String.Empty)
                     End If
                 End If
 
@@ -133,14 +133,14 @@ Partial Public Class CartaPorteForm
                         'Copy Comprobante
                         Dim V_CartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_ComprobanteCartaPorte_BAL
 
-                        For rows As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
+                        For rowIndex As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
 
                             ' The bound table must provide the num_doc, BookId and FolioSeries
                             ' columns. A missing column or an unbound row throws and ends the
                             ' loop.
-                            Dim idFac As Integer = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rows), DataRowView)("num_doc")
-                            Dim bookId As Integer = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rows), DataRowView)("BookId")
-                            Dim Series As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rows), DataRowView)("FolioSeries").ToString.Trim
+                            Dim idFac As Integer = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rowIndex), DataRowView)("num_doc")
+                            Dim bookId As Integer = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rowIndex), DataRowView)("BookId")
+                            Dim Series As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(rowIndex), DataRowView)("FolioSeries").ToString.Trim
 
                             ' Each copy is independent. If one throws, the copies already made
                             ' stay, and the rest of the selection is skipped.
@@ -224,11 +224,11 @@ Partial Public Class CartaPorteForm
                         SplashScreenManager1.ShowWaitForm()
                     End If
 
-                    For seleccionados As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
+                    For i As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
                         Dim l_UUID As String
                         ' Each invoice is fetched again by UUID, so the PDF is built from the
                         ' stored comprobante, not from the grid row.
-                        l_UUID = TryCast(TempGridCheckMarksSelection.GetSelectedRow(seleccionados), DataRowView)("UUID")
+                        l_UUID = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView)("UUID")
 
                         Dim L_CartaPorte_BAL As New CartaPorteCore.BusinessLayer.CLS_ComprobanteCartaPorte_BAL
                         Dim l_Comprobante As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_ComprobanteInfo = L_CartaPorte_BAL.GetComprobante(l_UUID)
@@ -417,9 +417,9 @@ Partial Public Class CartaPorteForm
 
             If TempGridCheckMarksSelection.SelectedCount > 0 Then
 
-                For seleccionados As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
+                For i As Integer = 0 To TempGridCheckMarksSelection.SelectedCount - 1
 
-                    Dim uuid As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(seleccionados), DataRowView)("UUID").ToString()
+                    Dim uuid As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i), DataRowView)("UUID").ToString()
 
                     Dim l_ComprobanteBAL As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_ComprobanteBAL
                     Dim l_CartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_ComprobanteCartaPorte_BAL
