@@ -814,7 +814,7 @@ Namespace Classes
                                         DataRowView)("num_doc"))
                         Dim invoice_bookid As Integer = CInt(TryCast(TempGridCheckMarksSelection.GetSelectedRow(i),
                                         DataRowView)("BookId"))
-                        Dim invoice_folio As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i),
+                        Dim invoice_serie As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i),
                                         DataRowView)("FolioSeries").ToString()
                         Dim invoice_email As String = TryCast(TempGridCheckMarksSelection.GetSelectedRow(i),
                                         DataRowView)("Email").ToString()
@@ -822,7 +822,7 @@ Namespace Classes
                         Dim Comprobante As CLS_ComprobanteInfo = New CLS_ComprobanteInfo()
                         Comprobante.Id = invoice_id
                         Comprobante.ComprobanteBookId = invoice_bookid
-                        Comprobante.FolioSeries = invoice_folio
+                        Comprobante.FolioSeries = invoice_serie
                         ' GetComprobante returns the object that replaces Comprobante, so the
                         ' Email must be set after this call or it would be lost.
                         Comprobante = com_bal.GetComprobante(Comprobante)

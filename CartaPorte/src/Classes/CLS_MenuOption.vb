@@ -21,7 +21,7 @@ Namespace Classes
     Public Class CLS_MenuOption
         Inherits BaseMenuOptions
         Private namedPipeClientStream As NamedPipeClientStream
-        Private Const Server As String = "ConnectionServer"
+        Private Const PipeName As String = "ConnectionServer"
         Private frmProgress As xFrmProgress
 
         Sub New(ByVal MenuOptionKeys As String)
@@ -78,13 +78,13 @@ Namespace Classes
             Try
                 ' A one-argument NamedPipeClientStream takes this string as the pipe name on the
                 ' local machine, not as a server name.
-                Me.namedPipeClientStream = New NamedPipeClientStream(Server)
+                Me.namedPipeClientStream = New NamedPipeClientStream(PipeName)
                 Dim CHK_BAL As New CLS_CHK_BAL
                 ' Connect with no timeout blocks until the server side has created the pipe. The
                 ' progress handler is attached only after this point, so every progress event has
                 ' a connected pipe to write to.
                 Me.namedPipeClientStream.Connect()
-                AddHandler CHK_BAL.ProgressPercent, AddressOf ProgressPerce
+                AddHandler CHK_BAL.ProgressPercent, AddressOf CHK_OnProgressPercent
                 CHK_BAL.ExecuteAssemblyBookStructure()
             Catch ex As Exception
                 ' If the failure came from creating or connecting the pipe, this write also
@@ -100,7 +100,7 @@ Namespace Classes
         ''' Sends "[PROGRESS]" followed by the number with nothing in between. For example, 45 is
         ''' sent as "[PROGRESS]45".
         ''' </summary>
-        Private Sub ProgressPerce(ByVal porcentaje As Integer)
+        Private Sub CHK_OnProgressPercent(ByVal porcentaje As Integer)
             Me.SendMessage("[PROGRESS]" & porcentaje.ToString())
         End Sub
 

@@ -48,7 +48,7 @@ Namespace Classes
             Try
                 Dim allowAdd As Boolean = True
                 Dim oForm As Forms.xCPC110010
-                Dim operationId As Double
+                Dim operationBook As Double
                 Dim serieInfo As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_SerieInfo = Nothing
 
                 oForm = New Forms.xCPC110010
@@ -59,11 +59,11 @@ Namespace Classes
 
                     .ShowDialog()
                     If .DialogResult = DialogResult.OK Then
-                        operationId = .OperationBook
+                        operationBook = .OperationBook
                         ' When OperationBook is zero or less, the version and operation-type
                         ' checks are skipped and the capture form opens with SerieInfo left as
                         ' Nothing.
-                        If operationId > 0 Then
+                        If operationBook > 0 Then
                             Dim generalConfig As LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.Dalvatix.CLS_GeneralConfigInfo = Nothing
                             If IsNothing(generalConfig) Then
                                 Dim objBal As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_GeneralConfigBAL
@@ -119,7 +119,7 @@ Namespace Classes
             Try
                 Dim allowAdd As Boolean = True
                 Dim oForm As Forms.xCPC110010
-                Dim operationId As Double
+                Dim operationBook As Double
                 Dim serieInfo As LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_SerieInfo = Nothing
 
                 oForm = New Forms.xCPC110010
@@ -130,8 +130,8 @@ Namespace Classes
 
                     .ShowDialog()
                     If .DialogResult = DialogResult.OK Then
-                        operationId = .OperationBook
-                        If operationId > 0 Then
+                        operationBook = .OperationBook
+                        If operationBook > 0 Then
                             Dim generalConfig As LORVAVEX.MINETRA.CoreFoundation.eBOOK.EntityObjects.Dalvatix.CLS_GeneralConfigInfo = Nothing
                             If IsNothing(generalConfig) Then
                                 Dim objBal As New LORVAVEX.MINETRA.Satelites.Dalvatix.BusinessLayer.CLS_GeneralConfigBAL
@@ -171,7 +171,7 @@ Namespace Classes
                             End If
                             ' Capture is handed to the integrator configured for the series, and
                             ' this function still returns None when it finishes.
-                            Classes.CLS_Funciones.ShowIntegratorCapture(relInfo.ClaveIntegrador, operationId)
+                            Classes.CLS_Funciones.ShowIntegratorCapture(relInfo.ClaveIntegrador, operationBook)
                         End If
                     End If
                 End With

@@ -201,10 +201,10 @@ Partial Public Class CartaPorteForm
     ''' </summary>
     Private Sub PermSCTButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ATFPermSCTButtonEdit.ButtonClick, TMPermisoSCTButtonEdit.ButtonClick, TAPermisoSCTButtonEdit.ButtonClick
 
-        Dim cve_tipo_transpore As String = CLS_CveTransporte_BAL.GetClaveTransporte(Me.TipoTransporte)
+        Dim cve_tipo_transporte As String = CLS_CveTransporte_BAL.GetClaveTransporte(Me.TipoTransporte)
         ' LIKE with wildcards on both sides is a substring match. A permit is listed when its
         ' CLAVE_TRANSPORTE contains the key for the current TipoTransporte anywhere.
-        ShowHelp(sender, String.Format("[{0}] like '%{1}%'", "CLAVE_TRANSPORTE", cve_tipo_transpore))
+        ShowHelp(sender, String.Format("[{0}] like '%{1}%'", "CLAVE_TRANSPORTE", cve_tipo_transporte))
 
     End Sub
 
@@ -364,12 +364,12 @@ Partial Public Class CartaPorteForm
                 Dim field_info As CLS_Field_Info = TryCast(control.Tag, CLS_Field_Info)
                 If field_info IsNot Nothing Then
 
-                    Dim cve_tipo_transpore As String = CLS_CveTransporte_BAL.GetClaveTransporte(Me.TipoTransporte)
+                    Dim cve_tipo_transporte As String = CLS_CveTransporte_BAL.GetClaveTransporte(Me.TipoTransporte)
                     Dim filter As New StringBuilder
                     ' The permit key must match exactly, and the transport key only as a
                     ' substring. With key text P1 the filter reads [CLAVE] = 'P1' and
                     ' [CLAVE_TRANSPORTE] like '%key%'.
-                    filter.AppendFormat("[{0}] = '{1}' and [{2}] like '%{3}%'", "CLAVE", control.Text.Trim.Replace("'", "''"), "CLAVE_TRANSPORTE", cve_tipo_transpore)
+                    filter.AppendFormat("[{0}] = '{1}' and [{2}] like '%{3}%'", "CLAVE", control.Text.Trim.Replace("'", "''"), "CLAVE_TRANSPORTE", cve_tipo_transporte)
                     e.Cancel = Not CartaPorte.Classes.CLS_Funciones.ExistsInCatalog(sender, filter)
 
                 End If
