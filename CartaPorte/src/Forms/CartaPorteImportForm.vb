@@ -210,8 +210,8 @@ Public Class CartaPorteImportForm
             ' converts to False. The columns are untyped strings, so CBool("0") is False and
             ' CBool("1") is True; any non-numeric text throws and reaches the Catch.
             If e.RowHandle >= 0 AndAlso Not IsDBNull(ValidatedFilesGridView.GetRowCellValue(e.RowHandle, ValidatedFilesGridView.Columns("IsImport"))) Then
-                Dim IsError = CBool(ValidatedFilesGridView.GetRowCellValue(e.RowHandle, ValidatedFilesGridView.Columns("IsImport")))
-                If Not String.IsNullOrEmpty(CStr(IsError)) AndAlso IsError = CBool("0") AndAlso StartImportProcess Then
+                Dim IsImported = CBool(ValidatedFilesGridView.GetRowCellValue(e.RowHandle, ValidatedFilesGridView.Columns("IsImport")))
+                If Not IsImported AndAlso StartImportProcess Then
                     e.Appearance.BackColor = Color.Salmon
                     e.Appearance.BackColor2 = Color.SeaShell
                 End If
@@ -288,7 +288,7 @@ Public Class CartaPorteImportForm
     Private Sub ImportDocumentGrid(FilePath As Object)
 
         Dim EDICartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_EDICartaPorte_BAL
-        Dim Row = CType(EDICartaPorteBAL.ImportDocumentGrid(CStr(FilePath), TryCast(ValidatedFilesGridControl.DataSource, DataTable)), DataRow)
+        Dim Row = EDICartaPorteBAL.ImportDocumentGrid(CStr(FilePath), TryCast(ValidatedFilesGridControl.DataSource, DataTable))
         If Row IsNot Nothing Then
             ' Rows.Add only accepts a row created from this same table, which is why the table is
             ' passed to ImportDocumentGrid.
@@ -315,8 +315,8 @@ Public Class CartaPorteImportForm
             Dim EDICartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_EDICartaPorte_BAL
             ' Folder mode imports from the folder holding the first row's file, e.g. "C:\in\a.xml"
             ' gives "C:\in\". A path with no "\" or "/" leaves Folder empty, and the guard below returns.
-            Dim PathFolder = FilePath.Split("\"c, "/"c).Last
-            Dim Folder = FilePath.Replace(PathFolder, "")
+            Dim FileName = FilePath.Split("\"c, "/"c).Last
+            Dim Folder = FilePath.Replace(FileName, "")
             Dim TableValidate As DataTable = TryCast(ValidatedFilesGridControl.DataSource, DataTable)
 
             If String.IsNullOrWhiteSpace(Folder) Then Exit Sub
@@ -332,13 +332,13 @@ Public Class CartaPorteImportForm
 
             ' The folder is scanned again here rather than reusing the grid rows, so files added
             ' or removed since loading are still processed.
-            For Each EDICodigo In FileList
+            For Each Archivo In FileList
                 ' Cancel is checked once per file. The file in progress finishes, and later files
                 ' are skipped without being processed.
                 If CancelProcess = False Then
                     CallBack.FireEvent(New CLS_BackgroundResponseInfo With {.StepCustom = "PROGRESS", .IntValue = indexDoc})
-                    Dim DocumentInfo As CartaPorteCore.EntityObjects.CLS_EDICartaPorte_Info = EDICartaPorteBAL.InsertCCartaPorteByEDI(EDICodigo.FullName, Nothing)
-                    Dim resultTable = CType(EDICartaPorteBAL.ImportDocument(EDICodigo.FullName, DocumentInfo, TableValidate), DataTable)
+                    Dim DocumentInfo As CartaPorteCore.EntityObjects.CLS_EDICartaPorte_Info = EDICartaPorteBAL.InsertCCartaPorteByEDI(Archivo.FullName, Nothing)
+                    Dim resultTable = EDICartaPorteBAL.ImportDocument(Archivo.FullName, DocumentInfo, TableValidate)
                     CallBack.FireEvent(New CLS_BackgroundResponseInfo With {.StepCustom = "UPDATEGRID", .TableValue = resultTable})
                     indexDoc += 1
                 End If
@@ -357,7 +357,7 @@ Public Class CartaPorteImportForm
             Dim EDICartaPorteBAL As New CartaPorteCore.BusinessLayer.CLS_EDICartaPorte_BAL
             Dim TableValidate As DataTable = TryCast(ValidatedFilesGridControl.DataSource, DataTable)
             Dim DocumentInfo As CartaPorteCore.EntityObjects.CLS_EDICartaPorte_Info = EDICartaPorteBAL.InsertCCartaPorteByEDI(FilePath, Nothing) ' Captura el DocumentInfo insertado
-            Dim resultTable = CType(EDICartaPorteBAL.ImportDocument(FilePath, DocumentInfo, TableValidate), DataTable)
+            Dim resultTable = EDICartaPorteBAL.ImportDocument(FilePath, DocumentInfo, TableValidate)
             ' Single-file mode replaces the data source with the returned table instead of adding
             ' rows to it.
             ValidatedFilesGridControl.DataSource = resultTable

@@ -24,7 +24,7 @@ Public Class ConceptoEditForm
     Private Sub xCPC210010_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Try
             FormNameBarStaticItem.Caption = Me.Name
-            SetupCature()
+            SetupCapture()
         Catch ex As Exception
             MessageBox.Show(String.Format("xCPC210010_Load: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -168,7 +168,7 @@ Public Class ConceptoEditForm
     ''' info in each control's Tag, and the pickers and validators read it there. Load runs before
     ''' the first Activated.
     ''' </summary>
-    Private Sub SetupCature()
+    Private Sub SetupCapture()
         AddFieldControl(ClaveProductoLayoutControlItem, "ClaveProducto", "Clave de Producto", "eProduct", "Clave", eTipoObligacion.Obligatorio)
         AddFieldControl(DescripcionLayoutControlItem, "Descripcion", "Descripción", eTipoObligacion.Opcional)
         AddFieldControl(ClaveProdServLayoutControlItem, "ClaveProdServ", "Clave Prod/Serv", "CFDIClaveProdServ", "Clave", eTipoObligacion.Obligatorio)

@@ -219,9 +219,9 @@ Public Class DerechoDePasoEditForm
     Private Sub ShowHideField(ByVal item As DevExpress.XtraLayout.LayoutControlItem, ByVal fieldname As String, ByVal section As CartaPorteCore.General.CLS_Enumeradores.eCartaPorteSeccion)
         ' The field configuration is loaded once and reused for every field on this form.
         If CamposCartaPorte Is Nothing Then
-            Dim oComplementoCartaPorteBAL As New CLS_OperacionCartaPorte_BAL
+            Dim oOperacionCartaPorteBAL As New CLS_OperacionCartaPorte_BAL
 
-            CamposCartaPorte = oComplementoCartaPorteBAL.GetCamposCartaPorte()
+            CamposCartaPorte = oOperacionCartaPorteBAL.GetCamposCartaPorte()
         End If
 
         CLS_Funciones.ShowHideField(CLS_Enumeradores.eTipoTransporte.Ferroviario, CamposCartaPorte, item, fieldname, section)

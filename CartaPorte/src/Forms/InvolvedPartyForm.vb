@@ -274,7 +274,7 @@ Public Class InvolvedPartyForm
 
     Private Sub SetControlsValues()
         Try
-            Dim Jobject As String = String.Empty
+            Dim Json As String = String.Empty
             Select Case FiguraTransporte
                 Case eFiguraTransporte.Operador
                     If OperadorInfo Is Nothing Then
@@ -284,28 +284,28 @@ Public Class InvolvedPartyForm
                     ' SetupCapture, so for operators it is forced visible whatever ShowHideField
                     ' set.
                     NumLicenciaLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
-                    Jobject = CLS_Json.SerializeObject(OperadorInfo)
+                    Json = CLS_Json.SerializeObject(OperadorInfo)
                 Case eFiguraTransporte.Propietario
                     If PropietarioInfo Is Nothing Then
                         PropietarioInfo = New CLS_CartaPortePropietario_Info
                     End If
-                    Jobject = CLS_Json.SerializeObject(PropietarioInfo)
+                    Json = CLS_Json.SerializeObject(PropietarioInfo)
                 Case eFiguraTransporte.Arrendatario
                     If ArrendatarioInfo Is Nothing Then
                         ArrendatarioInfo = New CLS_CartaPorteArrendatario_Info
                     End If
-                    Jobject = CLS_Json.SerializeObject(ArrendatarioInfo)
+                    Json = CLS_Json.SerializeObject(ArrendatarioInfo)
                 Case eFiguraTransporte.Notificado
                     If NotificadoInfo Is Nothing Then
                         NotificadoInfo = New CLS_CartaPorteNotificado_Info
                     End If
-                    Jobject = CLS_Json.SerializeObject(NotificadoInfo)
+                    Json = CLS_Json.SerializeObject(NotificadoInfo)
             End Select
             Dim figuraInfo As CLS_CartaPorteOperador_Info
             ' The role object goes through JSON into the operator type so one code path reads all
             ' four roles. If the cast gives Nothing, the next line throws and the error is
             ' rethrown with this method's prefix.
-            figuraInfo = TryCast(CLS_Json.DeserializeObject(Jobject, GetType(CLS_CartaPorteOperador_Info)), CLS_CartaPorteOperador_Info)
+            figuraInfo = TryCast(CLS_Json.DeserializeObject(Json, GetType(CLS_CartaPorteOperador_Info)), CLS_CartaPorteOperador_Info)
             ' The designer leaves this unchecked, with RFC enabled and the foreign fields
             ' disabled. Setting False therefore raises no event and the enabled state already
             ' matches.
@@ -388,16 +388,16 @@ Public Class InvolvedPartyForm
             End With
             ' Reverse of the read path: the operator-shaped object is converted through JSON into
             ' the role's own type and replaces the property.
-            Dim Jobject As String = CLS_Json.SerializeObject(figuraInfo)
+            Dim Json As String = CLS_Json.SerializeObject(figuraInfo)
             Select Case FiguraTransporte
                 Case eFiguraTransporte.Operador
-                    OperadorInfo = TryCast(CLS_Json.DeserializeObject(Jobject, GetType(CLS_CartaPorteOperador_Info)), CLS_CartaPorteOperador_Info)
+                    OperadorInfo = TryCast(CLS_Json.DeserializeObject(Json, GetType(CLS_CartaPorteOperador_Info)), CLS_CartaPorteOperador_Info)
                 Case eFiguraTransporte.Propietario
-                    PropietarioInfo = TryCast(CLS_Json.DeserializeObject(Jobject, GetType(CLS_CartaPortePropietario_Info)), CLS_CartaPortePropietario_Info)
+                    PropietarioInfo = TryCast(CLS_Json.DeserializeObject(Json, GetType(CLS_CartaPortePropietario_Info)), CLS_CartaPortePropietario_Info)
                 Case eFiguraTransporte.Arrendatario
-                    ArrendatarioInfo = TryCast(CLS_Json.DeserializeObject(Jobject, GetType(CLS_CartaPorteArrendatario_Info)), CLS_CartaPorteArrendatario_Info)
+                    ArrendatarioInfo = TryCast(CLS_Json.DeserializeObject(Json, GetType(CLS_CartaPorteArrendatario_Info)), CLS_CartaPorteArrendatario_Info)
                 Case eFiguraTransporte.Notificado
-                    NotificadoInfo = TryCast(CLS_Json.DeserializeObject(Jobject, GetType(CLS_CartaPorteNotificado_Info)), CLS_CartaPorteNotificado_Info)
+                    NotificadoInfo = TryCast(CLS_Json.DeserializeObject(Json, GetType(CLS_CartaPorteNotificado_Info)), CLS_CartaPorteNotificado_Info)
             End Select
         Catch ex As Exception
             Throw New Exception(String.Format("GetControlsValues: {0}", ex.Message))
