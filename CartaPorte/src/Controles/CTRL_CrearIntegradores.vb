@@ -255,7 +255,7 @@ Public Class CTRL_CrearIntegradores
                 VerifyViews(Integradores, CallBack)
 
                 ' This list only gates the loop. The inner loop walks the full Integradores list
-                ' and filters by operationKEy instead.
+                ' and filters by operationKey instead.
                 Dim List_Integradores As List(Of String) = Integradores.FindAll(Function(x) (Not x.Contains("CP_PPL_")))
                 If Not Data Is Nothing AndAlso Data.Rows.Count > 0 AndAlso List_Integradores?.Count > 0 Then
                     For Each row As DataRow In Data.Rows
@@ -312,11 +312,11 @@ Public Class CTRL_CrearIntegradores
                         ' stripped of it to reach the Case keys. For series A, OperationType 1
                         ' gives "_A_I", 5 gives "_A_T" and any other value gives "_A". So
                         ' CP_PTP_ATF_NAC_A_I becomes CP_PTP_ATF_NAC.
-                        Dim operationKEy As String = "_" + Serie
+                        Dim operationKey As String = "_" + Serie
                         If OperationType = 1 Then
-                            operationKEy += "_I"
+                            operationKey += "_I"
                         ElseIf OperationType = 5 Then
-                            operationKEy += "_T"
+                            operationKey += "_T"
                         End If
 
                         ' The series row is marked OK before its integrators are processed, so
@@ -336,7 +336,7 @@ Public Class CTRL_CrearIntegradores
                             Try
                                 ItemProcess = integrador
 
-                                If (Not integrador.EndsWith(operationKEy, StringComparison.Ordinal)) Then Continue For
+                                If (Not integrador.EndsWith(operationKey, StringComparison.Ordinal)) Then Continue For
                                 ' For an existing integrator, the config is still loaded so that
                                 ' the Finally records its relation to this series.
                                 If (Me.IntegradorExists(integrador)) Then
@@ -358,7 +358,7 @@ Public Class CTRL_CrearIntegradores
                                            .Estatus = CartaPorteCore.General.CLS_Enumeradores.eStatusStepType.X
                                            }})
 
-                                    Select Case integrador.Substring(0, integrador.Length - operationKEy.Length)
+                                    Select Case integrador.Substring(0, integrador.Length - operationKey.Length)
                                         Case "CP_PTP_ATF_NAC"
                                             integratorConfigInfo = cpATFBAL.getOrCreateIntegradorPropietarioTP_ATF_NAC(Book.Name, Serie, OperationType, SubsetInfo)
                                             Exit Select
@@ -569,10 +569,10 @@ Public Class CTRL_CrearIntegradores
                     .Elemento = Me.ItemProcess,
                     .Estatus = CartaPorteCore.General.CLS_Enumeradores.eStatusStepType.X
                     }})
-            Dim merc_recbal As New CartaPorteCore.BusinessLayer.CLS_CartaPorteMercancia_BAL()
-            merc_recbal.GetOrCreateViewCartaPorteATFMercanciaNacional()
-            merc_recbal.GetOrCreateViewCartaPorteATFMercanciaInternacionalEntrada()
-            merc_recbal.GetOrCreateViewCartaPorteATFMercanciaInternacionalSalida()
+            Dim mercancia_bal As New CartaPorteCore.BusinessLayer.CLS_CartaPorteMercancia_BAL()
+            mercancia_bal.GetOrCreateViewCartaPorteATFMercanciaNacional()
+            mercancia_bal.GetOrCreateViewCartaPorteATFMercanciaInternacionalEntrada()
+            mercancia_bal.GetOrCreateViewCartaPorteATFMercanciaInternacionalSalida()
 
             CallBack.FireEvent(New CLS_BackgroundResponseInfo() With {
                 .StepCustom = "PROGRESS",
@@ -593,8 +593,8 @@ Public Class CTRL_CrearIntegradores
                     .Elemento = Me.ItemProcess,
                     .Estatus = CartaPorteCore.General.CLS_Enumeradores.eStatusStepType.X
                     }})
-            Dim ctrl_bal As New CartaPorteCore.BusinessLayer.CLS_CartaPorteUbicacion_BAL()
-            ctrl_bal.GetOrCreateViewCartaPorteATFUbicacion()
+            Dim ubicacion_bal As New CartaPorteCore.BusinessLayer.CLS_CartaPorteUbicacion_BAL()
+            ubicacion_bal.GetOrCreateViewCartaPorteATFUbicacion()
             CallBack.FireEvent(New CLS_BackgroundResponseInfo() With {
                 .StepCustom = "PROGRESS",
                 .Obj = New CrearIntegradorResult With {

@@ -59,7 +59,7 @@ Public Class CTRL_ImportacionCatalogo
                 Case "PROGRESS"
                     Dim oCatalogo As CLS_Catalogos_BAL.DescargaCatalogoResult
                     Dim sRows() As DataRow
-                    Dim Row As Integer
+                    Dim RowIndex As Integer
                     If e.Response.Obj IsNot Nothing Then
                         oCatalogo = e.Response.Obj
                         ' The lookup matches on the exact catalog name reported by the download,
@@ -70,11 +70,11 @@ Public Class CTRL_ImportacionCatalogo
                         ' updated, but the progress below is still recalculated.
                         sRows = ProcessTable.Select(String.Format("Catalogo = '{0}'", oCatalogo.Catalogo))
                         If sRows.Count > 0 Then
-                            Row = ProcessTable.Rows.IndexOf(sRows(0))
+                            RowIndex = ProcessTable.Rows.IndexOf(sRows(0))
                             ' Index is the row position found above, so the message and status go
                             ' to the matching catalog.
-                            Call SetMessage(Row, oCatalogo.Mensaje)
-                            Call SetStatus(Row, oCatalogo.Estatus)
+                            Call SetMessage(RowIndex, oCatalogo.Mensaje)
+                            Call SetStatus(RowIndex, oCatalogo.Estatus)
                         End If
                     End If
                     If ProcessTable IsNot Nothing AndAlso ProcessTable.Rows.Count > 0 Then

@@ -78,14 +78,14 @@ Public Class CarroForm
         bEnableEvents = False
         Try
 
-            Using x As New ContainerForm
+            Using frm As New ContainerForm
 
-                If x.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     ' The grid is bound to CarroInfo.Contenedores itself, so a new container goes
                     ' into CarroInfo at once, not only when Aceptar is pressed. List(Of T) raises
                     ' no change notifications, so RefreshData is needed for the row to appear.
-                    TryCast(ContenedoresGridView.DataSource, List(Of CLS_Contenedor_Info)).Add(x.ContenedorInfo)
+                    TryCast(ContenedoresGridView.DataSource, List(Of CLS_Contenedor_Info)).Add(frm.ContenedorInfo)
                     ContenedoresGridView.RefreshData()
 
                 End If
@@ -105,23 +105,23 @@ Public Class CarroForm
         bEnableEvents = False
         Try
 
-            Dim y = TryCast(ContenedoresGridView.GetFocusedRow(), CLS_Contenedor_Info)
+            Dim contenedor = TryCast(ContenedoresGridView.GetFocusedRow(), CLS_Contenedor_Info)
 
-            If y IsNot Nothing Then
+            If contenedor IsNot Nothing Then
 
-                Using x As New ContainerForm
+                Using frm As New ContainerForm
 
-                    x.ContenedorInfo = y
+                    frm.ContenedorInfo = contenedor
 
-                    If x.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                         ' Every public property is copied back onto the instance already in the
                         ' list, so the grid row and CarroInfo see the edits. Each property must
                         ' have a setter or SetValue throws.
                         For Each prop In GetType(CLS_Contenedor_Info).GetProperties()
 
-                            Dim drop = prop.GetValue(x.ContenedorInfo)
-                            prop.SetValue(y, drop)
+                            Dim value = prop.GetValue(frm.ContenedorInfo)
+                            prop.SetValue(contenedor, value)
 
                         Next
 
