@@ -38,7 +38,7 @@ Public Class CTRL_CrearIntegradores
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ProcessTableEstructure(Integradores As List(Of String), Series As DataTable) As DataTable
+    Public Function ProcessTableStructure(Integradores As List(Of String), Series As DataTable) As DataTable
         ' Every Elemento text added here must equal, character for character, the Elemento sent by
         ' the worker through ItemProcess, because progress updates find their row by that text.
         ' For example, the view row must match the text at 680 and the help row must match 779.
@@ -213,10 +213,10 @@ Public Class CTRL_CrearIntegradores
     ''' order if_None, if_Wait, if_Chek, if_Error. An index outside that range returns Nothing, and
     ''' the cell shows no image.
     ''' </summary>
-    Public Function GetImageFromCollection(StatusStype As CartaPorteCore.General.CLS_Enumeradores.eStatusStepType) As Byte()
+    Public Function GetImageFromCollection(StatusType As CartaPorteCore.General.CLS_Enumeradores.eStatusStepType) As Byte()
         Try
             Dim stream_image As New MemoryStream()
-            Me.StatusImageCollection.Images(CInt(StatusStype)).Save(stream_image, System.Drawing.Imaging.ImageFormat.Png)
+            Me.StatusImageCollection.Images(CInt(StatusType)).Save(stream_image, System.Drawing.Imaging.ImageFormat.Png)
             Return stream_image.ToArray()
         Catch ex As Exception
             ' Any failure leaves the cell without an image instead of interrupting the update.
@@ -226,7 +226,7 @@ Public Class CTRL_CrearIntegradores
 
     ''' <summary>
     ''' Load must have run first, because that is where the handler is attached to CallBack. Call
-    ''' ProcessTableEstructure with the same lists beforehand so that the rows the worker reports on
+    ''' ProcessTableStructure with the same lists beforehand so that the rows the worker reports on
     ''' already exist.
     ''' </summary>
     Public Sub CrearIntegradores(Series As DataTable, Integradores As List(Of String))

@@ -64,7 +64,7 @@ Public Class CTRL_ImportacionCatalogo
                         oCatalogo = e.Response.Obj
                         ' The lookup matches on the exact catalog name reported by the download,
                         ' and only the first match is updated. Names added in
-                        ' ProcessTableEstructure must match those names and stay unique.
+                        ' ProcessTableStructure must match those names and stay unique.
                         ' ProcessTable must already be assigned when PROGRESS arrives, because
                         ' this line reads it without a null check. When no row matches, nothing is
                         ' updated, but the progress below is still recalculated.
@@ -157,7 +157,7 @@ Public Class CTRL_ImportacionCatalogo
     ''' The method fills and returns the backing field of ProcessTable, so the returned table and
     ''' ProcessTable are the same object.
     ''' </summary>
-    Public Function ProcessTableEstructure() As DataTable
+    Public Function ProcessTableStructure() As DataTable
         Dim Row As DataRow
 
         ' Columns are added only on the first call. Every call clears the rows and rebuilds the
@@ -554,11 +554,11 @@ Public Class CTRL_ImportacionCatalogo
     ''' failure, such as an index out of range, returns Nothing, and the status cell then shows no
     ''' picture.
     ''' </summary>
-    Public Function GetImageFromCollection(StatusStype As CLS_Enumeradores.eStatusStepType) As Byte()
+    Public Function GetImageFromCollection(StatusType As CLS_Enumeradores.eStatusStepType) As Byte()
         Dim ms As System.IO.MemoryStream
         Try
             ms = New System.IO.MemoryStream
-            StatusImageCollection.Images(StatusStype).Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+            StatusImageCollection.Images(StatusType).Save(ms, System.Drawing.Imaging.ImageFormat.Png)
             Return ms.ToArray
         Catch ex As Exception
             Return Nothing

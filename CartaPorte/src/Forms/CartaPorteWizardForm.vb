@@ -44,7 +44,7 @@ Public Class CartaPorteWizardForm
                 End If
             Case "WizardPageDescargarCat"
                 ' The catalog process table is rebuilt and rebound on every visit to this page.
-                CtrL_ImportacionCatalogo1.ProcessTableEstructure()
+                CtrL_ImportacionCatalogo1.ProcessTableStructure()
                 CtrL_ImportacionCatalogo1.ProcessGridControl.DataSource = CtrL_ImportacionCatalogo1.ProcessTable
         End Select
     End Sub
@@ -199,7 +199,7 @@ Public Class CartaPorteWizardForm
     End Sub
 
     ''' <summary>
-    ''' This stays Nothing until the first CustomizeCommandButtons call, and HideButtons relies on
+    ''' This stays Nothing until the first CustomizeCommandButtons call, and EnableButtons relies on
     ''' it having been created.
     ''' </summary>
     Private CrearIntegradorWizardButton As WizardButton
@@ -225,14 +225,14 @@ Public Class CartaPorteWizardForm
     End Sub
 
     Private Sub CtrL_CrearIntegradores_OnFinish(sender As Object, e As Boolean) Handles CtrL_CrearIntegradores1.OnFinish
-        HideButtons(e)
+        EnableButtons(e)
     End Sub
 
     ''' <summary>
     ''' False locks the page and this button. True unlocks them and relabels the button "Ocultar",
     ''' so the next click goes back to the selection view.
     ''' </summary>
-    Sub HideButtons(Value As Boolean)
+    Sub EnableButtons(Value As Boolean)
         WizardControl1.SelectedPage.AllowNext = Value
         WizardControl1.SelectedPage.AllowBack = Value
         WizardControl1.SelectedPage.AllowCancel = Value
@@ -254,12 +254,12 @@ Public Class CartaPorteWizardForm
                     Series = CTRL_SeleccionarIntegradores1.getSeries
                     ' Next, Back, Cancel and this button stay disabled until
                     ' CtrL_CrearIntegradores1 raises OnFinish or creation throws.
-                    HideButtons(False)
+                    EnableButtons(False)
                     ' The selection list and the progress list take turns in the same layout, so
                     ' only one is visible at a time.
                     Me.CapturaSerieLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                     Me.ProgresoLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
-                    Me.CtrL_CrearIntegradores1.ProcessTableEstructure(Integradores, Series)
+                    Me.CtrL_CrearIntegradores1.ProcessTableStructure(Integradores, Series)
                     Me.CtrL_CrearIntegradores1.ProcessGridControl.DataSource = Me.CtrL_CrearIntegradores1.ProcessTable
                     Me.CtrL_CrearIntegradores1.CrearIntegradores(Series, Integradores)
                 Else
@@ -271,7 +271,7 @@ Public Class CartaPorteWizardForm
                 Me.ProgresoLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             End If
         Catch ex As Exception
-            HideButtons(True)
+            EnableButtons(True)
             MessageBox.Show(String.Format("CrearIntegradorWizardButton_Click: {0}", ex.Message))
         End Try
 

@@ -6,7 +6,7 @@ Public Class xCPC400010
             FormNameBarStaticItem.Caption = Name
             ' Must run before the binding below, because the designer leaves ProcessTable as
             ' Nothing and the grid would otherwise get no table.
-            Me.CtrL_ImportacionCatalogo1.ProcessTableEstructure()
+            Me.CtrL_ImportacionCatalogo1.ProcessTableStructure()
             Me.CtrL_ImportacionCatalogo1.ProcessGridControl.DataSource = Me.CtrL_ImportacionCatalogo1.ProcessTable
         Catch ex As Exception
             ' Load errors are only shown; the dialog still opens.

@@ -26,7 +26,7 @@ Public Class xCPC420010
                 CrearBarButtonItem.Enabled = False
                 CapturaSerieLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ProgresoLayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
-                CtrL_CrearIntegradores1.ProcessTableEstructure(integradores, series)
+                CtrL_CrearIntegradores1.ProcessTableStructure(integradores, series)
                 CtrL_CrearIntegradores1.ProcessGridControl.DataSource = CtrL_CrearIntegradores1.ProcessTable
                 CtrL_CrearIntegradores1.CrearIntegradores(series, integradores)
             Else
