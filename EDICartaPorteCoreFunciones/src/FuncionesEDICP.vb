@@ -45,12 +45,12 @@ Public Class FuncionesEDICP
 
             CCartaPorte = CartaPorteCore_BAL.CreateDataSetCartaPorte(CartaPorteId)
 
-            Dim IsInternationalComplmentoCP As Boolean = CCartaPorte.TransporteInternacional
+            Dim IsInternationalComplementoCP As Boolean = CCartaPorte.TransporteInternacional
 
 
             'Obtiene la ubicacion de origen y destino de la carta porte
-            Dim UbicacionDestino As New CLS_CartaPorteUbicacion_Info
-            Dim UbicacionOrigen As New CLS_CartaPorteUbicacion_Info
+            Dim UbicacionDestino As CLS_CartaPorteUbicacion_Info
+            Dim UbicacionOrigen As CLS_CartaPorteUbicacion_Info
             ' ElementAtOrDefault(0) yields Nothing when no location of that type exists; when
             ' there are several, the first one wins.
             UbicacionDestino =
@@ -95,13 +95,13 @@ Public Class FuncionesEDICP
                     .S_RFCRemitente = UbicacionOrigen.RFC
                     .Version = EDICartaPorteVersion.Item20
 
-                    If IsInternationalComplmentoCP Then
+                    If IsInternationalComplementoCP Then
                         ' Only the side that matches EntradaSalidaMercancia is marked
                         ' specified; the other keeps its zero value and is left out of the
                         ' XML. The same direction decides which of S_ViaEntrada and
                         ' S_ViaSalida receives ViaEntradaSalida, and the other gets "".
                         .S_EntradaMerc = If(CCartaPorte.EntradaSalidaMercancia <> Nothing AndAlso CCartaPorte.EntradaSalidaMercancia = eEntradaSalidaMercancia.Entrada, [Enum].Parse(GetType(EDICartaPorteS_EntradaMerc), "Entrada"), 0)
-                        .S_EntradaMercSpecified = If(IsInternationalComplmentoCP AndAlso CCartaPorte.EntradaSalidaMercancia = eEntradaSalidaMercancia.Entrada, 1, 0)
+                        .S_EntradaMercSpecified = If(IsInternationalComplementoCP AndAlso CCartaPorte.EntradaSalidaMercancia = eEntradaSalidaMercancia.Entrada, 1, 0)
                         ' Enum.Parse throws on Nothing or on a name that is not a Cat_Pais
                         ' member, before the Specified test on the next line runs. An
                         ' international waybill therefore needs a country on both addresses.
@@ -154,7 +154,7 @@ Public Class FuncionesEDICP
                         ' An empty distance becomes 0 and is marked unspecified, so it is left
                         ' out.
                         .KMDelTramo = If(String.IsNullOrEmpty(lU.DistanciaRecorrida), 0.0D, lU.DistanciaRecorrida)
-                        .KMDelTramoSpecified = If(String.IsNullOrEmpty(lU.DistanciaRecorrida), False, True)
+                        .KMDelTramoSpecified = Not String.IsNullOrEmpty(lU.DistanciaRecorrida)
                         .Latitud = Nothing
                         .LatitudSpecified = False
                         .Longitud = Nothing
@@ -169,7 +169,7 @@ Public Class FuncionesEDICP
                         .S_FechaHoraSalida = If(lU.TipoUbicacion = eTipoUbicacion.Origen, UbicacionOrigen.FechaHora, Nothing)
                         .S_IDUbicacion = IDUbicacion
                         .S_NavegacionTrafico = lU.NavegacionTrafico
-                        .S_NavegacionTraficoSpecified = If(String.IsNullOrEmpty(lU.NavegacionTrafico), False, True)
+                        .S_NavegacionTraficoSpecified = Not String.IsNullOrEmpty(lU.NavegacionTrafico)
                         .S_NombreDestinatario = lU.Nombre
                         .S_NombreEstacion = lU.NombreEstacion
                         .S_NumEstacion = lU.NumEstacion
@@ -208,7 +208,7 @@ Public Class FuncionesEDICP
                 Dim Mercancias As New List(Of EDICartaPorteRutaMercancia)
                 Dim MercanciasUbicaciones As New List(Of EDICartaPorteRutaMercanciaMercanciaUbicacion)
                 Dim SeriesLotes As New List(Of EDICartaPorteRutaMercanciaMercanciaUbicacionSeriesLotes)
-                Dim Notacde As String = ""
+                Dim UnidadDimension As String = ""
                 Dim DimAltDec As Decimal = 0
                 Dim DimAncDec As Decimal = 0
                 Dim DimLrgDec As Decimal = 0
@@ -224,7 +224,7 @@ Public Class FuncionesEDICP
                         ' and a capital A. So "30/40/50cm" gives unit "cm", while "30/40/50CM"
                         ' gives an empty unit. With fewer than three parts, ElementAtOrDefault
                         ' returns Nothing and Regex.Replace throws.
-                        Notacde = Regex.Replace(lM.Dimensiones.Split("/"c).ElementAtOrDefault(2), "[^a-zA]", "")
+                        UnidadDimension = Regex.Replace(lM.Dimensiones.Split("/"c).ElementAtOrDefault(2), "[^a-zA]", "")
                         DimLrgDec = lM.Dimensiones.Split("/"c).ElementAtOrDefault(0)
                         DimAltDec = lM.Dimensiones.Split("/"c).ElementAtOrDefault(1)
                         ' Every non-digit is stripped, the decimal point included. "50cm"
@@ -268,7 +268,7 @@ Public Class FuncionesEDICP
                         .S_UUIDComercioExt = If(Not String.IsNullOrEmpty(lM.UUIDComercioExterior), lM.UUIDComercioExterior, "")
                         .S_ValorMercancia = If(lM.ValorMercancia > 0, lM.ValorMercancia, 0)
                         .S_ValorMercanciaSpecified = If(String.IsNullOrEmpty(lM.ValorMercancia), 0, 1)
-                        .UnidadDimension = Notacde
+                        .UnidadDimension = UnidadDimension
 
                         ' Pieces and weights are written only when the waybill has maritime
                         ' transport. CCartaPorte.Transporte is read here without a check, so
@@ -401,14 +401,14 @@ Public Class FuncionesEDICP
                 With TransporteMaritimo
 
                     .S_AnioEmbarcacion = CPTransporteMaritimo.AnioEmbarcacion
-                    .S_AnioEmbarcacionSpecified = If(String.IsNullOrEmpty(CPTransporteMaritimo.AnioEmbarcacion), False, True)
+                    .S_AnioEmbarcacionSpecified = Not String.IsNullOrEmpty(CPTransporteMaritimo.AnioEmbarcacion)
                     .S_Calado = CPTransporteMaritimo.Calado
-                    .S_CaladoSpecified = If(String.IsNullOrEmpty(CPTransporteMaritimo.Calado), False, True)
+                    .S_CaladoSpecified = Not String.IsNullOrEmpty(CPTransporteMaritimo.Calado)
                     .S_Eslora = CPTransporteMaritimo.Eslora
-                    .S_EsloraSpecified = If(String.IsNullOrEmpty(CPTransporteMaritimo.Eslora), False, True)
+                    .S_EsloraSpecified = Not String.IsNullOrEmpty(CPTransporteMaritimo.Eslora)
                     .S_LineaNaviera = CPTransporteMaritimo.LineaNaviera
                     .S_Manga = CPTransporteMaritimo.Manga
-                    .S_MangaSpecified = If(String.IsNullOrEmpty(CPTransporteMaritimo.Manga), False, True)
+                    .S_MangaSpecified = Not String.IsNullOrEmpty(CPTransporteMaritimo.Manga)
                     .S_Matricula = CPTransporteMaritimo.Matricula
                     .S_NacionalidadEmbarc = CPTransporteMaritimo.NacionalidadEmbarcacion
                     .S_NombreAgenteNaviero = CPTransporteMaritimo.NombreAgenteNaviero
@@ -588,15 +588,15 @@ Public Class FuncionesEDICP
 
             ' Declared As Object so the With blocks bind late; member names are only checked
             ' at run time.
-            Dim Ite As Object
+            Dim TipoFigura As EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura
             Dim EDICPtipoFigura As New List(Of EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura)()
 
             'Recorre los operadores
             If Figura.Operadores IsNot Nothing Then
 
                 For Each itmOperador In Figura.Operadores
-                    Ite = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
-                    With Ite
+                    TipoFigura = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
+                    With TipoFigura
                         .S_NombreFigura = itmOperador.Nombre
                         .S_NumRegIdTribFigura = itmOperador.NumRegIdTrib
                         .S_ResidenciaFiscalFiguraSpecified = False
@@ -614,19 +614,19 @@ Public Class FuncionesEDICP
                         End If
 
                         With itmOperador.Domicilio
-                            Ite.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
+                            TipoFigura.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
                         End With
 
-                        EDICPtipoFigura.Add(DirectCast(Ite, EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura))
+                        EDICPtipoFigura.Add(TipoFigura)
                     End With
                 Next
             End If
             If Figura.Propietarios IsNot Nothing Then
 
                 For Each itmPropietario In Figura.Propietarios
-                    Ite = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
+                    TipoFigura = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
 
-                    With Ite
+                    With TipoFigura
                         .S_NombreFigura = itmPropietario.Nombre
                         .S_NumRegIdTribFigura = itmPropietario.NumRegIdTrib
                         .S_ResidenciaFiscalFiguraSpecified = False
@@ -638,19 +638,19 @@ Public Class FuncionesEDICP
                         End If
 
                         With itmPropietario.Domicilio
-                            Ite.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
+                            TipoFigura.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
                         End With
 
-                        EDICPtipoFigura.Add(DirectCast(Ite, EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura))
+                        EDICPtipoFigura.Add(TipoFigura)
                     End With
                 Next
             End If
             If Figura.Arrendatarios IsNot Nothing Then
 
                 For Each itmArrendatario In Figura.Arrendatarios
-                    Ite = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
+                    TipoFigura = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
 
-                    With Ite
+                    With TipoFigura
                         .S_NombreFigura = itmArrendatario.Nombre
                         .S_NumRegIdTribFigura = itmArrendatario.NumRegIdTrib
                         .S_ResidenciaFiscalFiguraSpecified = False
@@ -662,19 +662,19 @@ Public Class FuncionesEDICP
                         End If
 
                         With itmArrendatario.Domicilio
-                            Ite.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
+                            TipoFigura.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
                         End With
 
-                        EDICPtipoFigura.Add(DirectCast(Ite, EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura))
+                        EDICPtipoFigura.Add(TipoFigura)
                     End With
                 Next
             End If
             If Figura.Notificados IsNot Nothing Then
 
                 For Each itmNotificado In Figura.Notificados
-                    Ite = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
+                    TipoFigura = New EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura()
 
-                    With Ite
+                    With TipoFigura
                         .S_NombreFigura = itmNotificado.Nombre
                         .S_NumRegIdTribFigura = itmNotificado.NumRegIdTrib
                         .S_ResidenciaFiscalFiguraSpecified = False
@@ -686,10 +686,10 @@ Public Class FuncionesEDICP
                         End If
 
                         With itmNotificado.Domicilio
-                            Ite.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
+                            TipoFigura.DatoContacto = DatosDomicilio("", "", .Calle, .CodigoPostal, .Colonia, .Estado, .Localidad, .Municipio, .NumeroExterior, .NumeroInterior, .Pais, .Referencia, "", True)
                         End With
 
-                        EDICPtipoFigura.Add(DirectCast(Ite, EDICartaPorteRutaTramoUnidadVehiculoUnidadVehiculoTipoFigura))
+                        EDICPtipoFigura.Add(TipoFigura)
                     End With
                 Next
             End If
@@ -872,17 +872,17 @@ Public Class FuncionesEDICP
                     Dim ciudadDestino As New EDICartaPorteRutaUbicacionParada
                     Dim ciudadOrigen As New EDICartaPorteRutaUbicacionParada
                     Dim cantidad As Decimal = 0
-                    Dim CantxPeso As Integer
-                    Dim CantxPesoDes As Integer
+                    Dim NumDestinos As Integer
+                    Dim NumOrigenes As Integer
 
-                    ' CantxPeso counts stops whose ID contains "DE", and CantxPesoDes counts
+                    ' NumDestinos counts stops whose ID contains "DE", and NumOrigenes counts
                     ' those containing "OR". A quantity entry is built only when either count
                     ' exceeds one: one origin with two destinations builds it, one of each
                     ' does not.
-                    CantxPeso = EDICP.Ruta.UbicacionParada.Where(Function(t) t.S_IDUbicacion.Contains("DE")).Count
-                    CantxPesoDes = EDICP.Ruta.UbicacionParada.Where(Function(t) t.S_IDUbicacion.Contains("OR")).Count
+                    NumDestinos = EDICP.Ruta.UbicacionParada.Where(Function(t) t.S_IDUbicacion.Contains("DE")).Count
+                    NumOrigenes = EDICP.Ruta.UbicacionParada.Where(Function(t) t.S_IDUbicacion.Contains("OR")).Count
 
-                    If CantxPeso > 1 OrElse CantxPesoDes > 1 Then
+                    If NumDestinos > 1 OrElse NumOrigenes > 1 Then
 
                         ' Only the last MercanciaUbicacion survives this loop. Stops are
                         ' matched on Secuencia. When no stop matches, ciudadDestino or
@@ -975,7 +975,7 @@ Public Class FuncionesEDICP
                         .Extranjero = If(itmU.S_ResidenciaFiscal = Cat_Pais.MEX, False, True)
                         .FechaHora = If(itmU.S_FechaHoraSalida.Equals(DateTime.MinValue), itmU.S_FechaHoraLlegada, itmU.S_FechaHoraSalida)
                         ' "02" is the only TipoEstacion that sets Intermedio.
-                        .Intermedio = If(itmU.S_TipoEstacion = "02", True, False)
+                        .Intermedio = (itmU.S_TipoEstacion = "02")
                         .NavegacionTrafico = If(String.IsNullOrEmpty(itmU.S_NavegacionTrafico), itmU.S_NavegacionTrafico, 0)
                         .Nombre = itmU.S_NombreDestinatario
                         .NombreEstacion = itmU.S_NombreEstacion
@@ -1261,9 +1261,9 @@ Public Class FuncionesEDICP
                 Dim CadenaComplemento As String
 
                 'obtiene cadena del XML completo 
-                Using lLegal As StreamReader = New StreamReader(FileName, Encoding.GetEncoding(65001))
+                Using lReader As StreamReader = New StreamReader(FileName, Encoding.GetEncoding(65001))
                     ' Code page 65001 is UTF-8, and the text is stored exactly as read.
-                    CadenaComplemento = lLegal.ReadToEnd
+                    CadenaComplemento = lReader.ReadToEnd
                 End Using
 
                 With ECP
