@@ -72,7 +72,7 @@ Partial Public Class CartaPorteForm
                     MonthComboBoxEdit.Text = MonthName(Now.Month, False)
 
                     'Estableciendo la búsqueda automática
-                    For columnIndex As Integer = 0 To Convert.ToInt32(InvoicesGridView.Columns.Count) - 1
+                    For columnIndex As Integer = 0 To InvoicesGridView.Columns.Count - 1
                         ' Each column's auto filter matches text anywhere in the cell instead of
                         ' only at the start.
                         InvoicesGridView.Columns(columnIndex).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
@@ -85,7 +85,7 @@ Partial Public Class CartaPorteForm
 
                     'Recuperando la configuración del Grid
                     InvoiceFunctions.RestoreDevexpressLayout(Me, InvoicesGridView)
-                    Me.Text = Convert.ToString(IIf(m_IsReciboNet, "Recibos Emitidos", "Facturas Emitidas"))
+                    Me.Text = If(m_IsReciboNet, "Recibos Emitidos", "Facturas Emitidas")
 
                     'Si el subconjunto del folio en SubSet-GarberexFoliosEmitidos se encuentra activo
                     If Not IsNothing(New LORVAVEX.MINETRA.CoreFoundation.eBook.BusinessLayer.InternalBooks.CLS_SubSet().GetSubSetConfiguration("SubSet-GarberexFoliosEmitidos")) Then
@@ -127,7 +127,7 @@ Partial Public Class CartaPorteForm
             If CBool(View.GetRowCellValue(e.RowHandle, View.Columns("isCancelled"))) = True Then
                 e.Appearance.BackColor = Color.Salmon
                 e.Appearance.BackColor2 = Color.SeaShell
-            ElseIf Not IsDBNull(View.GetRowCellValue(e.RowHandle, View.Columns("EstatusCancelacion"))) AndAlso CType(View.GetRowCellValue(e.RowHandle, View.Columns("EstatusCancelacion")), Integer) = 6 Then
+            ElseIf Not IsDBNull(View.GetRowCellValue(e.RowHandle, View.Columns("EstatusCancelacion"))) AndAlso CType(View.GetRowCellValue(e.RowHandle, View.Columns("EstatusCancelacion")), Integer) = LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_ComprobanteInfo.eEstatusCancelacion.EnProcesoDeCancelacion Then
                 ' Si se ha solicitado la cancelación se pondrá con color amarillo
                 e.Appearance.BackColor = Color.FromArgb(255, 200, 100)
                 e.Appearance.BackColor2 = Color.LightYellow

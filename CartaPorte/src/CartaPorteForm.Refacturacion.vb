@@ -345,7 +345,7 @@ Partial Public Class CartaPorteForm
                                 ' value.
                                 Dim FolioAviso As Integer = CInt(-(cSerieFolio.LastFolio * 0.1) + cSerieFolio.LastFolio)
                                 If FolioAviso = cSerieFolio.NextFolio - 1 Then
-                                    MessageBox.Show(String.Format("La serie {0} está a {1} folios de terminar.", cSerieFolio.Serie.ToString.Trim, cSerieFolio.LastFolio - FolioAviso), "Advertencia", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    MessageBox.Show(String.Format("La serie {0} está a {1} folios de terminar.", cSerieFolio.Serie.Trim, cSerieFolio.LastFolio - FolioAviso), "Advertencia", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 End If
                             Next
                         End If

@@ -76,7 +76,7 @@ Public Class xFEC830010
         Try
             bEnableEvents = False
             Dim oComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = TryCast(sender, DevExpress.XtraEditors.ComboBoxEdit)
-            UUIDControlItem.Enabled = If(oComboBoxEdit.SelectedIndex = 0, True, False)
+            UUIDControlItem.Enabled = oComboBoxEdit.SelectedIndex = 0
         Catch ex As Exception
             MessageBox.Show(String.Format("MotivoCancelacionComboBoxEdit_SelectedIndexChanged: {0}", ex.Message), "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally

@@ -298,7 +298,7 @@ Namespace Classes
 
         Private Sub PerformFormNuevaPrefactura()
             Try
-                Dim eTiptrans As CLS_Enumeradores.eTipoTransporte = 0
+                Dim eTiptrans As CLS_Enumeradores.eTipoTransporte = CLS_Enumeradores.eTipoTransporte.None
                 ' Only the first parameter is read, and any extra parameters are ignored.
                 If MyBase.ParameterList Is Nothing OrElse MyBase.ParameterList.Count <= 0 Then
                     MessageBox.Show(String.Format("No se recibió el tipo de transporte:{0}01-Autotransporte{0}02-Transp. Marítimo{0}03-Transp. Aéreo{0}04-Transp. Ferroviario", Environment.NewLine), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -307,10 +307,10 @@ Namespace Classes
                 ' Select Case on a String compares text exactly and is case-sensitive here, so
                 ' "AT" matches but "at" falls through to the error message.
                 Select Case MyBase.ParameterList(0)
-                    Case "1", "01", "AT", "AUT" : eTiptrans = 1
-                    Case "2", "02", "TM", "MAR" : eTiptrans = 2
-                    Case "3", "03", "TA", "AER" : eTiptrans = 3
-                    Case "4", "04", "TF", "FER" : eTiptrans = 4
+                    Case "1", "01", "AT", "AUT" : eTiptrans = CLS_Enumeradores.eTipoTransporte.Autotransporte
+                    Case "2", "02", "TM", "MAR" : eTiptrans = CLS_Enumeradores.eTipoTransporte.TransporteMaritimo
+                    Case "3", "03", "TA", "AER" : eTiptrans = CLS_Enumeradores.eTipoTransporte.TransporteAereo
+                    Case "4", "04", "TF", "FER" : eTiptrans = CLS_Enumeradores.eTipoTransporte.TransporteFerroviario
                     Case Else
                         MessageBox.Show(String.Format("Tipo de transporte incorrecto, se esperaba:{0}01-Autotransporte{0}02-Transp. Marítimo{0}03-Transp. Aéreo{0}04-Transp. Ferroviario", Environment.NewLine), "Información", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub

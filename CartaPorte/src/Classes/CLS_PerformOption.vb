@@ -44,7 +44,7 @@ Namespace Classes
         ''' </summary>
         ''' <param name="ViewOperation">ID de operación asignado al documento </param>
         ''' <param name="ViewSeries">Serie que se utilizará para generación de factura</param>
-        Public Shared Function PerformFormNuevaPrefactura(Optional ByVal ViewOperation As String = "", Optional ByVal ViewSeries As String = "", Optional ByVal TipoTransporte As CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte = 0) As DialogResult
+        Public Shared Function PerformFormNuevaPrefactura(Optional ByVal ViewOperation As String = "", Optional ByVal ViewSeries As String = "", Optional ByVal TipoTransporte As CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte = CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte.None) As DialogResult
             Try
                 Dim allowAdd As Boolean = True
                 Dim oForm As Forms.xCPC110010
@@ -115,7 +115,7 @@ Namespace Classes
             End Try
         End Function
 
-        Public Shared Function PerformFormNuevaPrefacturaIntegrador(Optional ByVal ViewOperation As String = "", Optional ByVal ViewSeries As String = "", Optional ByVal TipoTransporte As CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte = 0) As DialogResult
+        Public Shared Function PerformFormNuevaPrefacturaIntegrador(Optional ByVal ViewOperation As String = "", Optional ByVal ViewSeries As String = "", Optional ByVal TipoTransporte As CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte = CartaPorteCore.General.CLS_Enumeradores.eTipoTransporte.None) As DialogResult
             Try
                 Dim allowAdd As Boolean = True
                 Dim oForm As Forms.xCPC110010

@@ -55,7 +55,7 @@ Partial Public Class CartaPorteForm
                 .Receptor.DomicilioFical.Estado = EstadoButtonEdit.Text.Trim
                 .Receptor.DomicilioFical.Municipio = MunicipioButtonEdit.Text.Trim
                 .Receptor.DomicilioFical.Localidad = LocalidadButtonEdit.Text.Trim
-                .Receptor.DomicilioFical.Colonia = ColoniaButtonEdit.Text.Trim.Trim
+                .Receptor.DomicilioFical.Colonia = ColoniaButtonEdit.Text.Trim
                 .Receptor.DomicilioFical.Calle = CalleTextEdit.Text.Trim
                 .Receptor.DomicilioFical.noExterior = NumExteriorTextEdit.Text.Trim
                 .Receptor.DomicilioFical.noInterior = NumInteriorTextEdit.Text.Trim

@@ -95,7 +95,7 @@ Partial Public Class CartaPorteForm
                 MercCargoPorTasacionSpinEdit.Value = .CargoPorTasacion
 
                 '*** Clave Transporte
-                If Not TipoTransporte = 0 Then
+                If Not TipoTransporte = eTipoTransporte.None Then
                     .FiguraCveTransporte = CLS_CveTransporte_BAL.GetClaveTransporte(TipoTransporte)
                 End If
                 ' Shows either the key just looked up from TipoTransporte or the stored value when
