@@ -46,7 +46,7 @@ Partial Public Class CartaPorteForm
             Dim TotalRegistros As Integer = 0
             Dim dtProductosSin2cuentas As DataTable
             Dim CanCFD As Boolean = False
-            Dim PolizaMailRef As Boolean = False
+            Dim CancelCompPag As Boolean = False
             Dim ods As Integer
 
             Dim cSerie As New LORVAVEX.MINETRA.Satelites.Dalvatix.CLS_SerieInfo
@@ -155,7 +155,7 @@ Partial Public Class CartaPorteForm
                         SplashScreenManager1.SetWaitFormDescription("Cancelando factura seleccionada...")
                         SetProgramMessage("Intentando cancelar la factura seleccionada...")
                         'Peticion de Cancelar CFD
-                        CanCFD = InvoiceFunctions.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, PolizaMailRef, True)
+                        CanCFD = InvoiceFunctions.Cancel(TempGridCheckMarksSelection, XtraProgressControl1, CancelCompPag, True)
 
                         If InvoiceFunctions.GetSeCancelo = True AndAlso Not gGeneralConfig Is Nothing AndAlso gGeneralConfig.IdGuardataProject > 0 AndAlso gGeneralConfig.IsAutomaticSending2Guardata Then
                             SplashScreenManager1.SetWaitFormDescription("Intenta cancelar en guardata...")

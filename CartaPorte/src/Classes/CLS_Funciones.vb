@@ -759,17 +759,17 @@ Namespace Classes
                     Throw New Exception("No se ha configurado un integrador para la captura.")
                 End If
 
-                Dim ctrl As New xEBC850020
-                ctrl.WindowState = FormWindowState.Maximized
-                ctrl.IntegratorId = integrador.Id
+                Dim frmCaptura As New xEBC850020
+                frmCaptura.WindowState = FormWindowState.Maximized
+                frmCaptura.IntegratorId = integrador.Id
                 ' With register_id zero or negative, SelectedId is left at the form's default.
                 If register_id > 0 Then
-                    ctrl.SelectedId = register_id
+                    frmCaptura.SelectedId = register_id
                 End If
 
-                ctrl.ShowDialog()
-                ctrl.Dispose()
-                ctrl = Nothing
+                frmCaptura.ShowDialog()
+                frmCaptura.Dispose()
+                frmCaptura = Nothing
             Catch ex As Exception
                 MessageBox.Show(String.Format("ShowIntegratorCapture: {0}", ex.Message), "Información",
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

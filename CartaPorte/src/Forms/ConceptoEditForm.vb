@@ -341,7 +341,7 @@ Public Class ConceptoEditForm
     End Function
 
     Private Function AddFieldControl(item As LayoutControlItem, fieldname As String, description As String, help_bookname As String, help_fieldname As String, type_mandatory As eTipoObligacion) As CLS_Field_Info
-        Dim be As Control = item.Control
+        Dim ctrl As Control = item.Control
         Dim fld_info As CLS_Field_Info = New CLS_Field_Info(eCartaPorteSeccion.CartaPorte, fieldname, type_mandatory)
         fld_info.Description = description
 
@@ -351,10 +351,10 @@ Public Class ConceptoEditForm
             fld_info.HelpKeyFieldName = help_fieldname.Trim
         End If
 
-        be.Tag = fld_info
+        ctrl.Tag = fld_info
 
         If FieldsControls Is Nothing Then FieldsControls = New List(Of Control)
-        FieldsControls.Add(be)
+        FieldsControls.Add(ctrl)
 
         ' Captions of mandatory fields are shown in dark red.
         If fld_info.TipoObligacion = eTipoObligacion.Obligatorio Then

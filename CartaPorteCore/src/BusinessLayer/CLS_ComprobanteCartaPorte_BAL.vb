@@ -22,11 +22,11 @@ Namespace BusinessLayer
             Dim c = New CLS_ComprobanteBAL().GetComprobante(New CLS_ComprobanteInfo With {.Id = idFac})
             Dim op = If(c Is Nothing, Nothing, New CLS_OperacionBAL().GetOperacionByComprobante(Nothing, c.OperationBookId, c.OperationId))
             If op Is Nothing Then Throw New Exception(String.Format("No se encontró la prefactura del comprobante {0} {1}.", serie, idFac))
-            Dim operacion As New CLS_OperacionCartaPorte_BAL()
-            Dim cp = operacion.Load(c.OperationBookId, c.OperationId)
+            Dim cartaPorteBal As New CLS_OperacionCartaPorte_BAL()
+            Dim cp = cartaPorteBal.Load(c.OperationBookId, c.OperationId)
             op.Id = 0 : op.FolioNumber = "" : op.UUID = "" : op.cxcFolioPoliza = "" : op.IsDraft = True : op.GenPago = False
             op.InvoiceDate = Now : op.FechaFactura = Now
-            operacion.Save(If(op.BookId > 0, op.BookId, c.OperationBookId), op, cp)
+            cartaPorteBal.Save(If(op.BookId > 0, op.BookId, c.OperationBookId), op, cp)
         End Sub
 
         Public Function GetComprobante(uuid As String) As CLS_ComprobanteInfo
