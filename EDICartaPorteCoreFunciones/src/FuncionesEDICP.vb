@@ -215,9 +215,8 @@ Public Class FuncionesEDICP
 
                 For Each lM In CCartaPorte.Mercancias
 
-                    ' The dimension variables live outside the loop. An item whose Dimensiones
-                    ' is empty or five characters or fewer keeps the previous item's values.
-                    ' "1/2/3" fails the length test in this way.
+                    ' An item whose Dimensiones is empty or five characters or fewer gets no
+                    ' dimensions. "1/2/3" fails the length test in this way.
                     If Not String.IsNullOrEmpty(lM.Dimensiones) AndAlso lM.Dimensiones.Length > 5 Then
                         ' Dimensiones is read as "largo/alto/ancho" with the unit written
                         ' after the third number. This pattern keeps only lowercase letters
@@ -227,9 +226,13 @@ Public Class FuncionesEDICP
                         UnidadDimension = Regex.Replace(lM.Dimensiones.Split("/"c).ElementAtOrDefault(2), "[^a-zA]", "")
                         DimLrgDec = lM.Dimensiones.Split("/"c).ElementAtOrDefault(0)
                         DimAltDec = lM.Dimensiones.Split("/"c).ElementAtOrDefault(1)
-                        ' Every non-digit is stripped, the decimal point included. "50cm"
-                        ' gives 50, and "12.5cm" gives 125.
-                        DimAncDec = Regex.Replace(lM.Dimensiones.Split("/"c).ElementAtOrDefault(2), "[^0-9]", "")
+                        ' The unit is stripped: "50cm" gives 50, and "12.5cm" gives 12.5.
+                        DimAncDec = Regex.Replace(lM.Dimensiones.Split("/"c).ElementAtOrDefault(2), "[^0-9.]", "")
+                    Else
+                        UnidadDimension = ""
+                        DimLrgDec = 0
+                        DimAltDec = 0
+                        DimAncDec = 0
                     End If
 
                     Dim Mer As New EDICartaPorteRutaMercancia()
@@ -303,9 +306,9 @@ Public Class FuncionesEDICP
                     Dim SerLot As New EDICartaPorteRutaMercanciaMercanciaUbicacionSeriesLotes()
                     With SerLot
                         .SerieLote = ""
-                        ' Reads the pedimento at index 1, so each merchandise needs at least
-                        ' two entries in Pedimentos or this throws.
-                        .S_Pedimento = lM.Pedimentos(1).Pedimento
+                        ' Reads the first pedimento, so each merchandise needs at least one
+                        ' entry in Pedimentos or this throws.
+                        .S_Pedimento = lM.Pedimentos(0).Pedimento
                         .CantidadAEntregar = 0
                         .CantidadAEntregarSpecified = False
                         .CantidadARecoger = 0
@@ -313,15 +316,17 @@ Public Class FuncionesEDICP
                     End With
 
                     Mercancias.Add(Mer)
+                    MercanciasUbicaciones.Clear()
+                    SeriesLotes.Clear()
                     MercanciasUbicaciones.Add(MerUbi)
                     SeriesLotes.Add(SerLot)
-                    ' The arrays are rebuilt from the lists on every pass. ToArray copies
+                    ' The array is rebuilt from the list on every pass. ToArray copies
                     ' references, so MercanciaUbicacion set on an earlier Mer survives the
-                    ' rebuild.
+                    ' rebuild. Each Mer gets only its own MercanciaUbicacion and SeriesLotes.
                     ObjectEDICP.Ruta.Mercancias = Mercancias.ToArray()
                     ObjectEDICP.Ruta.Mercancias(Cont).MercanciaUbicacion = MercanciasUbicaciones.ToArray()
-                    ObjectEDICP.Ruta.Mercancias(Cont).MercanciaUbicacion(Cont).SeriesLotes = SeriesLotes.ToArray()
-                    Cont = 1
+                    ObjectEDICP.Ruta.Mercancias(Cont).MercanciaUbicacion(0).SeriesLotes = SeriesLotes.ToArray()
+                    Cont += 1
 
                 Next
             End If
@@ -804,10 +809,10 @@ Public Class FuncionesEDICP
                     PesNet += (itm.S_PesoNeto)
                 Next
 
-                ' UbicacionDestino is the first stop whose ID contains "OR". Its KMDelTramo
+                ' UbicacionDestino is the first stop whose ID contains "DE". Its KMDelTramo
                 ' becomes TotalDistanciaRecorrida, or 0 when there is no such stop.
                 Dim UbicacionDestino As EDICartaPorteRutaUbicacionParada = (From It As EDICartaPorteRutaUbicacionParada In EDICP.Ruta.UbicacionParada
-                    Where It.S_IDUbicacion.Contains("OR")).ElementAtOrDefault(0)
+                    Where It.S_IDUbicacion.Contains("DE")).ElementAtOrDefault(0)
 
                 ' CCartaPorte is replaced only when the file has Mercancias. Without them, the
                 ' code below keeps writing into whatever the field already held, which is
@@ -829,7 +834,7 @@ Public Class FuncionesEDICP
 
                     If IsMercanciaInternacional Then
                         .TransporteInternacional = IsMercanciaInternacional
-                        .EntradaSalidaMercancia = If(Not String.IsNullOrEmpty(EDICP.S_EntradaMerc), EDICP.S_SalidaMerc, EDICP.S_EntradaMerc)
+                        .EntradaSalidaMercancia = If(EDICP.S_EntradaMercSpecified, EDICP.S_EntradaMerc, EDICP.S_SalidaMerc)
                         .ViaEntradaSalida = If(Not String.IsNullOrEmpty(EDICP.S_ViaEntrada), EDICP.S_ViaEntrada, EDICP.S_ViaSalida)
                     End If
 
@@ -850,6 +855,8 @@ Public Class FuncionesEDICP
                 For Each itm As EDICartaPorteRutaMercancia In EDICP.Ruta.Mercancias
                     Dim Merc As New CLS_CartaPorteMercancia_Info
                     Dim DetalleMercancia As New CLS_CartaPorteMercancia_Info.CLS_DetalleMercancia_Info
+                    EDICartaPortePedimentos = New List(Of CLS_CartaPortePedimento_Info.CLS_Pedimento_Info)
+                    ColCPMerCantTransp = New List(Of CLS_CartaPorteMercancia_Info.CLS_CantidadTransporta_Info)
 
                     ' A merchandise without MercanciaUbicacion or SeriesLotes throws here.
                     ' Every SeriesLotes entry yields one pedimento.
@@ -893,6 +900,7 @@ Public Class FuncionesEDICP
                             cantidad = cantidadM.CantiadAEntregar
                         Next
 
+                        ItmCPMerCantTransp = New CLS_CartaPorteMercancia_Info.CLS_CantidadTransporta_Info
                         With ItmCPMerCantTransp
                             .CantidadTransporta = cantidad
                             .CveTransporte = EDICP.Ruta.TramoUnidadVehiculo(0).S_CvesTransporte
@@ -976,7 +984,7 @@ Public Class FuncionesEDICP
                         .FechaHora = If(itmU.S_FechaHoraSalida.Equals(DateTime.MinValue), itmU.S_FechaHoraLlegada, itmU.S_FechaHoraSalida)
                         ' "02" is the only TipoEstacion that sets Intermedio.
                         .Intermedio = (itmU.S_TipoEstacion = "02")
-                        .NavegacionTrafico = If(String.IsNullOrEmpty(itmU.S_NavegacionTrafico), itmU.S_NavegacionTrafico, 0)
+                        .NavegacionTrafico = If(String.IsNullOrEmpty(itmU.S_NavegacionTrafico), 0, itmU.S_NavegacionTrafico)
                         .Nombre = itmU.S_NombreDestinatario
                         .NombreEstacion = itmU.S_NombreEstacion
                         .NumEstacion = itmU.S_NumEstacion

@@ -107,18 +107,43 @@ Public Class EdiAndSendingTests
                     Dim exported = Export(id)
                     Dim captured = XElement.Load(exported)
                     Assert.Equal({"2.0", "No", "EKU9003173C9", Nothing}, {"Version", "S_TranspInternac", "S_RFCRemitente", "S_ResidenciaFiscal"}.Select(Function(a) CStr(captured.Attribute(a))))
+                    ' The first good's dimensions are written; the second good has none.
+                    Dim goods = captured.Descendants("Mercancia").ToList()
+                    Assert.Equal({"30 40 50 cm", "   "}, goods.Select(Function(g) String.Join(" ", {"DimensionLargo", "DimensionAltura", "DimensionAncho", "UnidadDimension"}.Select(Function(a) CStr(g.Attribute(a))))))
                     Assert.Equal("Documento importado correctamente.", Import(exported).Single()("ResultMessage"))
                     ' A provider's file names its stops OR… and DE…: so named, the stops import as origin and destination
-                    ' and the imported complement (the next Id but one) exports as the captured one did.
+                    ' and the imported complement (the next Id but one) exports as the captured one did. This one enters
+                    ' the country, its destination is 120 km away by sea, a second origin gives each good a transported
+                    ' quantity, and its three goods have a quantity and a pedimento each.
+                    For Each attribute In {({"S_TranspInternac", "Si"}), ({"S_EntradaMerc", "Entrada"}), ({"S_ViaEntrada", "01"})}
+                        captured.SetAttributeValue(attribute(0), attribute(1))
+                    Next
                     Dim stops = captured.Descendants("UbicacionParada").ToList()
                     stops(0).SetAttributeValue("S_IDUbicacion", "OR000001")
                     stops(1).SetAttributeValue("S_IDUbicacion", "DE000002")
+                    stops(1).SetAttributeValue("KMDelTramo", "120")
+                    stops(1).SetAttributeValue("S_NavegacionTrafico", "Altura")
+                    stops(1).AddAfterSelf(New XElement(stops(0)))
+                    stops(1).ElementsAfterSelf().First().SetAttributeValue("S_IDUbicacion", "OR000003")
+                    goods(1).Remove()
+                    For Each number In {3, 2, 1}
+                        Dim good = New XElement(goods(0))
+                        good.Element("MercanciaUbicacion").SetAttributeValue("CantiadAEntregar", number)
+                        good.Element("MercanciaUbicacion").Element("SeriesLotes").SetAttributeValue("S_Pedimento", "23  43  3216  100000" & number)
+                        goods(0).AddAfterSelf(good)
+                    Next
+                    goods(0).Remove()
                     captured.Save(Path.Combine(folder, "proveedor.xml"))
                     Assert.Equal("Documento importado correctamente.", Import(Path.Combine(folder, "proveedor.xml")).Single()("ResultMessage"))
                     Dim imported = XElement.Load(Export(id + 2))
-                    For Each name In {"Version", "S_TranspInternac", "S_RFCRemitente", "S_NombreRemitente", "RFCContratante"}
+                    For Each name In {"Version", "S_TranspInternac", "S_EntradaMerc", "S_ViaEntrada", "S_RFCRemitente", "S_NombreRemitente", "RFCContratante"}
                         Assert.Equal(CStr(captured.Attribute(name)), CStr(imported.Attribute(name)))
                     Next
+                    Assert.Equal("Altura", CStr(imported.Descendants("UbicacionParada")(1).Attribute("S_NavegacionTrafico")))
+                    Assert.Equal(120D, New CartaPorteCore.BusinessLayer.CLS_EDICartaPorte_BAL().CreateDataSetCartaPorte(id + 2).TotalDistanciaRecorrida)
+                    Assert.Equal({"1 23  43  3216  1000001", "2 23  43  3216  1000002", "3 23  43  3216  1000003"},
+                                 imported.Descendants("Mercancia").Select(Function(g) String.Join(" | ", g.Elements("MercanciaUbicacion").Select(
+                                     Function(u) CStr(u.Attribute("CantiadAEntregar")) & " " & String.Join(", ", u.Elements("SeriesLotes").Select(Function(l) CStr(l.Attribute("S_Pedimento"))))))))
                     Assert.Equal("Documento importado correctamente.", Import(Export(id + 2)).Single()("ResultMessage"))
                 End Sub)
         End Using
@@ -126,10 +151,11 @@ Public Class EdiAndSendingTests
 
     ''' <summary>
     ''' A road-transport complement saved as a draft in the capture form ("Pendientes por Emitir" › Nuevo, series CP):
-    ''' national origin and destination (the form keeps their ResidenciaFiscal empty), one good and one trailer. Returns its Id.
+    ''' national origin and destination (the form keeps their ResidenciaFiscal empty), two goods (the first with dimensions)
+    ''' and one trailer. Returns its Id.
     ''' </summary>
     Private Shared Function CaptureComplement() As Integer
-        Dim book = 0
+        Dim book = 0, goods = 0
         Dim texts = Answering(Sub() Call New CLS_MenuOption("CPAG").PerformOption(), DialogResult.Yes,
             Sub(window)
                 Select Case window.GetType().Name
@@ -147,6 +173,7 @@ Public Class EdiAndSendingTests
                         Place(Find(Of Control)(window, "CtrL_UbicacionDestino"), "XAXX010101000", "CLIENTE DE PRUEBA", "64000")
                         Tab(window, "Mercancías")
                         Find(Of SimpleButton)(window, "MercAgregarSimpleButton").PerformClick()
+                        Find(Of SimpleButton)(window, "MercAgregarSimpleButton").PerformClick()
                         Tab(window, "AutoTransporte Federal")
                         Find(Of SimpleButton)(window, "ATFRemolquesAgregarSimpleButton").PerformClick()
                         Click(window, "Guardar borrador")
@@ -161,6 +188,8 @@ Public Class EdiAndSendingTests
                                            ({"UnidadTextEdit", "Pieza"}), ({"MonedaButtonEdit", "MXN"})}
                             Find(Of TextEdit)(window, field(0)).Text = field(1)
                         Next
+                        goods += 1
+                        If goods = 1 Then Find(Of TextEdit)(window, "DimensionesTextEdit").Text = "30/40/50cm"
                         Find(Of SpinEdit)(window, "CantidadSpinEdit").Value = 2
                         Find(Of SpinEdit)(window, "PesoEnKgSpinEdit").Value = 500
                         Find(Of SpinEdit)(window, "ValorMercanciaSpinEdit").Value = 1000

@@ -28,10 +28,8 @@ Namespace BusinessLayer
             Next
             For Each m In cp.Mercancias
                 If m.DetalleMercancia Is Nothing Then m.DetalleMercancia = New CLS_CartaPorteMercancia_Info.CLS_DetalleMercancia_Info
-                ' The export writes the pedimento at index 1; index 0 is left as a blank placeholder.
-                While m.Pedimentos.Count < 2
-                    m.Pedimentos.Insert(0, New CLS_CartaPortePedimento_Info.CLS_Pedimento_Info With {.Pedimento = ""})
-                End While
+                ' The export writes the first pedimento; a merchandise without one gets a blank.
+                If m.Pedimentos.Count = 0 Then m.Pedimentos.Add(New CLS_CartaPortePedimento_Info.CLS_Pedimento_Info With {.Pedimento = ""})
             Next
             With cp.FiguraTransporte
                 For Each f In .Operadores
